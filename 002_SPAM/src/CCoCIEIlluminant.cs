@@ -1,0 +1,79 @@
+using System;
+using System.Runtime.InteropServices;
+using SPAM;
+
+namespace SPAM
+{
+	public partial class CCoCIEIlluminant : IDisposable
+	{
+		private unsafe CIEIlluminant* _pCIEIlluminant;
+
+		/// <summary>
+		/// Allocates native storage and constructs the object in place. If construction throws, the
+		/// raw memory is freed. The source pointer is passed to aho and is never stored.
+		/// </summary>
+		public unsafe CCoCIEIlluminant(CIEIlluminant* pUnmanagedCIEIlluminant)
+		{
+			CIEIlluminant* ptr;
+			// 1144 bytes must match the native object size.
+			CIEIlluminant* memory = (CIEIlluminant*)Module1.@new(1144uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ahn(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pCIEIlluminant = ptr;
+			Module1.aho(ptr, pUnmanagedCIEIlluminant);
+		}
+
+		public unsafe CCoCIEIlluminant()
+		{
+			CIEIlluminant* ptr;
+			CIEIlluminant* memory = (CIEIlluminant*)Module1.@new(1144uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ahn(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pCIEIlluminant = ptr;
+		}
+
+		public unsafe CIEIlluminant* getPointerToUnmanagedObject()
+		{
+			return this._pCIEIlluminant;
+		}
+
+		/// <summary>
+		/// Dispose(false) releases nothing. Native cleanup happens only through awl.
+		/// </summary>
+		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
+		{
+			if (disposing)
+			{
+				awl();
+			}
+		}
+
+		public void Dispose()
+		{
+			this.Dispose(disposing: true);
+			GC.SuppressFinalize((object)this);
+		}
+	}
+}

@@ -1,0 +1,90 @@
+using System;
+using System.Runtime.InteropServices;
+using SPAM;
+
+namespace SPAM
+{
+	public partial class CCoCIEObserver : IDisposable
+	{
+		private unsafe CIEObserver* _pCIEObserver;
+
+		/// <summary>
+		/// This builds its own native object and passes the caller's pointer to ail. The wrapper
+		/// never stores or frees that pointer.
+		/// </summary>
+		public unsafe CCoCIEObserver(CIEObserver* pUnmanagedCIEObserver)
+		{
+			CIEObserver* ptr;
+			// 1152 bytes must match the native object size. If the constructor throws, the memory
+			// is released.
+			CIEObserver* memory = (CIEObserver*)Module1.@new(1152uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.aik(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pCIEObserver = ptr;
+			Module1.ail(ptr, pUnmanagedCIEObserver);
+		}
+
+		public unsafe CCoCIEObserver()
+		{
+			CIEObserver* ptr;
+			CIEObserver* memory = (CIEObserver*)Module1.@new(1152uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.aik(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pCIEObserver = ptr;
+		}
+
+		public unsafe CIEObserver* getPointerToUnmanagedObject()
+		{
+			return this._pCIEObserver;
+		}
+
+		public unsafe double getKm()
+		{
+			return Module1.aie(this._pCIEObserver);
+		}
+
+		public unsafe short isFromRALTARA()
+		{
+			return Module1.ahz(this._pCIEObserver);
+		}
+
+		/// <summary>
+		/// Native cleanup runs only when disposing is true.
+		/// </summary>
+		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
+		{
+			if (disposing)
+			{
+				awm();
+			}
+		}
+
+		public void Dispose()
+		{
+			this.Dispose(disposing: true);
+			GC.SuppressFinalize((object)this);
+		}
+	}
+}

@@ -1,0 +1,76 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace SPAM
+{
+	public partial class CCoColorSpaceValue : IDisposable
+	{
+		private unsafe ColorSpaceValue* _pColorSpaceValue;
+
+		/// <summary>
+		/// The wrapper owns a separate native object that it builds itself. The caller's pointer is
+		/// only passed to ajk and is never kept.
+		/// </summary>
+		public unsafe CCoColorSpaceValue(ColorSpaceValue* pUnmanagedColorSpaceValue)
+		{
+			ColorSpaceValue* ptr;
+			// 1048 bytes must match the native object size.
+			ColorSpaceValue* memory = (ColorSpaceValue*)Module1.@new(1048uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ajl(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pColorSpaceValue = ptr;
+			Module1.ajk(ptr, pUnmanagedColorSpaceValue);
+		}
+
+		public unsafe CCoColorSpaceValue()
+		{
+			ColorSpaceValue* ptr;
+			ColorSpaceValue* memory = (ColorSpaceValue*)Module1.@new(1048uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ajl(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pColorSpaceValue = ptr;
+		}
+
+		public unsafe ColorSpaceValue* getPointerToUnmanagedObject()
+		{
+			return this._pColorSpaceValue;
+		}
+
+		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
+		{
+			// Native cleanup runs only when disposing is true.
+			if (disposing)
+			{
+				awo();
+			}
+		}
+
+		public void Dispose()
+		{
+			this.Dispose(disposing: true);
+			GC.SuppressFinalize((object)this);
+		}
+	}
+}

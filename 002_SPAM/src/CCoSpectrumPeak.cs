@@ -1,0 +1,155 @@
+using System;
+using System.Runtime.InteropServices;
+using SPAM;
+
+namespace SPAM
+{
+	public partial class CCoSpectrumPeak : IDisposable
+	{
+		private unsafe SpectrumPeak* _pSpectrumPeak;
+
+		/// <summary>
+		/// The wrapper builds its own native peak. The caller's pointer only goes to atx and is
+		/// never stored.
+		/// </summary>
+		public unsafe CCoSpectrumPeak(SpectrumPeak* pUnmanagedSpectrumPeak)
+		{
+			SpectrumPeak* ptr;
+			// 1200 bytes must match the native object size.
+			SpectrumPeak* memory = (SpectrumPeak*)Module1.@new(1200uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ats(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pSpectrumPeak = ptr;
+			Module1.atx(ptr, pUnmanagedSpectrumPeak);
+		}
+
+		public unsafe CCoSpectrumPeak()
+		{
+			SpectrumPeak* ptr;
+			SpectrumPeak* memory = (SpectrumPeak*)Module1.@new(1200uL);
+			bool constructed = false;
+			try
+			{
+				ptr = (memory != null) ? Module1.ats(memory) : null;
+				constructed = true;
+			}
+			finally
+			{
+				if (!constructed)
+				{
+					Module1.delete((void*)memory);
+				}
+			}
+			this._pSpectrumPeak = ptr;
+		}
+
+		public unsafe SpectrumPeak* getPointerToUnmanagedObject()
+		{
+			return this._pSpectrumPeak;
+		}
+
+		public unsafe void allocateBuffers(int numberOfPixels)
+		{
+			// Sizes the native buffers that setBufferElements writes into.
+			Module1.atw(this._pSpectrumPeak, numberOfPixels);
+		}
+
+		public unsafe void setBufferElements(int index, double xValue, double yValue)
+		{
+			// Each call writes one x/y pair at the given index into the buffers set up by
+			// allocateBuffers.
+			Module1.atv(this._pSpectrumPeak, index, xValue, yValue);
+		}
+
+		public unsafe void initialize_VB6(int newPeakIndex)
+		{
+			Module1.atu(this._pSpectrumPeak, newPeakIndex);
+		}
+
+		public unsafe void initialize2_VB6(int peakIndex, CCoIntegrationMethod method)
+		{
+			// A null method throws NullReferenceException before reaching native code.
+			Module1.att(this._pSpectrumPeak, peakIndex, method.getPointerToUnmanagedObject());
+		}
+
+		public unsafe double getWavelengthFullWidthAtHalfMaximum()
+		{
+			// The width and position getters below read straight from the native peak and do no
+			// checks on the managed side.
+			return Module1.atr(this._pSpectrumPeak);
+		}
+
+		public unsafe double getWavelengthFullWidthAtQuarterMaximum()
+		{
+			return Module1.atq(this._pSpectrumPeak);
+		}
+
+		public unsafe double getPixelFullWidthAtHalfMaximum()
+		{
+			return Module1.atp(this._pSpectrumPeak);
+		}
+
+		public unsafe double getPixelFullWidthAtQuarterMaximum()
+		{
+			return Module1.ato(this._pSpectrumPeak);
+		}
+
+		public unsafe double getCenterWavelength()
+		{
+			return Module1.atn(this._pSpectrumPeak);
+		}
+
+		public unsafe double getCentroid()
+		{
+			return Module1.atm(this._pSpectrumPeak);
+		}
+
+		public unsafe double getIntegral()
+		{
+			return Module1.atl(this._pSpectrumPeak);
+		}
+
+		public unsafe int getPixelNumber()
+		{
+			return Module1.atk(this._pSpectrumPeak);
+		}
+
+		public unsafe double getPeakXValue()
+		{
+			return Module1.atj(this._pSpectrumPeak);
+		}
+
+		public unsafe double getEnclosingWidth()
+		{
+			return Module1.ati(this._pSpectrumPeak);
+		}
+
+		/// <summary>
+		/// Native cleanup runs only when disposing is true.
+		/// </summary>
+		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
+		{
+			if (disposing)
+			{
+				awq();
+			}
+		}
+
+		public void Dispose()
+		{
+			this.Dispose(disposing: true);
+			GC.SuppressFinalize((object)this);
+		}
+	}
+}

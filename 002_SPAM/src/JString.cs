@@ -1,0 +1,27 @@
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+/// <summary>
+/// The 16-byte size mirrors the native layout. Only the first 8 bytes are declared, and copying and
+/// destruction go through native code.
+/// </summary>
+[Microsoft.VisualC.MiscellaneousBits(64)]
+[Microsoft.VisualC.DebugInfoInPDB]
+[NativeCppClass]
+[StructLayout(LayoutKind.Sequential, Size = 16)]
+public struct JString
+{
+	private long data;
+
+	[SpecialName]
+	public unsafe static void op_Assign(JString* target, JString* source)
+	{
+		Module1.afu(target, source);
+	}
+
+	[SpecialName]
+	public unsafe static void ___dtor(JString* target)
+	{
+		Module1.afv(target);
+	}
+}

@@ -1,0 +1,15 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace PrineRia
+{
+	public class CCoUtilities
+	{
+		public unsafe static void convertFromManagedString(string managedString, JString* jstring)
+		{
+			// A null string yields a zero pointer, which is passed on to aus unchanged.
+			IntPtr intPtr = Marshal.StringToHGlobalAnsi(managedString);
+			Module1.aus(jstring, (sbyte*)intPtr.ToPointer());
+		}
+	}
+}

@@ -1,0 +1,9 @@
+Public Class NotDiamond
+
+    ''' <summary>
+    ''' Also runs on Enter, since Button1 is the form's AcceptButton.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+End Class

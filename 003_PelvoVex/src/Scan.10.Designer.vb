@@ -1,0 +1,4 @@
+Partial Class Scan
+    Inherits System.Windows.Forms.Form
+
+End Class
