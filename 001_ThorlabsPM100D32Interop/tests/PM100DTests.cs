@@ -1,0 +1,37 @@
+using System;
+using System.Runtime.InteropServices;
+using Thorlabs.PM100D_32.Interop;
+using Xunit;
+
+public class PM100DTests
+{
+    const string Resource = "USB0::0x1313::0x8078::P0000001::INSTR";
+
+    [Fact]
+    public void MeasuresTheLaserPowerAtTheSetWavelength()
+    {
+        Environment.SetEnvironmentVariable("PELVOVEX_LASER_POWER", "204.7");
+        using (var pm = new PM100D(Resource, true, true))
+        {
+            Assert.Equal(0, pm.setWavelength(785));
+            double wavelength;
+            pm.getWavelength(0, out wavelength);
+            Assert.Equal(785, wavelength);
+            double power;
+            pm.measPower(out power);
+            Assert.Equal(204.7, power, 6);
+        }
+    }
+
+    [Fact]
+    public void NegativeStatusBecomesExternalExceptionWithTheDriversMessage()
+    {
+        using (var pm = new PM100D(Resource, true, true))
+        {
+            var e = Assert.Throws<ExternalException>(() => pm.setWavelength(2000));
+            Assert.Equal("Parameter 2 out of range", e.Message);
+            Assert.True(e.ErrorCode < 0);
+        }
+        Assert.Throws<ExternalException>(() => new PM100D("GPIB::1", false, false));
+    }
+}
