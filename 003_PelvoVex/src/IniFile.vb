@@ -50,7 +50,8 @@ Public Class IniFile
         Dim NewLine As String = Key & "=" & If(Value, "")
         Dim Index As Integer = FindKey(Lines, Section, Key)
         If Index >= 0 Then
-            Lines(Index) = NewLine
+            ' An existing key keeps its own spelling; only the value changes.
+            Lines(Index) = Lines(Index).Substring(0, Lines(Index).IndexOf("="c)).Trim() & "=" & If(Value, "")
         Else
             Dim SectionIndex As Integer = FindSection(Lines, Section)
             If SectionIndex < 0 Then

@@ -322,7 +322,7 @@ Partial Public Class ManagLibRaman
 
                 ' Doubling apostrophes keeps a name that contains one inside the SQL string
                 ' literal.
-                strSQL1 = "SELECT * FROM DBID WHERE [Group]=100 AND dbidname = '" & Replace(ComboBoxFilter.Text, "'", "''") & "'"
+                strSQL1 = "SELECT * FROM DBID WHERE [Group]=100 AND dbidname = '" & Strings.Replace(ComboBoxFilter.Text, "'", "''") & "'"
 
 
                 ' The name was read from this same table in Load. If nothing matches, reading DBID
@@ -370,7 +370,7 @@ Partial Public Class ManagLibRaman
 
             Else
 
-                strSQL1 = "SELECT * FROM DBID WHERE [Group]=1000 AND dbidname = '" & Replace(ComboBoxFilter.Text, "'", "''") & "'"
+                strSQL1 = "SELECT * FROM DBID WHERE [Group]=1000 AND dbidname = '" & Strings.Replace(ComboBoxFilter.Text, "'", "''") & "'"
 
                 rs1.Open(strSQL1, cn)
 

@@ -89,7 +89,7 @@ Partial Public Class ManagLibRaman
             If IsDBNull(rs.Fields("WeightCt").Value) = False Then
                 ' The stored weight becomes text with the machine's decimal separator. A comma is
                 ' turned into a point, for example 1,25 shows as 1.25.
-                TextBoxRamWeight.Text = Replace(rs.Fields("WeightCt").Value, ",", ".")
+                TextBoxRamWeight.Text = Strings.Replace(rs.Fields("WeightCt").Value, ",", ".")
             Else
                 TextBoxRamWeight.Text = ""
             End If
@@ -283,7 +283,7 @@ Partial Public Class ManagLibRaman
             End If
 
             If IsDBNull(rs.Fields("WeightCt").Value) = False Then
-                TextBoxRamWeight.Text = Replace(rs.Fields("WeightCt").Value, ",", ".")
+                TextBoxRamWeight.Text = Strings.Replace(rs.Fields("WeightCt").Value, ",", ".")
             Else
                 TextBoxRamWeight.Text = ""
             End If
@@ -527,7 +527,7 @@ Partial Public Class ManagLibRaman
             End If
 
             If IsDBNull(rs.Fields("WeightCt").Value) = False Then
-                TextBoxRamWeight.Text = Replace(rs.Fields("WeightCt").Value, ",", ".")
+                TextBoxRamWeight.Text = Strings.Replace(rs.Fields("WeightCt").Value, ",", ".")
             Else
                 TextBoxRamWeight.Text = ""
             End If

@@ -307,7 +307,7 @@ Partial Public Class Options
         ResetOptionsToDefaults(1)
     End Sub
 
-    Private Sub RadioButtonC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButtonC_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonC.CheckedChanged
 
     End Sub
 
@@ -322,7 +322,7 @@ Partial Public Class Options
     ''' Lets the user pick a colour. Cancel leaves the button unchanged; otherwise the chosen
     ''' colour, alpha included, is kept only as the button's BackColor.
     ''' </summary>
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Dim result As DialogResult
         Dim argbValue As Integer
         Dim originalColor As Color
@@ -359,7 +359,7 @@ Partial Public Class Options
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
 
     End Sub
 
@@ -367,7 +367,7 @@ Partial Public Class Options
 
     End Sub
 
-    Private Sub CheckBoxSavGol_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxSavGol_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxSavGol.CheckedChanged
 
     End Sub
 
@@ -375,7 +375,7 @@ Partial Public Class Options
     ''' This handles Click, which fires only on a user click and after Checked has toggled. The
     ''' notice therefore shows only when the filter is switched on by hand with that hardware.
     ''' </summary>
-    Private Sub CheckBoxSavGol_Click(sender As Object, e As EventArgs)
+    Private Sub CheckBoxSavGol_Click(sender As Object, e As EventArgs) Handles CheckBoxSavGol.Click
         If CheckBoxSavGol.Checked = True And Hardware = "PelvoVexSG" Then
             MsgBox("Activating Savitzky-Golay Smoothing Filter is not needed or recommended with QuavaLia-532SG spectrometer.", vbInformation, "Notice!")
         End If

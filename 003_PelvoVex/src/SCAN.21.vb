@@ -62,7 +62,7 @@ Partial Public Class Scan
             Dim lines() As String = File.ReadAllLines(App_Path() & "\Tools\tempB.txt")
 
             Dim counter As Integer = 0
-            Dim max As Double = GetMax()
+            GetMax()
 
             For Each line As String In lines
                 ' The first line of the helper output is skipped, so output row n pairs with
@@ -108,7 +108,7 @@ Partial Public Class Scan
         TrimRightOfCursorToolStripMenuItem.Enabled = False
         TrimToolStripMenuItem.Enabled = False
 
-        Dim max2 As Double = GetMax()
+        GetMax()
 
         Dim APluginSpikeThreshold As Double = 0
         Dim APluginCounter As Integer = 1
@@ -254,7 +254,7 @@ Partial Public Class Scan
 
     '   SPAM FIND PEAKS CALLER
 
-    Sub FindPeaksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Sub FindPeaksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPeaksToolStripMenuItem.Click
 
         Dim ScaleType As Integer
 
@@ -296,7 +296,7 @@ Partial Public Class Scan
     End Sub
 
 
-    Sub PeakSharpeningToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Sub PeakSharpeningToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PeakSharpeningToolStripMenuItem.Click
 
     End Sub
 

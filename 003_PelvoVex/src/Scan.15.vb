@@ -361,11 +361,11 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub AddNewToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddNewToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewToolStripMenuItem1.Click
         AddNew.Show()
     End Sub
 
-    Private Sub Label57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label57.Click
 
     End Sub
 
@@ -377,7 +377,7 @@ Partial Public Class Scan
     ''' The two caption menu items and CheckBox4 mirror one setting. Setting CheckBox4 raises its
     ''' CheckedChanged handler, which applies and stores the change.
     ''' </summary>
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         If ToolStripMenuItem3.Checked = False Then
             ToolStripMenuItem3.Checked = True
             ShowCaptionToolStripMenuItem.Checked = True
@@ -393,7 +393,7 @@ Partial Public Class Scan
     ''' The two menu items and CheckBox1 mirror one setting, and the new state is stored in the ini
     ''' file on each toggle.
     ''' </summary>
-    Private Sub ReverseXaxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReverseXaxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReverseXaxisToolStripMenuItem.Click
         Dim ini As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If ReverseXaxisToolStripMenuItem.Checked = False Then
             ReverseXaxisToolStripMenuItem.Checked = True
@@ -412,7 +412,7 @@ Partial Public Class Scan
     ''' The menu pair and CheckBox3 mirror one setting. The axis is redrawn after the change so it
     ''' matches the new state.
     ''' </summary>
-    Private Sub ShowNmScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowNmScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowNmScaleToolStripMenuItem.Click
         Dim ini As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If ShowNmScaleToolStripMenuItem.Checked = False Then
             ShowNmScaleToolStripMenuItem.Checked = True
@@ -433,7 +433,7 @@ Partial Public Class Scan
     ''' The menu pair and CheckBox2 mirror one setting, and the new state is stored in the ini file
     ''' on each toggle.
     ''' </summary>
-    Private Sub LogarithmicYaxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LogarithmicYaxisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogarithmicYaxisToolStripMenuItem.Click
         Dim ini As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If LogarithmicYaxisToolStripMenuItem.Checked = False Then
             LogarithmicYaxisToolStripMenuItem.Checked = True
@@ -452,7 +452,7 @@ Partial Public Class Scan
     ''' The menu pair and CheckBoxAutoScale mirror one setting, and the new state is stored in the
     ''' ini file on each toggle.
     ''' </summary>
-    Private Sub AutoScaleReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutoScaleReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoScaleReferenceToolStripMenuItem.Click
         Dim ini As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If AutoScaleReferenceToolStripMenuItem.Checked = False Then
             AutoScaleReferenceToolStripMenuItem.Checked = True
@@ -471,7 +471,7 @@ Partial Public Class Scan
     ''' The menu pair and CheckBoxPile mirror one setting, and the new state is stored in the ini
     ''' file on each toggle.
     ''' </summary>
-    Private Sub AutoPileReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutoPileReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoPileReferenceToolStripMenuItem.Click
         Dim ini As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If AutoPileReferenceToolStripMenuItem.Checked = False Then
             AutoPileReferenceToolStripMenuItem.Checked = True
@@ -487,7 +487,7 @@ Partial Public Class Scan
     End Sub
 
 
-    Private Sub CheckBoxPile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxPile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxPile.CheckedChanged
 
     End Sub
 

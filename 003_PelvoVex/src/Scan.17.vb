@@ -5,7 +5,7 @@ Imports System.Deployment.Application
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Private Sub NumericUpDownStrobe_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumericUpDownStrobe_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownStrobe.ValueChanged
         If btnXenon.Checked Then
             ' In xenon mode the integration time is tied to the flash count at 16 per flash. For
             ' example, strobe 3 gives 48. The minimum and step are then held at 16 so the value
@@ -25,7 +25,7 @@ Partial Public Class Scan
     ''' UV-Vis-NIR table. Type 5 uses the plotted absorbance and becomes type 6. Types 4, 6 and 8
     ''' are left as they are. Everything else uses the plotted absorbance and becomes type 4.
     ''' </summary>
-    Sub ToolStripButton10_Click_1(sender As System.Object, e As System.EventArgs)
+    Sub ToolStripButton10_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripButton10.Click
         Cursor = Cursors.WaitCursor
 
         ' Columns 2 and 3 hold source and sample counts. The transmittance result is written into
@@ -114,7 +114,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' The toolbar button forwards to the menu item so both share one handler.
     ''' </summary>
-    Public Sub ToolStripButton19_Click(sender As Object, e As EventArgs)
+    Public Sub ToolStripButton19_Click(sender As Object, e As EventArgs) Handles ToolStripButton19.Click
         PreScanuvvisnirToolStripMenuItem.PerformClick()
     End Sub
 
@@ -122,7 +122,7 @@ Partial Public Class Scan
     ''' Converts the displayed spectrum to absorbance. Type 2 is rebuilt from the table into column
     ''' 5. Types 3 and 5 are already absorbance and are left untouched.
     ''' </summary>
-    Public Sub ToolStripButton18_Click_1(sender As System.Object, e As System.EventArgs)
+    Public Sub ToolStripButton18_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripButton18.Click
         If CurrentSpectrumType = 8 Then
             Dim text = MessageBox.Show("Advice: Calculating absorption spectrum directly from specular reflection data may produce erroneus results due to abnormal dispersion effect." + vbCrLf + vbCrLf + "Do you want to proceed?", "Notice", MessageBoxButtons.YesNo)
             ' Answering No returns before the cursor or the data are touched.
@@ -250,7 +250,7 @@ Partial Public Class Scan
     ''' image, then puts the colours back. The restore has to come after both renders, or the export
     ''' would carry the screen theme.
     ''' </summary>
-    Private Sub MakeImageForWebsiteToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MakeImageForWebsiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MakeImageForWebsiteToolStripMenuItem.Click
 
         Dim backgroundColor As Color = ScatterGraph1.BackColor
         Dim headertextcolor As Color = ScatterGraph1.CaptionForeColor
@@ -316,11 +316,11 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub UVVISNIRToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UVVISNIRToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UVVISNIRToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub StartStrobe16msRateToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StartStrobe16msRateToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartStrobe16msRateToolStripMenuItem.Click
         ''Turn the continuous strobe on.
         Dim strobe As NETContinuousStrobe = wrapper.getFeatureControllerContinuousStrobe(spectrometerIndex)
         ' The delay is 1000 times the rate in the menu name, so 16 here becomes 16000.
@@ -331,7 +331,7 @@ Partial Public Class Scan
         wrapper.getSpectrum(spectrometerIndex)
     End Sub
 
-    Private Sub StartStrobe50msRateToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StartStrobe50msRateToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartStrobe50msRateToolStripMenuItem.Click
         ''Turn the continuous strobe on.
         Dim strobe As NETContinuousStrobe = wrapper.getFeatureControllerContinuousStrobe(spectrometerIndex)
         ' The delay is 1000 times the rate in the menu name, so 50 here becomes 50000.
@@ -345,7 +345,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' Only disables the strobe. The continuous strobe delay keeps its last value.
     ''' </summary>
-    Private Sub StopStrobeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StopStrobeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StopStrobeToolStripMenuItem.Click
         ''turn the "continuous strobe" off
         wrapper.setStrobeEnable(spectrometerIndex, 0)
         'do a throw away read, to eat one spectrum, to assure the strobe state changed
@@ -357,7 +357,7 @@ Partial Public Class Scan
     ''' mode always stays selected. CheckBoxCPS is set to match, and its CheckedChanged event fires
     ''' only when its value actually changes.
     ''' </summary>
-    Private Sub CountsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CountsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CountsToolStripMenuItem.Click
         If CountsToolStripMenuItem.Checked = False Then
             CountsToolStripMenuItem.Checked = True
             CountsPerSecondCPSToolStripMenuItem.Checked = False
@@ -370,7 +370,7 @@ Partial Public Class Scan
     ''' This mirrors the Counts handler: CPS is selected, Counts is cleared and the checkbox is
     ''' ticked.
     ''' </summary>
-    Private Sub CountsPerSecondCPSToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CountsPerSecondCPSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CountsPerSecondCPSToolStripMenuItem.Click
 
         If CountsPerSecondCPSToolStripMenuItem.Checked = False Then
             CountsPerSecondCPSToolStripMenuItem.Checked = True

@@ -14,7 +14,7 @@ Partial Public Class Scan
     ''' Saves the notes box into SpectraMemo2 and the reference box into Spectra1RRUFFReference1 for
     ''' the record whose id is shown in LinkLabel1.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
 
         Dim objConnection As ADODB.Connection
@@ -23,13 +23,13 @@ Partial Public Class Scan
 
         ' open connection to database
         Dim connType As Type = Type.GetTypeFromCLSID(New Guid("00000514-0000-0010-8000-00AA006D2EA4"))
-        objConnection = CType(Activator.CreateInstance(connType), ADODB.Connection)
+        objConnection = CType(CreateObject("ADODB.Connection"), ADODB.Connection)
         objConnection.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
         objConnection.Open()
 
         ' open resultset 
         Dim rsType As Type = Type.GetTypeFromCLSID(New Guid("00000535-0000-0010-8000-00AA006D2EA4"))
-        objRecordset = CType(Activator.CreateInstance(rsType), ADODB.Recordset)
+        objRecordset = CType(CreateObject("ADODB.Recordset"), ADODB.Recordset)
 
         ' A client-side keyset cursor with optimistic locking gives an updatable recordset. The
         ' row is locked only during Update.
@@ -58,7 +58,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' Same as Button8_Click, except the notes go into SpectraMemo instead of SpectraMemo2.
     ''' </summary>
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
         Dim objConnection As ADODB.Connection
         Dim objRecordset As ADODB.Recordset
@@ -66,13 +66,13 @@ Partial Public Class Scan
 
         ' open connection to database
         Dim connType As Type = Type.GetTypeFromCLSID(New Guid("00000514-0000-0010-8000-00AA006D2EA4"))
-        objConnection = CType(Activator.CreateInstance(connType), ADODB.Connection)
+        objConnection = CType(CreateObject("ADODB.Connection"), ADODB.Connection)
         objConnection.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
         objConnection.Open()
 
         ' open resultset 
         Dim rsType As Type = Type.GetTypeFromCLSID(New Guid("00000535-0000-0010-8000-00AA006D2EA4"))
-        objRecordset = CType(Activator.CreateInstance(rsType), ADODB.Recordset)
+        objRecordset = CType(CreateObject("ADODB.Recordset"), ADODB.Recordset)
 
         objRecordset.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         objRecordset.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
@@ -97,7 +97,7 @@ Partial Public Class Scan
     ''' Restores the primary plot from the copy in plot 4 and plot 6 from plot 8. It also clears
     ''' plot 3 and resets cursor, trim, peak and log state.
     ''' </summary>
-    Private Sub UndoSpectrumModificationsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UndoSpectrumModificationsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoSpectrumModificationsToolStripMenuItem.Click
 
         Dim YREF As Object
         Dim XREF As Object
@@ -147,7 +147,7 @@ Partial Public Class Scan
         PostProcessingLog = ""
     End Sub
 
-    Private Sub CheckBoxCPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxCPS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCPS.CheckedChanged
 
     End Sub
 
@@ -156,7 +156,7 @@ Partial Public Class Scan
     ''' Draws the 1st derivative into plot 5 as an overlay. The primary spectrum is left as it is,
     ''' so Undo is not enabled here.
     ''' </summary>
-    Public Sub Calculate1stDiffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub Calculate1stDiffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calculate1stDiffToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim YD As Object
@@ -240,7 +240,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' Same file exchange as the 1st derivative, but the external step is GETDIF2.
     ''' </summary>
-    Public Sub Calculate2ndDiffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub Calculate2ndDiffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calculate2ndDiffToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim YD As Object
         Dim YD2 As Object
@@ -438,7 +438,7 @@ Partial Public Class Scan
         UndoSpectrumModificationsToolStripMenuItem.Enabled = True
     End Sub
 
-    Private Sub NormalSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NormalSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalSmoothingToolStripMenuItem.Click
         ' The second argument is a half-width. The window is twice it plus one: 2 gives 5 points,
         ' 3 gives 7, 5 gives 11, 8 gives 17 and 12 gives 25, matching the log entries.
         StoreTmp()
@@ -454,7 +454,7 @@ Partial Public Class Scan
         RefreshSaturationWarning()
     End Sub
 
-    Private Sub ModestSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ModestSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModestSmoothingToolStripMenuItem.Click
         StoreTmp()
         SavGolSmooth(PrimarySpectrum, 3, True)
         PostProcessingLog = PostProcessingLog & "SavGol7" & " "
@@ -466,7 +466,7 @@ Partial Public Class Scan
         TabControl1.SelectTab(0)
     End Sub
 
-    Private Sub StrongSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub StrongSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StrongSmoothingToolStripMenuItem.Click
         StoreTmp()
         SavGolSmooth(PrimarySpectrum, 5, True)
         PostProcessingLog = PostProcessingLog & "SavGol11" & " "
@@ -478,7 +478,7 @@ Partial Public Class Scan
         TabControl1.SelectTab(0)
     End Sub
 
-    Private Sub VeryStrongSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VeryStrongSmoothingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VeryStrongSmoothingToolStripMenuItem.Click
         StoreTmp()
         SavGolSmooth(PrimarySpectrum, 8, True)
         PostProcessingLog = PostProcessingLog & "SavGol17" & " "
@@ -501,7 +501,7 @@ Partial Public Class Scan
         ClearPeakFindsOfPlot(PrimarySpectrum)
         TabControl1.SelectTab(0)
     End Sub
-    Sub ExportToCrystalSleuthToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Sub ExportToCrystalSleuthToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToCrystalSleuthToolStripMenuItem1.Click
         ' A visible cursor exports the plot it was last placed on. Otherwise the primary spectrum
         ' is exported, and only when one exists.
         If ScatterGraph1.Cursors(0).Visible = True Then

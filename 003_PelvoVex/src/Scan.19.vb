@@ -6,7 +6,7 @@ Imports System.IO
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Private Sub Export2ndDerivativeToCrystalSleuthToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub Export2ndDerivativeToCrystalSleuthToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles Export2ndDerivativeToCrystalSleuthToolStripMenuItem1.Click
         If CurrentSpectrumExists = False Then
             Exit Sub
         End If

@@ -11,7 +11,7 @@ Imports NationalInstruments.UI.WindowsForms
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Public Sub PreviewToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Public Sub PreviewToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PreviewToolStripMenuItem.Click
         Dim ScatterData() As String
         Dim ScatterDataX As Integer
         Dim Scatter532Val As Double
@@ -178,7 +178,7 @@ Partial Public Class Scan
     ''' The preview runs first and then plot 5 replaces the primary spectrum point for point. This
     ''' includes its shorter length.
     ''' </summary>
-    Private Sub ProcessToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ProcessToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProcessToolStripMenuItem.Click
         PreviewToolStripMenuItem.PerformClick()
 
         Dim YData As Object
@@ -209,12 +209,12 @@ Partial Public Class Scan
         TabControl1.SelectTab(0)
     End Sub
 
-    Private Sub SavitzkyGolayFilterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SavitzkyGolayFilterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SavitzkyGolayFilterToolStripMenuItem.Click
 
 
     End Sub
 
-    Private Sub ResolutionEnhancementPeakSharpening2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ResolutionEnhancementPeakSharpening2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ResolutionEnhancementPeakSharpening2ToolStripMenuItem.Click
 
 
         Dim szDetection As Double = 8

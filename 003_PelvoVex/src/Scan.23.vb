@@ -9,7 +9,7 @@ Partial Public Class Scan
     ''' This exports the primary spectrum, runs the noise helper and plots its output as plot 5. The
     ''' cursor and the trim commands are disabled while plot 5 is shown.
     ''' </summary>
-    Public Sub NoiseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub NoiseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoiseToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim Thread As System.Threading.Thread
@@ -92,7 +92,7 @@ Partial Public Class Scan
     ''' This works like the noise command but uses the ASH helper, and it scales the result to the
     ''' primary spectrum's maximum.
     ''' </summary>
-    Private Sub ASHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ASHToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ASHToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim Thread As System.Threading.Thread
@@ -170,14 +170,14 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub LUCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LUCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LUCToolStripMenuItem.Click
     End Sub
 
     ''' <summary>
     ''' This reads plot 5 after Calculate4thDerivative and scales it to the primary spectrum's
     ''' maximum.
     ''' </summary>
-    Private Sub Show4thDerivativeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Show4thDerivativeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Show4thDerivativeToolStripMenuItem.Click
 
         Calculate4thDerivative()
         Dim Scale As Double

@@ -30,7 +30,7 @@ Partial Public Class Scan
 
     '------ find peaks ------------------------
     'find the peaks using manual coefficients.
-    Public Sub CalculatePeakLocationsInNanometersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub CalculatePeakLocationsInNanometersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculatePeakLocationsInNanometersToolStripMenuItem.Click
 
         ' Both branches store the spectrum and clear plot 0's peak marks first. Only the second
         ' argument to SPAMFindPeaks depends on the spectrum type.
@@ -45,7 +45,7 @@ Partial Public Class Scan
 
         End If
     End Sub
-    Private Sub ShowWavelengthnmScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowWavelengthnmScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowWavelengthnmScaleToolStripMenuItem.Click
         ' Each toggle keeps two menu items and a checkbox in step and writes the new state to the
         ' ini file so that it persists. The new state is decided from this item's current check
         ' mark alone.
@@ -71,7 +71,7 @@ Partial Public Class Scan
     ''' This toggle only updates the controls and writes nothing to the ini file, so it does not
     ''' persist.
     ''' </summary>
-    Private Sub ShowCaptionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowCaptionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowCaptionToolStripMenuItem.Click
         If ShowCaptionToolStripMenuItem.Checked = False Then
             ToolStripMenuItem3.Checked = True
             ShowCaptionToolStripMenuItem.Checked = True
@@ -82,7 +82,7 @@ Partial Public Class Scan
             CheckBox4.Checked = False
         End If
     End Sub
-    Private Sub ReverseXaxisToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReverseXaxisToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReverseXaxisToolStripMenuItem1.Click
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         If ReverseXaxisToolStripMenuItem1.Checked = False Then
@@ -97,7 +97,7 @@ Partial Public Class Scan
             IniFile1.WriteString("Settings", "ReverseXAxis", "False")
         End If
     End Sub
-    Private Sub LogarithmicYaxisToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LogarithmicYaxisToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogarithmicYaxisToolStripMenuItem1.Click
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         If LogarithmicYaxisToolStripMenuItem1.Checked = False Then
@@ -112,7 +112,7 @@ Partial Public Class Scan
             IniFile1.WriteString("Settings", "LogYAxis", "False")
         End If
     End Sub
-    Private Sub AutoScaleReferenceToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutoScaleReferenceToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoScaleReferenceToolStripMenuItem1.Click
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         If AutoScaleReferenceToolStripMenuItem1.Checked = False Then
@@ -127,7 +127,7 @@ Partial Public Class Scan
             IniFile1.WriteString("Settings", "AutoScaleRef", "False")
         End If
     End Sub
-    Private Sub AutoPileReferenceToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutoPileReferenceToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoPileReferenceToolStripMenuItem1.Click
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         If AutoPileReferenceToolStripMenuItem1.Checked = False Then
@@ -145,29 +145,29 @@ Partial Public Class Scan
     ''' <summary>
     ''' The menu items forward to the toolbar buttons so both run the same zoom and cursor code.
     ''' </summary>
-    Private Sub ZoomXAndYToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ZoomXAndYToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomXAndYToolStripMenuItem.Click
         ToolStripButton11.PerformClick()
     End Sub
-    Private Sub PanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PanToolStripMenuItem.Click
         ToolStripButton13.PerformClick()
     End Sub
-    Private Sub ZoomXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ZoomXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomXToolStripMenuItem.Click
         ToolStripButton14.PerformClick()
     End Sub
-    Private Sub ZoomYToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ZoomYToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomYToolStripMenuItem1.Click
         ToolStripButton15.PerformClick()
     End Sub
-    Private Sub Zoom2xAroundPointToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Zoom2xAroundPointToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zoom2xAroundPointToolStripMenuItem1.Click
         ToolStripButton5.PerformClick()
     End Sub
-    Private Sub ResetZoomPanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetZoomPanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetZoomPanToolStripMenuItem.Click
         ToolStripButton8.PerformClick()
     End Sub
-    Private Sub XYCursorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XYCursorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XYCursorToolStripMenuItem.Click
         ToolStripButton6.PerformClick()
     End Sub
 
-    Public Sub XYCursorFloatingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub XYCursorFloatingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XYCursorFloatingToolStripMenuItem.Click
 
         ' The cursor is placed at the middle of the visible ranges. For example, a Y range of 0 to
         ' 1000 gives YPos = 1000 - 500 = 500.
@@ -203,7 +203,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Public Sub PreviewToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub PreviewToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewToolStripMenuItem1.Click
 
         'find cursor x pos
         Dim Index As Integer
@@ -335,7 +335,7 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub ProcessToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessToolStripMenuItem1.Click
         'find cursor x pos
         Dim Index As Integer
         Dim yData As Object
@@ -368,7 +368,7 @@ Partial Public Class Scan
         TabControl1.SelectTab(0)
     End Sub
 
-    Public Sub PreviewToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub PreviewToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewToolStripMenuItem2.Click
 
         'find cursor x pos
         Dim Index As Integer
@@ -453,7 +453,7 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub ProcessToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcessToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessToolStripMenuItem2.Click
         'find cursor x pos
         Dim Index As Integer
         Dim yData As Object
@@ -480,7 +480,7 @@ Partial Public Class Scan
         TabControl1.SelectTab(0)
     End Sub
 
-    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click 
         ' The checks are independent. An unmatched SoftwareMode opens no window.
         If SoftwareMode = "Ram" Then
             Options.Owner = Me
@@ -500,13 +500,13 @@ Partial Public Class Scan
     End Sub
 
 
-    Private Sub CheckForLibraryUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub CheckForLibraryUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForLibraryUpdatesToolStripMenuItem.Click 
         Me.Cursor = Cursors.WaitCursor
         OpenLibraryUpdate(False)
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub VisitWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VisitWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitWebsiteToolStripMenuItem.Click
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         Dim URL As String

@@ -9,7 +9,7 @@ Imports OmniDriver
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Sub TrimFingerprintZoneToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Sub TrimFingerprintZoneToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimFingerprintZoneToolStripMenuItem1.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -44,7 +44,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Sub TrimCustomRangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Sub TrimCustomRangeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimCustomRangeToolStripMenuItem.Click
         Dim i As Integer
         Dim j As Integer
 
@@ -70,7 +70,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub TrimRightOfCursorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TrimRightOfCursorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimRightOfCursorToolStripMenuItem.Click
         Dim X As Integer
         X = LatestCursorPlotNumber
         ' A stored plot number of 99999 falls back to plot 0.
@@ -84,7 +84,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub TrimLeftOfCursorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TrimLeftOfCursorToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimLeftOfCursorToolStripMenuItem.Click
         Dim X As Integer
         X = LatestCursorPlotNumber
         If X = 99999 Then X = 0
@@ -98,7 +98,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' These "1" variants call StoreTmp before trimming; the variants above do not.
     ''' </summary>
-    Private Sub TrimLeftOfCursorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TrimLeftOfCursorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimLeftOfCursorToolStripMenuItem1.Click
         Dim X As Integer
         X = LatestCursorPlotNumber
         If X = 99999 Then X = 0
@@ -110,7 +110,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub TrimRightOfCursorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TrimRightOfCursorToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TrimRightOfCursorToolStripMenuItem1.Click
         Dim X As Integer
         X = LatestCursorPlotNumber
         If X = 99999 Then X = 0
@@ -122,11 +122,11 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub XYCursorFloatingToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub XYCursorFloatingToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles XYCursorFloatingToolStripMenuItem1.Click
         XYCursorFloatingToolStripMenuItem.PerformClick()
     End Sub
 
-    Sub DarkFullToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Sub DarkFullToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DarkFullToolStripMenuItem.Click
 
         ' The power check comes first, so no other check runs without power.
         If TestPower() = 0 Then
@@ -152,11 +152,11 @@ Partial Public Class Scan
         Dark.AcquireDarkSpectrum()
     End Sub
 
-    Private Sub ToolStripButton21_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToolStripButton21_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton21.Click
         DarkFullToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub UnitResponseCalibrationModeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UnitResponseCalibrationModeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UnitResponseCalibrationModeToolStripMenuItem.Click
         Dim result4 As System.Windows.Forms.DialogResult
         ' The dialog defaults to No. The two branches must show and hide the same controls in
         ' opposite ways.
@@ -311,7 +311,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub TakeSnapshotToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TakeSnapshotToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TakeSnapshotToolStripMenuItem.Click
 
         ' Plot 1 is the source of every snapshot.
         Dim Y As Object = (ScatterGraph1.Plots.Item(1).GetYData)

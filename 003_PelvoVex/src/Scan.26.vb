@@ -186,7 +186,7 @@ Partial Public Class Scan
     'Move:
     '---------------------------------------------------------------------------------------------------------------------------
 
-    Public Sub ToolStripButton22_Click(sender As Object, e As EventArgs)
+    Public Sub ToolStripButton22_Click(sender As Object, e As EventArgs) Handles ToolStripButton22.Click
         CursorLabel.Visible = False
         ScatterGraph1.Cursors(0).Visible = False
         LabelCursor.Visible = True
@@ -237,11 +237,11 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub MoveSpectraToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MoveSpectraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MoveSpectraToolStripMenuItem.Click
         ToolStripButton22.PerformClick()
     End Sub
 
-    Private Sub ShowAnnotationsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ShowAnnotationsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowAnnotationsToolStripMenuItem.Click
         ' Both annotation menu items are kept in the same checked state.
         If ShowAnnotationsToolStripMenuItem.Checked Then
             ShowAnnotationsToolStripMenuItem.Checked = False
@@ -255,7 +255,7 @@ Partial Public Class Scan
         RefreshSnapShotAnnotations()
     End Sub
 
-    Private Sub ShowAnnotationsToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ShowAnnotationsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ShowAnnotationsToolStripMenuItem1.Click
         ' Both annotation menu items are kept in the same checked state.
         If ShowAnnotationsToolStripMenuItem1.Checked Then
             ShowAnnotationsToolStripMenuItem1.Checked = False
@@ -269,11 +269,11 @@ Partial Public Class Scan
         RefreshSnapShotAnnotations()
     End Sub
 
-    Private Sub MoveSpectraToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub MoveSpectraToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MoveSpectraToolStripMenuItem1.Click
         ToolStripButton22.PerformClick()
     End Sub
 
-    Public Sub ClearAllSpectraToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Public Sub ClearAllSpectraToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ClearAllSpectraToolStripMenuItem1.Click
         Me.Cursor = Cursors.WaitCursor
         ' StoreTmp runs before any plot is cleared.
         StoreTmp()
@@ -332,7 +332,7 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Public Sub ClearAllSnapshotsToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Public Sub ClearAllSnapshotsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ClearAllSnapshotsToolStripMenuItem1.Click
         Me.Cursor = Cursors.WaitCursor
         For Sp = 9 To UBound(CustomSnapShots)
             If CustomSnapShots(Sp, 0) = True Then
@@ -348,7 +348,7 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Public Sub ClearAllExceptSnapShotsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub ClearAllExceptSnapShotsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllExceptSnapShotsToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         ' Plots 0 to 8 and their peak marks are cleared. Snapshot plots from index 9 keep their
         ' data and marks.
@@ -399,26 +399,26 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ClearAllSpectraToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClearAllSpectraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllSpectraToolStripMenuItem.Click
         ClearAllSpectraToolStripMenuItem1.PerformClick()
     End Sub
 
-    Private Sub ClearAllSnapshotsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ClearAllSnapshotsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearAllSnapshotsToolStripMenuItem.Click
         ClearAllSnapshotsToolStripMenuItem1.PerformClick()
     End Sub
 
-    Private Sub ClearAllExceptSnapshotsToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ClearAllExceptSnapshotsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ClearAllExceptSnapshotsToolStripMenuItem1.Click
         ClearAllExceptSnapShotsToolStripMenuItem.PerformClick()
     End Sub
 
-    Public Sub ClearPeakLocationsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Public Sub ClearPeakLocationsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearPeakLocationsToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         StoreTmp()
         ClearPeakFinds()
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ClearPeakLocationsToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ClearPeakLocationsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ClearPeakLocationsToolStripMenuItem1.Click
         StoreTmp()
         ClearPeakLocationsToolStripMenuItem.PerformClick()
     End Sub
@@ -427,7 +427,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub SelectToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SelectToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelectToolStripMenuItem.Click
         Snapshots.Show()
     End Sub
 End Class

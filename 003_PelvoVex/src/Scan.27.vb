@@ -9,7 +9,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Sub ScatterGraph1_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Sub ScatterGraph1_DoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ScatterGraph1.MouseDoubleClick
         Dim focusedAnnotation As NationalInstruments.UI.XYPointAnnotation = Me.ScatterGraph1.GetAnnotationAt(e.X, e.Y)
         Dim AnnTag As String
         Dim count As Integer
@@ -86,7 +86,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub ChangeColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChangeColorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeColorToolStripMenuItem.Click
 
         Dim myAPPINI As New IniFile("")
         myAPPINI.SetFileName(App_Path() & "\QuavaLia.ini")
@@ -112,7 +112,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub RemoveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RemoveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveToolStripMenuItem.Click
 
         If SelectedPlot < 3 Then
             Exit Sub
@@ -149,7 +149,7 @@ Partial Public Class Scan
     ''' Both gridline menu items mirror each other and write the same "Gridlines" key as the text
     ''' "True" or "False". Their bodies must stay identical.
     ''' </summary>
-    Private Sub ShowGridlinesToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowGridlinesToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowGridlinesToolStripMenuItem2.Click
         Dim myAPPINI As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If ShowGridlinesToolStripMenuItem2.Checked = True Then
             ShowGridlinesToolStripMenuItem2.Checked = False
@@ -164,7 +164,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub ShowGridlinesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowGridlinesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowGridlinesToolStripMenuItem1.Click
         Dim myAPPINI As IniFile = New IniFile(App_Path() & "\QuavaLia.ini")
         If ShowGridlinesToolStripMenuItem1.Checked = True Then
             ShowGridlinesToolStripMenuItem2.Checked = False
@@ -182,7 +182,7 @@ Partial Public Class Scan
     ''' <summary>
     ''' Only the flag and check mark change here; nothing is redrawn.
     ''' </summary>
-    Private Sub XaxisAsPixelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub XaxisAsPixelsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XaxisAsPixelsToolStripMenuItem.Click
         If Me.XaxisAsPixelsToolStripMenuItem.Checked = True Then
             Me.XaxisAsPixelsToolStripMenuItem.Checked = False
             ShowXAxisAsPixels = False
@@ -227,7 +227,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub OpenAsNewMeasurementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenAsNewMeasurementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenAsNewMeasurementToolStripMenuItem.Click
 
         CleanMatchPercentages()
         Me.Label59.Text = "-"
@@ -327,7 +327,7 @@ Partial Public Class Scan
         Me.ScatterGraph1.Refresh()
     End Sub
 
-    Private Sub SampleReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SampleReferenceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SampleReferenceToolStripMenuItem.Click
 
         ' StoreTmp runs before the primary plot is cleared, so the state before subtraction is
         ' kept and Undo can be enabled below.
@@ -364,7 +364,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub TrimCustomRangeToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrimCustomRangeToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrimCustomRangeToolStripMenuItem1.Click
         ' The form is shown before its fields are filled. It receives the current X-axis range and
         ' the selected plot index as text.
         Trimming.Owner = Me
@@ -377,11 +377,11 @@ Partial Public Class Scan
         Trimming.TextBox1.Text = SelectedPlot
     End Sub
 
-    Private Sub ContextMenuStrip4_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip4_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip4.Opening
 
     End Sub
 
-    Private Sub EditAnnotationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditAnnotationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditAnnotationToolStripMenuItem.Click
         EditAnnotation.Owner = Me
         EditAnnotation.Show()
         EditAnnotation.txtAnn.Text = SelectedPlot
@@ -392,7 +392,7 @@ Partial Public Class Scan
         If SelectedPlot = 1 Then EditAnnotation.TextBox1.Text = AnnotationTextReference
     End Sub
 
-    Private Sub AboutPelvoVexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AboutPelvoVexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutPelvoVexToolStripMenuItem.Click
         About.Owner = Me
         About.Show()
         About.Copyright.Text = "Copyright 2011 - " & CStr(Year(Now)) & "  Contoso Optics Ltd. All Rights reserved."
@@ -411,7 +411,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub DeleteFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFileToolStripMenuItem.Click
         Dim path As String
         If ListView1.SelectedItems.Count = 0 Then
             MsgBox("No file or folder was selected for deleting.", MsgBoxStyle.OkOnly, "Notice")

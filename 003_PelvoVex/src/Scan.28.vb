@@ -31,7 +31,7 @@ Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub OpenAsNewSampleToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OpenAsNewSampleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenAsNewSampleToolStripMenuItem.Click
 
         ' The Files tab is handled entirely by Button10_Click. Only the library tabs run the code
         ' below.
@@ -108,16 +108,16 @@ Partial Public Class Scan
 
             AdjustScaleVisibility(False)
 
-            ' The COM class registered under this CLSID is created late-bound. The result is
+            ' The class with this ProgId is created late-bound. The result is
             ' assigned to an ADODB.Connection, so it has to be that class.
             Dim DBType As New Guid("00000514-0000-0010-8000-00AA006D2EA4")
             Dim DBConn As ADODB.Connection
-            DBConn = Activator.CreateInstance(Type.GetTypeFromCLSID(DBType))
+            DBConn = CreateObject("ADODB.Connection")
             DBConn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
             DBConn.Open()
             Dim DBRecordsetType As New Guid("00000535-0000-0010-8000-00AA006D2EA4")
             Dim RS As ADODB.Recordset
-            RS = Activator.CreateInstance(Type.GetTypeFromCLSID(DBRecordsetType))
+            RS = CreateObject("ADODB.Recordset")
             ' The cursor is client-side and read-only, because the record is only read once and
             ' never written back.
             RS.CursorLocation = ADODB.CursorLocationEnum.adUseClient

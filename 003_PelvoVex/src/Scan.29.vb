@@ -4,7 +4,7 @@ Imports NationalInstruments.UI
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Private Sub OpenAsSnapshotToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OpenAsSnapshotToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenAsSnapshotToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         ' Each tab tag is tested on its own, so a tab whose tag matches none of them does nothing.
         If TabControl1.SelectedTab.Tag = "Library1" Then
@@ -46,15 +46,15 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub ChangeDBIDToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ChangeDBIDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChangeDBIDToolStripMenuItem.Click
         DBID.Show()
     End Sub
 
-    Private Sub BackgrouCorrToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackgrouCorrToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackgrouCorrToolStripMenuItem.Click
         Module1.BkgCorr(SelectedPlot)
     End Sub
 
-    Private Sub ExportToCrystalSleuthToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportToCrystalSleuthToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToCrystalSleuthToolStripMenuItem.Click
         ExportToCrystalSleuth(SelectedPlot)
     End Sub
 
@@ -95,7 +95,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub btnHalogen_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub btnHalogen_CheckedChanged(sender As Object, e As EventArgs) Handles btnHalogen.CheckedChanged
         ' Only UVN mode changes the scan settings; other modes leave them as they are.
         If SoftwareMode = "UVN" Then
             If btnHalogen.Checked = True Then
@@ -123,7 +123,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub btnXenon_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub btnXenon_CheckedChanged(sender As Object, e As EventArgs) Handles btnXenon.CheckedChanged
         If SoftwareMode = "UVN" Then
             ' This checks btnHalogen, not the Xenon button, so both handlers set the same state
             ' for the same lamp choice.
@@ -152,7 +152,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Public Sub ToolStripButton20_Click(sender As Object, e As EventArgs)
+    Public Sub ToolStripButton20_Click(sender As Object, e As EventArgs) Handles ToolStripButton20.Click
         ScanSourceToolStripMenuItem.PerformClick()
     End Sub
 
@@ -169,7 +169,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton1_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         If SoftwareMode = "UVN" Then
             UVNWiz.Owner = Me
             UVNWiz.Show()
@@ -184,12 +184,12 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub DiamondColorGradingToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DiamondColorGradingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiamondColorGradingToolStripMenuItem.Click
         DiaColor.Owner = Me
         DiaColor.Show()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         'Save To Temp
         'A quick fix shortcut to removing the peak find annotation from a overlaid spectra
@@ -208,7 +208,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim FBD As New FolderBrowserDialog
         Dim DialogResult As DialogResult
 
@@ -226,7 +226,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub btnNormalize_Click(sender As Object, e As EventArgs)
+    Private Sub btnNormalize_Click(sender As Object, e As EventArgs) Handles btnNormalize.Click
         ' UVN calculates peak positions in nanometres; FTIR finds peaks.
         If SoftwareMode = "UVN" Then
             CalculatePeakLocationsInNanometersToolStripMenuItem.PerformClick()

@@ -7,7 +7,7 @@ Partial Public Class Scan
 
 #End Region
 #Region "subs"
-    Private Sub ColorlessDiamondScreeningToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ColorlessDiamondScreeningToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorlessDiamondScreeningToolStripMenuItem.Click
         ' Only Raman mode tests power before screening.
         If SoftwareMode = "Ram" Then
             If TestPower() = 0 Then
@@ -29,7 +29,7 @@ Partial Public Class Scan
         End If
     End Sub
 #Region "FileMenu"
-    Private Sub PhotoBleachingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PhotoBleachingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PhotoBleachingToolStripMenuItem.Click
         ' Power is tested before the mode check, so a failure aborts both modes.
         If TestPower() = 0 Then
             MsgBox("Power failure detected. Please verify the system is powered and try again.", MsgBoxStyle.Critical, "Measurement aborted")
@@ -75,29 +75,29 @@ Partial Public Class Scan
 #Region "Window Menu"
 #End Region
 
-    Private Sub OpenToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles OpenToolStripMenuItem2.Click
         ' The 12 V output follows the shutter only when Open12VOutWithShutter is set, and it uses
         ' the same delay.
         OpenShutter(ShutterOpenDelay)
         If Open12VOutWithShutter Then Open12VOut(ShutterOpenDelay)
     End Sub
-    Private Sub CloseToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CloseToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles CloseToolStripMenuItem1.Click
         CloseShutter()
         If Open12VOutWithShutter Then Close12VOut()
     End Sub
-    Private Sub OpenToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles OpenToolStripMenuItem3.Click
         Open12VOut(ShutterOpenDelay)
     End Sub
 
-    Private Sub CloseToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CloseToolStripMenuItem2_Click(sender As System.Object, e As System.EventArgs) Handles CloseToolStripMenuItem2.Click
         Close12VOut()
     End Sub
 
-    Private Sub CheckBoxAutoScale_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBoxAutoScale_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBoxAutoScale.CheckedChanged
 
     End Sub
 
-    Private Sub SuperimposeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SuperimposeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SuperimposeToolStripMenuItem.Click
         If SoftwareMode = "Ram" Then
             SuperImpose(SelectedPlot)
         Else
@@ -105,16 +105,16 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub NormalizedFirstDerivativeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub NormalizedFirstDerivativeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NormalizedFirstDerivativeToolStripMenuItem.Click
         NormalizedFirstDerivative(0)
     End Sub
 
-    Private Sub GridColToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GridColToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GridColToolStripMenuItem.Click
         Full.Show()
         Full.AcquireSpectrum(NumericUpDownAverages.Value, "Phos")
     End Sub
 
-    Private Sub SampleXReferenceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SampleXReferenceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SampleXReferenceToolStripMenuItem.Click
         Dim TempPlotData As Object, TempPlotX As Object, TempPlotDataSample As Object, TempPlotXSample As Object
         Dim I As Integer, MaxI As Integer
         TempPlotData = ScatterGraph1.Plots(PrimarySpectrum).GetYData
@@ -140,11 +140,11 @@ Partial Public Class Scan
         RefreshSaturationWarning()
     End Sub
 
-    Private Sub Panel3_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel3_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles Panel3.Paint
 
     End Sub
 
-    Private Sub EmeraldPhotolumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub EmeraldPhotolumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EmeraldPhotolumToolStripMenuItem.Click
         Dim Query As String, QueryPoints As String
         Dim TempScatterPlot1 As NationalInstruments.UI.ScatterPlot
         Dim TempSnapshotAnnotation As String
@@ -266,18 +266,18 @@ Partial Public Class Scan
         ConnectionNew.Close()
     End Sub
 
-    Private Sub Usb2k19ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Usb2k19ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Usb2k19ToolStripMenuItem.Click
         EEProm.Show()
         ' Slot 15 is shown alongside the EEPROM value read from the current spectrometer.
         EEProm.TextBox1.Text = "15"
         EEProm.TextBox2.Text = wrapper.getEEPromInfo(spectrometerIndex, 15)
     End Sub
 
-    Private Sub SpamColorToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SpamColorToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SpamColorToolStripMenuItem.Click
         SPAMColor(0, 2)
     End Sub
 
-    Private Sub SpamPeakToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SpamPeakToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SpamPeakToolStripMenuItem.Click
         SPAMPeakAnalysis(0)
     End Sub
 
@@ -285,7 +285,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub PreviewToolStripMenuItem3_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub PreviewToolStripMenuItem3_Click_1(sender As System.Object, e As System.EventArgs) Handles PreviewToolStripMenuItem3.Click
         ' Preview splines plot 0 into plot 5 without calling StoreTmp, so nothing is stored for
         ' undo.
         If CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
@@ -296,7 +296,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub ProcessToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ProcessToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles ProcessToolStripMenuItem3.Click
         StoreTmp()
         ' Spectrum types 5 to 8 take the FTIR spline. All others take the Raman spline, and only
         ' that path logs the step.
@@ -313,7 +313,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub DiaGuardTypeIIDiamondScreeningToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub DiaGuardTypeIIDiamondScreeningToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DiaGuardTypeIIDiamondScreeningToolStripMenuItem.Click
         If TestPower() = 0 Then
             MsgBox("Power failure detected. Please verify the system is powered and try again.", MsgBoxStyle.Critical, "Measurement aborted")
             Exit Sub
@@ -336,7 +336,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub ComboBoxPLDB_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBoxPLDB_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBoxPLDB.SelectedIndexChanged
         ' This flag blocks nested handling while the list is refilled. It is cleared again at the
         ' end.
         If ReferenceListsLocked = True Then Exit Sub
@@ -375,7 +375,7 @@ Partial Public Class Scan
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub AddLabelToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AddLabelToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AddLabelToolStripMenuItem.Click
         AddLabel.Owner = Me
         AddLabel.Show()
         AddLabel.TextBox1.Text = FormatNumber(LatestCursorPosX, 0)
@@ -432,7 +432,7 @@ Partial Public Class Scan
 
 #End Region
 
-    Private Sub FindPeakscm1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub FindPeakscm1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FindPeakscm1ToolStripMenuItem.Click
         Dim UnitInt As Integer
         If CurrentSpectrumType = 1 Then
             UnitInt = 1
@@ -469,12 +469,12 @@ Partial Public Class Scan
         End If
     End Sub
 #Region "GLRaman"
-    Private Sub GLRamanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GLRamanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GLRamanToolStripMenuItem.Click
         Import.Show()
     End Sub
 #End Region
 
-    Private Sub FromWavenumbercm1ToWavelengthnmToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub FromWavenumbercm1ToWavelengthnmToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FromWavenumbercm1ToWavelengthnmToolStripMenuItem.Click
         ' The spectrum is stored before the X axis is converted using the spectrum's laser
         ' wavelength.
         StoreTmp()

@@ -5,7 +5,7 @@ Imports System.IO
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Private Sub RemovePeakToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RemovePeakToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemovePeakToolStripMenuItem.Click
         Dim yt As Object 'y-Temp
         Dim xt As Object 'x-Temp
         Dim xc As Integer
@@ -34,17 +34,17 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub ShutterTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShutterTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShutterTestToolStripMenuItem.Click
         ShutterTest.Show()
     End Sub
 
-    Private Sub SystemEngineerMaintenanceModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SystemEngineerMaintenanceModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemEngineerMaintenanceModeToolStripMenuItem.Click
         Admin.Owner = Me
         Admin.Show()
 
     End Sub
 
-    Private Sub PixelSpectrumToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PixelSpectrumToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PixelSpectrumToolStripMenuItem.Click
         PixelSpectrum.Show()
 
         If SoftwareMode = "UVN" Then
@@ -53,15 +53,15 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub USBProgrammerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub USBProgrammerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles USBProgrammerToolStripMenuItem.Click
         USBProgrammer.Show()
     End Sub
 
-    Private Sub ShutterCycleTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShutterCycleTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShutterCycleTestToolStripMenuItem.Click
         ShutterTest.Show()
     End Sub
 
-    Private Sub FindPeaksnmToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FindPeaksnmToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPeaksnmToolStripMenuItem.Click
         Dim SpecType As Integer
 
         If CurrentSpectrumType = 1 Then
@@ -88,7 +88,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         Dim FileItem As String
         Dim CSMX As Object
         Dim CSMY As Object

@@ -28,7 +28,7 @@ Partial Public Class Scan
     ''' because File.Copy without overwrite throws when the destination exists. If the source is
     ''' missing, nothing is staged and Paste later does nothing.
     ''' </summary>
-    Private Sub CopyToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CopyToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
         Dim Src As String
         Dim Dst As String
 
@@ -53,7 +53,7 @@ Partial Public Class Scan
     ''' same name in ReadDir. The staged file is deleted afterwards, so one copy can be pasted only
     ''' once.
     ''' </summary>
-    Private Sub PasteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PasteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PasteToolStripMenuItem.Click
         If My.Computer.FileSystem.FileExists(App_Path() & "\Tools\Copy.txt") = True Then
             If Not (CopiedFileName) = "" Then
                 If Not My.Computer.FileSystem.FileExists(ReadDir & "\" & CopiedFileName) Then
@@ -70,12 +70,12 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub CreateNewFolderToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub CreateNewFolderToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CreateNewFolderToolStripMenuItem.Click
         NewFolder.Owner = Me
         NewFolder.Show()
     End Sub
 
-    Private Sub JoinSelectedPlotToCurrentSpectrumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub JoinSelectedPlotToCurrentSpectrumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles JoinSelectedPlotToCurrentSpectrumToolStripMenuItem.Click
         Dim SelectedPlotLaserLineColor As Color
         Dim CurrentXvalues, CurrentYvalues, SelectedPlotXValues, SelectedPlotYValues As Object
         ' Both plots' data are read before either plot is cleared, because clearing would lose the
@@ -118,12 +118,12 @@ Partial Public Class Scan
         ToolStripButton11.PerformClick()
     End Sub
 
-    Private Sub ThermoelectricCoolingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ThermoelectricCoolingToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ThermoelectricCoolingToolStripMenuItem.Click
         Thermo.Owner = Me
         Thermo.Show()
     End Sub
 
-    Private Sub Open12VOutWithShutterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Open12VOutWithShutterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Open12VOutWithShutterToolStripMenuItem.Click
         ' The menu check mark and the Open12VOutWithShutter flag are always set together.
         If Open12VOutWithShutterToolStripMenuItem.Checked = True Then
             Open12VOutWithShutterToolStripMenuItem.Checked = False
@@ -134,12 +134,12 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub AutoScanUVVisNirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AutoScanUVVisNirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AutoScanUVVisNirToolStripMenuItem.Click
         UVNWiz.Owner = Me
         UVNWiz.Show()
     End Sub
 
-    Public Sub PreScanuvvisnirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Public Sub PreScanuvvisnirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PreScanuvvisnirToolStripMenuItem.Click
         Dim PreScanTime As Integer = 3
 
         Dim INI As New IniFile("")
@@ -204,7 +204,7 @@ Partial Public Class Scan
 
     End Sub
 
-    Public Sub ScanSourceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Public Sub ScanSourceToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ScanSourceToolStripMenuItem.Click
         Full.Owner = Me
         Full.Show()
         ' The same Full form serves both scans; its title and the "Source" or "Sample" argument
@@ -214,7 +214,7 @@ Partial Public Class Scan
         Full.AcquireSpectrum(Convert.ToInt32(NumericUpDownAverages.Value), "Source")
     End Sub
 
-    Public Sub ScanSampleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Public Sub ScanSampleToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ScanSampleToolStripMenuItem.Click
         Full.Owner = Me
         Full.Show()
         Full.Text = "ScanSample"
@@ -222,7 +222,7 @@ Partial Public Class Scan
         Full.AcquireSpectrum(Convert.ToInt32(NumericUpDownAverages.Value), "Sample")
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ListView1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         FileItemChanged()
     End Sub
 
@@ -234,15 +234,15 @@ Partial Public Class Scan
 
 #End Region
 
-    Private Sub MD5CalculatorToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MD5CalculatorToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MD5CalculatorToolStripMenuItem.Click
         MD5Calculator.Show()
     End Sub
 
-    Private Sub LatestRamanSearchToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LatestRamanSearchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LatestRamanSearchToolStripMenuItem.Click
         MsgBox(LatestRamanSearchTime.TotalSeconds.ToString("0.000000"))
     End Sub
 
-    Private Sub JadepeaksToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub JadepeaksToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JadepeaksToolStripMenuItem.Click
         ' Adds labels to plot 0 at fixed X positions, one call per position.
         CreatePlotLabel(0, 641)
         CreatePlotLabel(0, 828)

@@ -149,46 +149,46 @@ Partial Public Class Scan
 
             If xs(j) = 481 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1)
 
 
             End If
 
             If xs(j) = 775 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1282 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor)
+                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1096 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor,, 38, -74)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1, 38, -74)
 
 
             End If
 
             If xs(j) = 1175 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor)
+                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1010 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor,, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
 
 
             End If
 
             If xs(j) = 1100 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor,, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
 
 
             End If
@@ -196,7 +196,7 @@ Partial Public Class Scan
 
             If xs(j) = 1344 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor,, -50, -50)
+                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1, -50, -50)
 
 
             End If
@@ -205,34 +205,34 @@ Partial Public Class Scan
             ' This point lies outside the 400–1500 window set above.
             If xs(j) = 2688 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1130 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor,, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 950 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor,, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 1046 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor,, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 1360 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Platelets", FTIRAnnotationColor,, -70, -70)
+                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Platelets", FTIRAnnotationColor, 1, -70, -70)
 
             End If
 

@@ -417,14 +417,14 @@ Partial Public Class Scan
             If SoftwareMode = "FTIR" Then databaseFilePath = App_Path() & "/SelladexFtir.accdb"
             If SoftwareMode = "UVN" Then databaseFilePath = App_Path() & "/SelladexSphere.accdb"
             myguid = New Guid("00000514-0000-0010-8000-00AA006D2EA4")
-            ' The ADODB Connection is created through its COM class id. The ACE OLEDB 12.0
+            ' The ADODB Connection is created by its ProgId. The ACE OLEDB 12.0
             ' provider must be installed, or Open fails.
-            ADODBConnection = Activator.CreateInstance(System.Type.GetTypeFromCLSID(myguid))
+            ADODBConnection = CreateObject("ADODB.Connection")
             ADODBConnection.ConnectionString = "Provider=" & "Microsoft.ACE.OLEDB.12.0" & ";" & "Data Source=" & databaseFilePath & ";" & "OLE DB Services=-1;Persist Security Info=False;"
             ADODBConnection.Open()
 
             myguid = New Guid("00000535-0000-0010-8000-00AA006D2EA4")
-            ADODBRecordset = Activator.CreateInstance(System.Type.GetTypeFromCLSID(myguid))
+            ADODBRecordset = CreateObject("ADODB.Recordset")
             ' The recordset uses a client-side, read-only cursor. Only the first row's Version is
             ' read, and an empty DBVer table makes this read fail.
             ADODBRecordset.CursorLocation = ADODB.CursorLocationEnum.adUseClient

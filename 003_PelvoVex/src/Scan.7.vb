@@ -191,14 +191,14 @@ Partial Public Class Scan
         Dim SQLstatement As String
         Dim n As String
 
-        ' Creates the ADO Connection object from its COM class ID. The result is bound to an
+        ' Creates the ADO Connection object by its ProgId. The result is bound to an
         ' ADODB.Connection variable.
         Dim G As Guid = New Guid("00000514-0000-0010-8000-00AA006D2EA4")
-        cn = Activator.CreateInstance(System.Type.GetTypeFromCLSID(G))
+        cn = CreateObject("ADODB.Connection")
         cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Databaselocation + ";OLE DB Services=-1;Persist Security Info=False;"
         cn.Open()
         G = New Guid("00000535-0000-0010-8000-00AA006D2EA4")
-        rs = Activator.CreateInstance(System.Type.GetTypeFromCLSID(G))
+        rs = CreateObject("ADODB.Recordset")
         ' A client-side, read-only cursor is enough, because the record is only read to fill the
         ' labels.
         rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient

@@ -1,7 +1,7 @@
 Partial Public Class Scan
     Inherits System.Windows.Forms.Form
 
-    Public Sub DiamondFTIRAnalysisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub DiamondFTIRAnalysisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiamondFTIRAnalysisToolStripMenuItem.Click
         ClearPeakFinds()
         SPAMSPline_to_FTIRInteger(0, 0, True)
         Dim Porcelain As Double
