@@ -24,7 +24,7 @@ Public Class FisherExcel
         Dim excelGuid As Guid = New Guid("00024500-0000-0000-C000-000000000046")
 
 
-        Dim xlapp As Microsoft.Office.Interop.Excel.Application = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(excelGuid)), Microsoft.Office.Interop.Excel.Application)
+        Dim xlapp As Microsoft.Office.Interop.Excel.Application = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
         xlapp.Visible = False
         Dim sDocument As String = App_Path() & "\Tools\CAXBD97.xlsm"
         Dim xlBook As Microsoft.Office.Interop.Excel.Workbook = xlapp.Workbooks.Open(sDocument, ReadOnly:=False)

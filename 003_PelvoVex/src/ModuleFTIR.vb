@@ -8,10 +8,10 @@ Imports System.Threading.Thread
 Module ModuleFTIR
     Public Sub CreateFTIRShortcut()
         Const classid As String = "72C24DD5-D70A-438B-8A42-98424B88AFB8"
-        ' The object created from this class id is cast to WshShell. The cast throws if the
+        ' The object created for the ProgId WScript.Shell is cast to WshShell. The cast throws if the
         ' created object is not one.
         Dim clsid As New Guid(classid)
-        Dim shell As WshShell = CType(Activator.CreateInstance(Type.GetTypeFromCLSID(clsid)), WshShell)
+        Dim shell As WshShell = CType(CreateObject("WScript.Shell"), WshShell)
 
         Dim deskDir As String
         deskDir = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)

@@ -1,0 +1,73 @@
+''' <summary>
+''' Adds the current spectrum (the primary plot of the graph) to the open library as a new
+''' RamanSpectras entry with its points in RamanData, then reloads the Raman list.
+''' </summary>
+Public Class AddNew
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If CurrentSpectrumExists = False Then
+            MsgBox("Open or acquire a spectrum first and then try again.", , "No active spectrum")
+            Exit Sub
+        End If
+        If Trim(TextBoxGem.Text) = "" Then
+            MsgBox("Enter the gem name.", MsgBoxStyle.OkOnly, "Notice")
+            Exit Sub
+        End If
+
+        Dim XData As Object = Scan.ScatterGraph1.Plots(PrimarySpectrum).GetXData()
+        Dim YData As Object = Scan.ScatterGraph1.Plots(PrimarySpectrum).GetYData()
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Dim cn As New ADODB.Connection
+        cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
+        cn.Open()
+
+        Dim rs As New ADODB.Recordset
+        rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        rs.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
+        rs.LockType = ADODB.LockTypeEnum.adLockOptimistic
+        rs.Open("SELECT * FROM RamanSpectras", cn)
+        rs.AddNew()
+        rs.Fields("Gem").Value = Trim(TextBoxGem.Text)
+        rs.Fields("Species").Value = Trim(TextBoxSpecies.Text)
+        rs.Fields("Color").Value = Trim(TextBoxColor.Text)
+        rs.Fields("SampleNo").Value = Trim(TextBoxSampleNo.Text)
+        rs.Fields("DBID").Value = CInt(NumericUpDownDBID.Value)
+        rs.Fields("Type").Value = CInt(NumericUpDownType.Value)
+        If IsNumeric(Scan.Label56.Text) Then rs.Fields("IntegrationTime").Value = CDbl(Scan.Label56.Text)
+        If IsNumeric(Scan.Label52.Text) Then rs.Fields("Averages").Value = CDbl(Scan.Label52.Text)
+        rs.Update()
+        Dim NewID As Object = rs.Fields("id").Value
+        rs.Close()
+
+        Dim rsData As New ADODB.Recordset
+        rsData.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        rsData.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
+        rsData.LockType = ADODB.LockTypeEnum.adLockOptimistic
+        rsData.Open("SELECT * FROM RamanData WHERE 1=0", cn)
+        For i As Integer = 0 To UBound(YData)
+            rsData.AddNew()
+            rsData.Fields("SpectrumID").Value = NewID
+            rsData.Fields("WaveNumber").Value = CDbl(XData(i))
+            rsData.Fields("Count").Value = CDbl(YData(i))
+            rsData.Update()
+        Next
+        rsData.Close()
+        cn.Close()
+
+        ReferenceListsLocked = True
+        Scan.QuavaLiaDataSet.Clear()
+        Scan.List1TableAdapter.Fill(Scan.QuavaLiaDataSet.List1)
+        ReferenceListsLocked = False
+
+        Me.Cursor = Cursors.Default
+        MsgBox("The spectrum was added to the library with id " & CStr(NewID) & ".", MsgBoxStyle.OkOnly, "Library")
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,15 @@
+''' <summary>
+''' Tip shown after a Raman library search found a match. Ticking the check box stores
+''' [Tips] ShowTipSearchRamReady=False in QuavaLia.ini, so the caller no longer shows it.
+''' </summary>
+Public Class SearchRamReady
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If CheckBox1.Checked = True Then
+            Dim MyIniFile As New IniFile(App_Path() & "\QuavaLia.ini")
+            MyIniFile.WriteString("Tips", "ShowTipSearchRamReady", "False")
+        End If
+        Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,52 @@
+''' <summary>
+''' Custom trim. The caller fills TextBox2/TextBox3 with the visible X range, TextBox1 with the
+''' plot number and Label2 with the unit. Trim keeps the points from TextBox2 to TextBox3 of that
+''' plot, as the fingerprint-zone trim does.
+''' </summary>
+Public Class Trimming
+
+    ''' <summary>
+    ''' Opened without values (toolbar), the dialog starts from the visible X range of plot 0;
+    ''' the menu callers overwrite these after Show.
+    ''' </summary>
+    Private Sub Trimming_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TextBox2.Text = CStr(Scan.ScatterGraph1.XAxes(0).Range.Minimum)
+        TextBox3.Text = CStr(Scan.ScatterGraph1.XAxes(0).Range.Maximum)
+        TextBox1.Text = "0"
+        If SoftwareMode = "UVN" Then Label2.Text = "nm"
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim MinX, MaxX As Double
+        Dim PlotNumber As Integer
+
+        If Not Double.TryParse(TextBox2.Text, MinX) Or Not Double.TryParse(TextBox3.Text, MaxX) Or Not Integer.TryParse(TextBox1.Text, PlotNumber) Then
+            MsgBox("Enter the range as two numbers and the plot as a whole number.", MsgBoxStyle.OkOnly, "Notice")
+            Exit Sub
+        End If
+        If MinX > MaxX Then
+            Dim Swap As Double = MinX
+            MinX = MaxX
+            MaxX = Swap
+        End If
+        If PlotNumber < 0 Or PlotNumber >= Scan.ScatterGraph1.Plots.Count Then
+            MsgBox("There is no plot number " & PlotNumber & ".", MsgBoxStyle.OkOnly, "Notice")
+            Exit Sub
+        End If
+
+        Scan.Cursor = Cursors.WaitCursor
+        StoreTmp()
+        TrimX(MinX, MaxX, PlotNumber)
+        PostProcessingLog = PostProcessingLog & "Trim(" & MinX & "-" & MaxX & ") "
+        Scan.ScatterGraph1.XAxes(0).Range = New NationalInstruments.UI.Range(MinX, MaxX)
+        Scan.RefreshNMAxis(CurrentNMAxisColor, False)
+        RefreshSaturationWarning()
+        Scan.Cursor = Cursors.Default
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+End Class
