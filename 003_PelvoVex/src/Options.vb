@@ -48,7 +48,7 @@ Partial Public Class Options
     ''' Spectrometer-bound options go to the spectrometer's own ini file when there is one, and all
     ''' other options go to the main ini file.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         ' Without a connected spectrometer, or without an ini file named after it under Tools, the
         ' main ini file is used.
@@ -303,7 +303,7 @@ Partial Public Class Options
     ''' <summary>
     ''' Restores option group 1 to its defaults.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         ResetOptionsToDefaults(1)
     End Sub
 
@@ -314,7 +314,7 @@ Partial Public Class Options
     ''' <summary>
     ''' Restores option group 3 to its defaults.
     ''' </summary>
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ResetOptionsToDefaults(3)
     End Sub
 
@@ -337,25 +337,25 @@ Partial Public Class Options
 
     End Sub
 
-    Private Sub GroupBox1_Enter(sender As Object, e As EventArgs)
+    Private Sub GroupBox1_Enter(sender As Object, e As EventArgs) Handles GroupBox1.Enter
 
     End Sub
 
     ''' <summary>
     ''' Restores option group 4 to its defaults.
     ''' </summary>
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         ResetOptionsToDefaults(4)
     End Sub
 
     ''' <summary>
     ''' Restores option group 2 to its defaults.
     ''' </summary>
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         ResetOptionsToDefaults(2)
     End Sub
 
-    Private Sub Label20_Click(sender As Object, e As EventArgs)
+    Private Sub Label20_Click(sender As Object, e As EventArgs) Handles Label20.Click
 
     End Sub
 
@@ -363,7 +363,7 @@ Partial Public Class Options
 
     End Sub
 
-    Private Sub Label68_Click(sender As Object, e As EventArgs)
+    Private Sub Label68_Click(sender As Object, e As EventArgs) Handles Label68.Click
 
     End Sub
 
