@@ -10,6 +10,17 @@ if [ -n "$need" ]; then
   apt-get update && DEBIAN_FRONTEND=noninteractive apt-get install -y $need
 fi
 export MONO_IOMAP=all
-xvfb-run -a dotnet test PelvoVex.sln 2>&1 | tee /tmp/pelvovex-test.log
-grep -Eo 'Failed: +[0-9]+, Passed: +[0-9]+' /tmp/pelvovex-test.log |
-  awk '{f+=$2; p+=$4} END {print p " passed, " f " failed"}'
+log=$(mktemp)
+# The C# parts' tests run through dotnet test.
+xvfb-run -a dotnet test PelvoVex.sln 2>&1 | tee "$log"
+# The program's tests run in xunit's console runner beside PelvoVex.exe, whose folder is the program's own.
+# Mono may fail in finalizers as the runner exits, so the runner's summary decides.
+app=003_PelvoVex/src/bin/Debug
+(cd $app && xvfb-run -a mono xunit.console.exe PelvoVex.Tests.dll -noappdomain -parallel none) 2>&1 | tee -a "$log" || true
+grep -q "PelvoVex.Tests  Total:" "$log"
+passed=$(grep -Eo 'Failed: +[0-9]+, Passed: +[0-9]+' "$log" | awk '{s+=$4} END {print s+0}')
+failed=$(grep -Eo 'Failed: +[0-9]+, Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
+read -r total errors vbfailed < <(grep -Eo 'PelvoVex.Tests  Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' "$log" | tr -dc '0-9 ' | awk '{print $1, $2, $3}')
+passed=$((passed + total - errors - vbfailed)); failed=$((failed + errors + vbfailed))
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ]

@@ -1,0 +1,67 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's own code on one user-interface thread with a message loop, as the program runs it.
+''' Message boxes that the code shows are answered (Answer) and their texts kept in Messages.
+''' </summary>
+Public Module Ui
+
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+    Private Host As Form
+    Private WithEvents Watcher As System.Windows.Forms.Timer
+
+    ''' <summary>Runs body on the user-interface thread and rethrows what it throws.</summary>
+    Public Sub Run(body As Action)
+        If Host Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            Dim t As New Thread(Sub()
+                                    Host = New Form With {.ShowInTaskbar = False}
+                                    Dim h = Host.Handle
+                                    Watcher = New System.Windows.Forms.Timer With {.Interval = 100}
+                                    Watcher.Start()
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+            t.SetApartmentState(ApartmentState.STA)
+            t.IsBackground = True
+            t.Start()
+            ready.WaitOne()
+        End If
+        Dim failure As Exception = Nothing
+        Host.Invoke(Sub()
+                        Try
+                            body()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                    End Sub)
+        If failure IsNot Nothing Then Throw New TargetInvocationException(failure.ToString(), failure)
+    End Sub
+
+    ''' <summary>Lets the message loop run for the given time, as a user waits.</summary>
+    Public Sub Wait(milliseconds As Integer)
+        Dim until = Now.AddMilliseconds(milliseconds)
+        While Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    Private Sub Watcher_Tick(sender As Object, e As EventArgs) Handles Watcher.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = Answer
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The open form of the given type, or Nothing.</summary>
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
+End Module
