@@ -11,16 +11,12 @@ Public Class StartTests
     <Fact>
     Public Sub StartScreenShowsScanWithTheLibrary()
         Ui.Run(Sub()
-                   Dim start = Global.PelvoVex.My.MyProject.Forms.StartScreen
-                   start.Show()
-                   Ui.Wait(3000)
-                   Dim main = OpenForm(Of Scan)()
-                   Assert.NotNull(main)
+                   Dim main = Ui.StartProgram()
                    Assert.True(main.Visible)
-                   Assert.False(start.Visible)
+                   Assert.False(Global.PelvoVex.My.MyProject.Forms.StartScreen.Visible)
                    Assert.Equal("QuavaLia.accdb", Module1.DatabaseName)
                    Assert.True(main.QuavaLiaDataSet2.List2.Columns.Contains("Expr1"))
-                   Assert.NotNull(OpenForm(Of License)())
+                   Assert.True(Ui.LicenseAtStart)
                End Sub)
     End Sub
 

@@ -59,6 +59,26 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>
+    ''' Starts the program once, as its start does (StartScreen, then Scan), and returns the main window.
+    ''' LicenseAtStart tells whether the licence check opened the License form on the way.
+    ''' </summary>
+    Public Function StartProgram() As PelvoVex.Scan
+        If OpenForm(Of PelvoVex.Scan)() Is Nothing Then
+            Global.PelvoVex.My.MyProject.Forms.StartScreen.Show()
+            Dim until = Now.AddSeconds(20)
+            While OpenForm(Of PelvoVex.Scan)() Is Nothing OrElse Not OpenForm(Of PelvoVex.Scan)().Visible
+                If Now > until Then Throw New TimeoutException("Scan did not open")
+                Wait(100)
+            End While
+            Wait(1000)
+            LicenseAtStart = OpenForm(Of PelvoVex.License)() IsNot Nothing
+        End If
+        Return OpenForm(Of PelvoVex.Scan)()
+    End Function
+
+    Public LicenseAtStart As Boolean
+
     ''' <summary>The open form of the given type, or Nothing.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
