@@ -246,7 +246,7 @@ Public Class Calibration2
         Dim ProcessInputWriter As System.IO.StreamWriter
         Dim startInfo As New System.Diagnostics.ProcessStartInfo
         startInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        startInfo.WorkingDirectory = App_Path() & "\Tools\"
+        startInfo.WorkingDirectory = App_Path() & "/Tools/"
         startInfo.RedirectStandardInput = True
         startInfo.RedirectStandardOutput = True
         startInfo.UseShellExecute = False

@@ -49,7 +49,7 @@ Partial Module Module1
         Dim p As New Process
         Dim procStartInfo As New ProcessStartInfo
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False

@@ -50,7 +50,7 @@ Partial Public Class Scan
         ' The working directory is the Tools folder, so the bare names sent below (tempA.txt,
         ' tempB.txt, the profile files) resolve there. Callers must put the spectrum in that
         ' folder's tempA.txt and read the result from its tempB.txt.
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -102,7 +102,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -137,7 +137,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -176,7 +176,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -211,7 +211,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -251,7 +251,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -288,7 +288,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -334,7 +334,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -377,7 +377,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -418,7 +418,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -455,7 +455,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -510,7 +510,7 @@ Partial Public Class Scan
         Dim outputReader As IO.StreamReader
         Dim procStartInfo As New ProcessStartInfo
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
@@ -552,7 +552,7 @@ Partial Public Class Scan
         Dim procStartInfo As New ProcessStartInfo
 
         procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "\Tools\"
+        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
         procStartInfo.RedirectStandardInput = True
         procStartInfo.RedirectStandardOutput = True
         procStartInfo.UseShellExecute = False
