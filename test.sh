@@ -11,8 +11,9 @@ if [ -n "$need" ]; then
 fi
 export MONO_IOMAP=all
 log=$(mktemp)
+dotnet build PelvoVex.sln 2>&1 | tail -n 3
 # The C# parts' tests run through dotnet test.
-xvfb-run -a dotnet test PelvoVex.sln 2>&1 | tee "$log"
+xvfb-run -a dotnet test PelvoVex.sln --no-build 2>&1 | tee "$log"
 # The program's tests run in xunit's console runner beside PelvoVex.exe, whose folder is the program's own.
 # Mono may fail in finalizers as the runner exits, so the runner's summary decides.
 app=003_PelvoVex/src/bin/Debug
