@@ -21,7 +21,7 @@ Partial Module Module1
         Dim ArraySize = UBound(MyY)
 
         For pixel = 0 To ArraySize
-            MyY(pixel) = ((1 - MyY(pixel)) ^ 2) / 2 * MyY(pixel)
+            MyY(pixel) = ((1 - MyY(pixel)) ^ 2) / (2 * MyY(pixel))
         Next
 
         Scan.ScatterGraph1.Plots(PlotNumberOut).ClearData()

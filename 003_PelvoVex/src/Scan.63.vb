@@ -360,7 +360,22 @@ Partial Public Class Scan
     End Sub
 
     Private Sub SumSampleRefToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SumSampleRefToolStripMenuItem.Click
-
+        ' As Sample - Reference: point by point with the reference in plot 1, on the shorter length.
+        StoreTmp()
+        Dim YY As Object = ScatterGraph1.Plots(PrimarySpectrum).GetYData
+        Dim XX As Object = ScatterGraph1.Plots(PrimarySpectrum).GetXData
+        Dim YY1 As Object = ScatterGraph1.Plots(1).GetYData
+        Dim MaxI As Integer = UBound(YY)
+        If UBound(YY1) < MaxI Then MaxI = UBound(YY1)
+        ScatterGraph1.Plots(PrimarySpectrum).ClearData()
+        For I As Integer = 0 To MaxI
+            ScatterGraph1.Plots(PrimarySpectrum).PlotXYAppend(XX(I), YY(I) + YY1(I))
+        Next
+        UndoSpectrumModificationsToolStripMenuItem.Enabled = True
+        ScatterGraph1.Plots(5).Visible = False
+        ClearPeakFinds()
+        RefreshNMAxis(CurrentNMAxisColor, False)
+        RefreshSaturationWarning()
     End Sub
 
     Private Sub AnnRightToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnnRightToolStripMenuItem.Click

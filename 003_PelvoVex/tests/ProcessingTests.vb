@@ -31,7 +31,9 @@ Public Class ProcessingTests
         File.WriteAllText(Path.Combine(folder, "proc.txt"), String.Join(vbCrLf, lines) & vbCrLf)
         Module1.SoftwareMode = "Ram"
         scan.ScatterGraph1.Cursors(0).Visible = False
+        Ui.Messages.Clear()
         scan.OpenFile(folder, "proc.txt")
+        Assert.True(n = CType(scan.ScatterGraph1.Plots(0).GetXData(), Double()).Length, "not opened: " & String.Join(" | ", Ui.Messages))
         Return scan
     End Function
 
@@ -86,6 +88,266 @@ Public Class ProcessingTests
                    Next
                    Assert.InRange(YAt(scan, 1000), 290, 310)
                    Assert.Contains("SavGol25", Module1.PostProcessingLog)
+               End Sub)
+    End Sub
+
+
+    ''' <summary>J47: the fingerprint-zone trim and the custom trim (Trimming form) keep only the range asked.</summary>
+    <Fact>
+    Public Sub TrimFingerprintZoneAndCustomRange()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.TrimFingerprintZoneToolStripMenuItem1.PerformClick()
+                   Assert.True(Xs(scan).Min() >= Module1.DefaultFingerprintZoneMin - 4 AndAlso Xs(scan).Max() <= Module1.DefaultFingerprintZoneMax + 4)
+                   Assert.True(Xs(scan).Length < 400)
+
+                   OpenSpectrum()
+                   scan.TrimCustomRangeToolStripMenuItem.PerformClick()
+                   Dim trim = Global.PelvoVex.My.MyProject.Forms.Trimming
+                   trim.TextBox2.Text = "600"
+                   trim.TextBox3.Text = "1400"
+                   trim.Button1.PerformClick()
+                   Assert.Equal(600.0, Xs(scan).Min())
+                   Assert.Equal(1400.0, Xs(scan).Max())
+                   Assert.Equal(201, Xs(scan).Length)
+               End Sub)
+    End Sub
+
+    ''' <summary>J47 rule: a range that is not a number is refused with a message and trims nothing.</summary>
+    <Fact>
+    Public Sub TrimRefusesARangeThatIsNotANumber()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.TrimCustomRangeToolStripMenuItem.PerformClick()
+                   Dim trim = Global.PelvoVex.My.MyProject.Forms.Trimming
+                   trim.TextBox2.Text = "abc"
+                   Ui.Messages.Clear()
+                   trim.Button1.PerformClick()
+                   Ui.Wait(300)
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("two numbers"))
+                   trim.Close()
+                   Assert.Equal(400, Xs(scan).Length)
+               End Sub)
+    End Sub
+
+    ''' <summary>J49: spline to whole Raman shifts, Poisson filter and Richardson-Lucy sharpening (Process items).</summary>
+    <Fact>
+    Public Sub SplinePoissonAndLucyProcessing()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.ProcessToolStripMenuItem3.PerformClick()
+                   Assert.Equal(1597, Xs(scan).Length)
+                   Assert.Equal(201.0, Xs(scan)(1))
+                   Assert.InRange(YAt(scan, 1000), 299, 301)
+
+                   OpenSpectrum()
+                   scan.ProcessToolStripMenuItem2.PerformClick()
+                   Assert.Equal(400, Xs(scan).Length)
+                   Assert.Contains("PoissonFilter", Module1.PostProcessingLog)
+
+                   OpenSpectrum(f:=Function(x) 10 + 1000 * Math.Exp(-((x - 1332) / 12) ^ 2 / 2))
+                   Dim before = YAt(scan, 1344) / YAt(scan, 1332)
+                   scan.ProcessToolStripMenuItem1.PerformClick()
+                   Assert.Equal(400, Xs(scan).Length)
+                   Assert.True(YAt(scan, 1344) / YAt(scan, 1332) < before - 0.1, "line not sharpened")
+                   Assert.Contains("ResEnh", Module1.PostProcessingLog)
+               End Sub)
+    End Sub
+
+    ''' <summary>J50: Kubelka-Munk turns reflectance R into (1 - R)^2 / 2R.</summary>
+    <Fact>
+    Public Sub KubelkaMunkTransform()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum("# QuavaLia Spectrum File FTR", Function(x) 0.25 + x / 10000)
+                   scan.ProcessToolStripMenuItem4.PerformClick()
+                   Dim r = 0.25 + 1000 / 10000
+                   Assert.Equal((1 - r) ^ 2 / (2 * r), YAt(scan, 1000), 6)
+               End Sub)
+    End Sub
+
+    ''' <summary>J51: in UV-Vis-NIR mode Normalize (min-max) scales an absorbance spectrum to 0..2.</summary>
+    <Fact>
+    Public Sub NormaliseAbsorbance()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum("# QuavaLia Spectrum File ABS")
+                   Module1.SoftwareMode = "UVN"
+                   Try
+                       scan.FTIRNormalizeToolStripMenuItem.PerformClick()
+                   Finally
+                       Module1.SoftwareMode = "Ram"
+                   End Try
+                   Assert.Equal(0.0, Ys(scan).Min(), 9)
+                   Assert.Equal(2.0, Ys(scan).Max(), 9)
+                   Assert.Contains("Normalization", Module1.PostProcessingLog)
+               End Sub)
+    End Sub
+
+    ''' <summary>J52: Find peaks marks both lines of a Raman spectrum with their Raman shift.</summary>
+    <Fact>
+    Public Sub FindPeaksMarksTheLines()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.FindPeaksToolStripMenuItem.PerformClick()
+                   Dim captions = scan.ScatterGraph1.Annotations.Cast(Of NationalInstruments.UI.XYPointAnnotation)().
+                       Where(Function(a) CStr(a.Tag) = "PeakFind0").Select(Function(a) Val(a.Caption)).ToList()
+                   Assert.Contains(captions, Function(c) Math.Abs(c - 1332) <= 2)
+                   Assert.Contains(captions, Function(c) Math.Abs(c - 700) <= 2)
+               End Sub)
+    End Sub
+
+    ''' <summary>J52 rule: peaks in Raman shift are refused for a spectrum in nanometres.</summary>
+    <Fact>
+    Public Sub FindPeaksRefusesANanometreSpectrum()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum("# QuavaLia Spectrum File RAW")
+                   Ui.Messages.Clear()
+                   scan.FindPeaksToolStripMenuItem.PerformClick()
+                   Ui.Wait(300)
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("nanometers"))
+               End Sub)
+    End Sub
+
+    ''' <summary>J52: Remove peak flattens the point under the cursor; Add label and Edit annotation set captions.</summary>
+    <Fact>
+    Public Sub RemovePeakAddLabelEditAnnotation()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   Module1.LatestCursorPosX = 1332
+                   Module1.LatestCursorPosY = YAt(scan, 1332)
+                   scan.RemovePeakToolStripMenuItem.PerformClick()
+                   Assert.Equal((YAt(scan, 1328) + YAt(scan, 1336)) / 2, YAt(scan, 1332), 6)
+
+                   scan.XYCursorFloatingToolStripMenuItem.PerformClick()
+                   Module1.LatestCursorPosX = 700
+                   Module1.LatestCursorPosY = 500
+                   scan.AddLabelToolStripMenuItem.PerformClick()
+                   Dim label = Global.PelvoVex.My.MyProject.Forms.AddLabel
+                   Assert.Equal("700", label.TextBox1.Text)
+                   label.TextBox1.Text = "quartz;line"
+                   label.Button1.PerformClick()
+                   Dim added = scan.ScatterGraph1.Annotations.Cast(Of NationalInstruments.UI.XYPointAnnotation)().Single(Function(a) a.Caption = "quartz:line")
+                   Assert.Equal(700.0, added.XPosition)
+
+                   Module1.SelectedPlot = 0
+                   scan.EditAnnotationToolStripMenuItem.PerformClick()
+                   Dim edit = Global.PelvoVex.My.MyProject.Forms.EditAnnotation
+                   edit.TextBox1.Text = "Sample A"
+                   edit.Button1.PerformClick()
+                   Assert.Equal("Sample A", Module1.AnnotationTextSample)
+                   Assert.Equal("Sample A", scan.ScatterGraph1.Annotations(0).Caption)
+                   scan.ScatterGraph1.Cursors(0).Visible = False
+               End Sub)
+    End Sub
+
+    ''' <summary>J53: first derivative and noise of the spectrum go to plot 5.</summary>
+    <Fact>
+    Public Sub DerivativeAndNoise()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.Calculate1stDiffToolStripMenuItem.PerformClick()
+                   Assert.Equal(400, Ys(scan, 5).Length)
+                   Assert.InRange(YAt(scan, 1000, 5), 0.19, 0.21)
+                   Assert.True(YAt(scan, 1324, 5) > 50 AndAlso YAt(scan, 1340, 5) < -50)
+
+                   scan.NoiseToolStripMenuItem.PerformClick()
+                   Assert.Equal(400, Ys(scan, 5).Length)
+                   Assert.InRange(YAt(scan, 1000, 5), -0.01, 0.01)
+               End Sub)
+    End Sub
+
+    ''' <summary>J54: Raman shift to wavelength at the 532 nm laser and back.</summary>
+    <Fact>
+    Public Sub XAxisRamanShiftToNanometresAndBack()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.FromWavenumbercm1ToWavelengthnmToolStripMenuItem.PerformClick()
+                   Assert.Equal(2, Module1.CurrentSpectrumType)
+                   Assert.Equal(1 / (1 / 532.0 - 1332 / 10000000.0), Xs(scan)(283), 6)
+                   scan.FromWavelengthnmToRamanShiftcm1ToolStripMenuItem.PerformClick()
+                   Assert.Equal(1, Module1.CurrentSpectrumType)
+                   Assert.Equal(1332.0, Xs(scan)(283), 6)
+               End Sub)
+    End Sub
+
+    ''' <summary>J55: sample − reference, sum, sample × reference and join, with a reference on plot 1.</summary>
+    <Fact>
+    Public Sub SpectralArithmetic()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   Dim refX = Enumerable.Range(0, 400).Select(Function(i) 200.0 + 4 * i).ToArray()
+                   Dim refY = refX.Select(Function(x) 100 + 0.2 * x).ToArray()
+                   scan.ScatterGraph1.Plots(1).ClearData()
+                   scan.ScatterGraph1.Plots(1).PlotXYAppend(refX, refY)
+                   scan.SampleReferenceToolStripMenuItem.PerformClick()
+                   Assert.Equal(0.0, YAt(scan, 1000), 6)
+                   Assert.Equal(1000.0, YAt(scan, 1332), 0)
+
+                   scan.SumSampleRefToolStripMenuItem.PerformClick()
+                   Assert.Equal(300.0, YAt(scan, 1000), 6)
+
+                   scan.SampleXReferenceToolStripMenuItem.PerformClick()
+                   Assert.Equal(90000.0, YAt(scan, 1000), 6)
+
+                   OpenSpectrum()
+                   scan.ScatterGraph1.Plots(1).ClearData()
+                   scan.ScatterGraph1.Plots(1).PlotXYAppend(refX.Select(Function(x) x + 1600).ToArray(), refY)
+                   Module1.SelectedPlot = 1
+                   scan.JoinSelectedPlotToCurrentSpectrumToolStripMenuItem.PerformClick()
+                   Assert.Equal(800, Xs(scan).Length)
+                   Assert.Equal(3396.0, Xs(scan).Max())
+                   Assert.Equal(0, Xs(scan, 1).Length)
+               End Sub)
+    End Sub
+
+    ''' <summary>J62: Edit › Undo brings back the spectrum as it was before smoothing; a snapshot is kept and cleared.</summary>
+    <Fact>
+    Public Sub UndoAndSnapshots()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   Dim peak = YAt(scan, 1332)
+                   scan.ExtraStrongToolStripMenuItem.PerformClick()
+                   Assert.True(YAt(scan, 1332) < peak - 100)
+                   scan.UndoToolStripMenuItem.PerformClick()
+                   Assert.Equal(peak, YAt(scan, 1332), 3)
+                   Assert.Equal(400, Xs(scan).Length)
+
+                   scan.ScatterGraph1.Plots(1).ClearData()
+                   scan.ScatterGraph1.Plots(1).PlotXYAppend(Xs(scan), Ys(scan))
+                   Dim plots = scan.ScatterGraph1.Plots.Count
+                   scan.TakeSnapshotToolStripMenuItem.PerformClick()
+                   Assert.Equal(plots + 1, scan.ScatterGraph1.Plots.Count)
+                   Assert.Equal(400, Ys(scan, plots).Length)
+                   Assert.True(CBool(Module1.CustomSnapShots(plots, 0)))
+                   scan.AllSnapshotsPeakLocationsLabelsToolStripMenuItem.PerformClick()
+                   Assert.Equal(0, Ys(scan, plots).Length)
+                   Assert.False(CBool(Module1.CustomSnapShots(plots, 0)))
+
+                   scan.ClearAllSpectraToolStripMenuItem1.PerformClick()
+                   Assert.Equal(0, Ys(scan).Length)
+                   Assert.Equal(0, Ys(scan, 1).Length)
+               End Sub)
+    End Sub
+
+    ''' <summary>J63: View › Reverse X-axis and Logarithmic Y-axis change the graph and are kept in the ini.</summary>
+    <Fact>
+    Public Sub ViewSettingsAreKeptInTheIni()
+        Ui.Run(Sub()
+                   Dim scan = Ui.StartProgram()
+                   Dim ini As New IniFile(Module1.App_Path() & "\QuavaLia.ini")
+                   Dim reversed = scan.ReverseXaxisToolStripMenuItem1.Checked
+                   scan.ReverseXaxisToolStripMenuItem1.PerformClick()
+                   Assert.Equal(Not reversed, scan.ScatterGraph1.XAxes(0).Inverted)
+                   Assert.Equal((Not reversed).ToString(), ini.GetString("Settings", "ReverseXAxis", ""))
+                   scan.ReverseXaxisToolStripMenuItem1.PerformClick()
+                   Assert.Equal(reversed, scan.ScatterGraph1.XAxes(0).Inverted)
+                   Assert.Equal(reversed.ToString(), ini.GetString("Settings", "ReverseXAxis", ""))
+
+                   Dim logY = scan.LogarithmicYaxisToolStripMenuItem1.Checked
+                   scan.LogarithmicYaxisToolStripMenuItem1.PerformClick()
+                   Assert.Equal(If(logY, NationalInstruments.UI.ScaleType.Linear, NationalInstruments.UI.ScaleType.Logarithmic), scan.YAxis1.ScaleType)
+                   Assert.Equal((Not logY).ToString(), ini.GetString("Settings", "LogYAxis", ""))
+                   scan.LogarithmicYaxisToolStripMenuItem1.PerformClick()
+                   Assert.Equal(logY.ToString(), ini.GetString("Settings", "LogYAxis", ""))
                End Sub)
     End Sub
 
