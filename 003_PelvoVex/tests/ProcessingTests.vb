@@ -266,6 +266,15 @@ Public Class ProcessingTests
                    scan.FromWavelengthnmToRamanShiftcm1ToolStripMenuItem.PerformClick()
                    Assert.Equal(1, Module1.CurrentSpectrumType)
                    Assert.Equal(1332.0, Xs(scan)(283), 6)
+
+                   ' The keys: Ctrl+N to nanometres, Ctrl+R back to Raman shift.
+                   Dim keyUp = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   keyUp.Invoke(scan, {New KeyEventArgs(Keys.Control Or Keys.N)})
+                   Assert.Equal(2, Module1.CurrentSpectrumType)
+                   Assert.Equal(1 / (1 / 532.0 - 1332 / 10000000.0), Xs(scan)(283), 6)
+                   keyUp.Invoke(scan, {New KeyEventArgs(Keys.Control Or Keys.R)})
+                   Assert.Equal(1, Module1.CurrentSpectrumType)
+                   Assert.Equal(1332.0, Xs(scan)(283), 6)
                End Sub)
     End Sub
 
