@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Threading
 Partial Module Module1
 
     ''' <summary>
@@ -46,38 +45,9 @@ Partial Module Module1
         Next
         TempA.Close()
 
-        Dim p As New Process
-        Dim procStartInfo As New ProcessStartInfo
-        procStartInfo.FileName = App_Path() & "\Tools\handle32.exe"
-        procStartInfo.WorkingDirectory = App_Path() & "/Tools/"
-        procStartInfo.RedirectStandardInput = True
-        procStartInfo.RedirectStandardOutput = True
-        procStartInfo.UseShellExecute = False
-        procStartInfo.CreateNoWindow = True
-        p.StartInfo = procStartInfo
-        p.Start()
-
-        Dim inputWriter As IO.StreamWriter = p.StandardInput
-
-        ' The same answers as Scan.GETCMD: EDG on tempA.txt with the background profile in
-        ' BkgProfile.txt and the value 60, a blank line, "Y" to take the background off, a blank
-        ' line, then SAV to tempB.txt.
-        inputWriter.WriteLine("EDG")
-        inputWriter.WriteLine("tempA.txt")
-        inputWriter.WriteLine("BkgProfile.txt")
-        inputWriter.WriteLine("60")
-        inputWriter.WriteLine(vbCr)
-        inputWriter.WriteLine("Y")
-        inputWriter.WriteLine(vbCr)
-
-        inputWriter.WriteLine("SAV")
-        inputWriter.WriteLine("tempB.txt")
-        inputWriter.WriteLine(vbCr)
-        inputWriter.Flush()
-
-        Thread.Sleep(BackgroundCorrectionDelay)
-        If Not p.HasExited Then p.Kill()
-        p.Close()
+        ' Scan.GETCMD answers the tool's prompts: EDG on tempA.txt with the background profile, then SAV
+        ' to tempB.txt.
+        Scan.GETCMD()
 
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             Dim Lines() As String = File.ReadAllLines(App_Path() & "\Tools\tempB.txt")
