@@ -24,7 +24,7 @@ Partial Module Module1
         End If
 
         Dim filename
-        filename = CrystalSleuthPath & "\RazorSoft\new.rruff"
+        filename = CrystalSleuthPath & "/RazorSoft/new.rruff"
 
         Dim yd = Scan.ScatterGraph1.Plots(SpectrumID).GetYData
         Dim xd = Scan.ScatterGraph1.Plots(SpectrumID).GetXData
@@ -37,9 +37,9 @@ Partial Module Module1
         Next
         objWriter.Close()
         Dim process1 As New Process()
-        Dim ps As New ProcessStartInfo(filename)
-        ' With shell execution the .rruff file opens in the program associated with that
-        ' extension.
+        ' CrystalSleuth is started on the file itself, so the export does not rest on a
+        ' file-type association for .rruff (there is none outside Windows).
+        Dim ps As New ProcessStartInfo(CrystalSleuthPath & "/crystalsleuth.exe", Chr(34) & filename & Chr(34))
         ps.UseShellExecute = True
         ps.WindowStyle = ProcessWindowStyle.Normal
         process1.StartInfo = ps

@@ -81,7 +81,8 @@ Partial Public Class Scan
             m_Type = "none"
 
             Try
-            If InStr(arrByLines(1), "MAGI") <> 0 Then
+            ' SaveSpectrum writes "# XLAB - Example Lab Devices" on this line.
+            If InStr(arrByLines(1), "MAGI") <> 0 Or InStr(arrByLines(1), "XLAB") <> 0 Then
                 m_Type = "MAGI"
             End If
             If InStr(arrByLines(0), "BWSpec") <> 0 Then

@@ -19,7 +19,7 @@ Partial Public Class Scan
         ' The export reads Plots(5) after this click, so whatever the click leaves in that plot is
         ' what gets written.
         Me.PreviewToolStripMenuItem1.PerformClick()
-        Dim FNAME As Object = CrystalSleuthInstallationFolder & "\RazorSoft\new.rruff"
+        Dim FNAME As Object = CrystalSleuthInstallationFolder & "/RazorSoft/new.rruff"
         Dim A As Object = ScatterGraph1.Plots(5).GetYData
         Dim b As Object = A
         Dim x As Object = ScatterGraph1.Plots(5).GetXData
@@ -32,9 +32,9 @@ Partial Public Class Scan
         objWriter.Close()
         ScatterGraph1.Plots(5).ClearData()
         Dim processB As New Process
-        ' UseShellExecute opens the .rruff file through its Windows file association, not by
-        ' starting crystalsleuth.exe directly.
-        Dim startinfoB As New ProcessStartInfo(FNAME)
+        ' CrystalSleuth is started on the file itself, so the export does not rest on a
+        ' file-type association for .rruff (there is none outside Windows).
+        Dim startinfoB As New ProcessStartInfo(CrystalSleuthInstallationFolder & "/crystalsleuth.exe", Chr(34) & FNAME & Chr(34))
         startinfoB.UseShellExecute = True
         startinfoB.WindowStyle = ProcessWindowStyle.Normal
         processB.StartInfo = startinfoB

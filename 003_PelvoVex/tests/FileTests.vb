@@ -125,4 +125,139 @@ Public Class FileTests
                End Sub)
     End Sub
 
+    ' J38: File > Save writes the spectrum with its header; opening the saved file gives the same data and fields.
+    <Fact>
+    Public Sub SavedSpectrumReopensWithTheSameData()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   InFolder(dir, Sub()
+                                     main.OpenFile(dir, "ruby01.txt")
+                                     Dim x = PlotX(main, 0), y = PlotY(main, 0)
+                                     main.SaveSpectrumToolStripMenuItem.PerformClick()
+                                     Dim form = Ui.OpenForm(Of SaveSpectrum)()
+                                     Assert.Equal("ruby01", form.TextBoxFileName.Text)
+                                     Assert.Equal("Ruby", form.TextBoxMaterial.Text)
+                                     form.TextBoxFileName.Text = "ruby02"
+                                     form.TextBoxWeight.Text = "1,25"
+                                     form.Button1.PerformClick()
+                                     Ui.Wait(300)
+                                     Dim text = File.ReadAllText(Path.Combine(dir, "ruby02.txt"))
+                                     Assert.Contains("# Material=Ruby" & vbCrLf, text)
+                                     Assert.Contains("# Weight=1.25" & vbCrLf, text)
+                                     Assert.EndsWith("#EOF" & vbCrLf, text)
+
+                                     main.OpenFile(dir, "ruby02.txt")
+                                     Assert.Equal(x, PlotX(main, 0))
+                                     Assert.Equal(y, PlotY(main, 0))
+                                     Assert.Equal("ruby02.txt", main.Label59.Text)
+                                     Assert.Equal("Ruby", main.Label49.Text)
+                                     Assert.Equal("1.25", main.Label62.Text)
+                                     Assert.Equal("test stone", main.TextBox3.Text)
+                                 End Sub)
+               End Sub)
+    End Sub
+
+    ' J38: a file name holding a path character is refused and nothing is written.
+    <Fact>
+    Public Sub SaveRefusesAPathCharacterInTheName()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   InFolder(dir, Sub()
+                                     main.OpenFile(dir, "ruby01.txt")
+                                     main.SaveSpectrumToolStripMenuItem.PerformClick()
+                                     Dim form = Ui.OpenForm(Of SaveSpectrum)()
+                                     form.TextBoxFileName.Text = "a/b"
+                                     Ui.Messages.Clear()
+                                     form.Button1.PerformClick()
+                                     Ui.Wait(300)
+                                     Assert.StartsWith("Filename can not contain", Ui.Messages.Single())
+                                     Assert.Single(Directory.GetFiles(dir))
+                                     form.Close()
+                                 End Sub)
+               End Sub)
+    End Sub
+
+    ' J40: File > Import > GL Raman opens the Import form, which reads a GL Raman .rruff file when that type is allowed.
+    <Fact>
+    Public Sub ImportReadsAGLRamanFile()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   Dim file = WriteLines(Path.Combine(dir, "gl.rruff"), Points().Select(Function(p) p.X & "," & p.Y))
+                   Dim old = Module1.AllowGLRamanFiles
+                   Try
+                       Module1.AllowGLRamanFiles = True
+                       main.GLRamanToolStripMenuItem.PerformClick()
+                       Dim form = Ui.OpenForm(Of Import)()
+                       form.TextBox1.Text = file
+                       form.Button2.PerformClick()
+                       Assert.Equal(300, PlotX(main, 0).Length)
+                       Assert.Equal(1000.0, PlotX(main, 0)(160))
+                       Assert.Equal(532.2, Module1.CurrentSpectrumLaserWavelength)
+                       Assert.Equal("gl.rruff", main.Label59.Text)
+                       Assert.Null(Ui.OpenForm(Of Import)())
+                   Finally
+                       Module1.AllowGLRamanFiles = old
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J39: the panel's Export button writes the spectrum for CrystalSleuth in its folder and starts it on that file.
+    <Fact>
+    Public Sub ExportWritesTheSpectrumForCrystalSleuth()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   Dim cs = Path.Combine(dir, "CrystalSleuth")
+                   Directory.CreateDirectory(Path.Combine(cs, "RazorSoft"))
+                   ' A stand-in for the CrystalSleuth program that notes the file it was started on.
+                   File.WriteAllText(Path.Combine(cs, "crystalsleuth.exe"), "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & cs & "/started.txt""" & vbLf)
+                   Process.Start("chmod", "+x " & Path.Combine(cs, "crystalsleuth.exe")).WaitForExit()
+                   Dim ini As New IniFile(App_Path() & "\QuavaLia.ini")
+                   Dim old = ini.GetString("Settings", "CrystalSleuthInstallationFolder", "(none)")
+                   Try
+                       ini.WriteString("Settings", "CrystalSleuthInstallationFolder", cs)
+                       main.OpenFile(dir, "ruby01.txt")
+                       main.Button3.PerformClick()
+                       Dim lines = File.ReadAllLines(Path.Combine(cs, "RazorSoft", "new.rruff"))
+                       Assert.Equal(300, lines.Length)
+                       Assert.Equal(PlotX(main, 0)(160) & "," & PlotY(main, 0)(160), lines(160))
+                       Dim until = Now.AddSeconds(5)
+                       While Not File.Exists(Path.Combine(cs, "started.txt")) And Now < until
+                           Ui.Wait(100)
+                       End While
+                       Assert.Equal(Path.Combine(cs, "RazorSoft", "new.rruff"), File.ReadAllText(Path.Combine(cs, "started.txt")))
+                   Finally
+                       ini.WriteString("Settings", "CrystalSleuthInstallationFolder", old)
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J39: without CrystalSleuth in the folder set, the export says so and writes nothing.
+    <Fact>
+    Public Sub ExportWithoutCrystalSleuthSaysSo()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   Dim ini As New IniFile(App_Path() & "\QuavaLia.ini")
+                   Dim old = ini.GetString("Settings", "CrystalSleuthInstallationFolder", "(none)")
+                   Try
+                       ini.WriteString("Settings", "CrystalSleuthInstallationFolder", dir)
+                       main.OpenFile(dir, "ruby01.txt")
+                       Ui.Messages.Clear()
+                       main.ExportToCrystalSleuthToolStripMenuItem1.PerformClick()
+                       Ui.Wait(300)
+                       Assert.StartsWith("CrystalSleuth software was not found.", Ui.Messages.Single())
+                   Finally
+                       ini.WriteString("Settings", "CrystalSleuthInstallationFolder", old)
+                   End Try
+               End Sub)
+    End Sub
+
 End Class
