@@ -342,7 +342,7 @@ Public Class CopyImage
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The bitmap goes to disk first and is reloaded by iTextSharp from that path
                 ' below. Both paths must stay the same.
-                bm.Save(App_Path() & "\Tools\tpmimg.png", System.Drawing.Imaging.ImageFormat.Png)
+                bm.Save(App_Path() & "/Tools/tpmimg.png", System.Drawing.Imaging.ImageFormat.Png)
                 ' 842 x 595 points is A4 landscape. With margins of 20 left and right, 42 top and
                 ' 35 bottom, the usable area is 802 x 518 points.
                 Dim Doc As iTextSharp.text.Document = New iTextSharp.text.Document(New iTextSharp.text.RectangleReadOnly(842, 595), 20, 20, 42, 35)
@@ -351,7 +351,7 @@ Public Class CopyImage
                     Dim fs As String = SaveFileDialog1.FileName
                     pdfwriter = iTextSharp.text.pdf.PdfWriter.GetInstance(Doc, New FileStream(fs, FileMode.Create))
                     Doc.Open()
-                    Dim imageURL As String = App_Path() & "\Tools\tpmimg.png"
+                    Dim imageURL As String = App_Path() & "/Tools/tpmimg.png"
                     Dim jpg As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(imageURL)
                     jpg.SpacingBefore = 30.0F
                     jpg.SpacingAfter = 1.0F

@@ -21,7 +21,7 @@ Module ModulePrint
         Dim bmp As Bitmap = CType(Scan.ScatterGraph1.ToImage(), Bitmap)
         ' This PNG in Tools is overwritten on each call and read back below to place the chart in
         ' the report.
-        bmp.Save(App_Path() & "\Tools\tpmimg.png", Imaging.ImageFormat.Png)
+        bmp.Save(App_Path() & "/Tools/tpmimg.png", Imaging.ImageFormat.Png)
 
 
         'Initialize document
@@ -115,7 +115,7 @@ Module ModulePrint
             info1table.AddCell(pdfCell)
 
             'Add things to document
-            Dim filePath As String = App_Path() & "\Tools\tpmimg.png"
+            Dim filePath As String = App_Path() & "/Tools/tpmimg.png"
             Dim Pic As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(filePath)
             ' At 540 pt wide the chart fits inside the 555 pt between the margins.
             Pic.ScaleAbsolute(540, 405)

@@ -299,7 +299,7 @@ Partial Public Class Scan
         ScatterGraph1.ToClipboard()
         ' The file is written to the images subfolder as BS plus the reference text. Image.Save
         ' does not create that folder, so it must already exist.
-        ScatterGraph1.ToImage.Save(MySpectraFolder + "/images/BS" + LinkLabel1.Text + ".png")
+        ScatterGraph1.ToImage.Save(Replace(MySpectraFolder, "\", "/") + "/images/BS" + LinkLabel1.Text + ".png")
         CType(ScatterGraph1.Plots(1), NationalInstruments.UI.Plot).LineColor = spectrumcolor
         ScatterGraph1.BackColor = backgroundColor
         ScatterGraph1.CaptionForeColor = headertextcolor

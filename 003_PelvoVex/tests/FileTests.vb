@@ -260,4 +260,112 @@ Public Class FileTests
                End Sub)
     End Sub
 
+    ' J41: File > Print writes the PDF report holding the sample's data and the graph.
+    <Fact>
+    Public Sub PrintWritesAReportWithDataAndGraph()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   main.OpenFile(dir, "ruby01.txt")
+                   Dim pdf = Path.Combine(App_Path(), "Tools", "tpmpdf.pdf")
+                   If File.Exists(pdf) Then File.Delete(pdf)
+                   Dim size = main.ScatterGraph1.Size
+                   main.PrintToolStripMenuItem.PerformClick()
+                   Assert.Equal(size, main.ScatterGraph1.Size)
+                   Dim text = Tool("pdftotext", "-layout """ & pdf & """ -")
+                   Assert.Contains("ruby01.txt", text)
+                   Assert.Contains("Ruby", text)
+                   Assert.Contains("test stone", text)
+                   Assert.Contains("1000 ms", text)
+                   ' The graph is in the PDF as an 800 x 600 image.
+                   Assert.Matches("\b800\s+600\b", Tool("pdfimages", "-list """ & pdf & """"))
+               End Sub)
+    End Sub
+
+    Private Shared Function Tool(name As String, args As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(name, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output
+    End Function
+
+    ' J42: Edit > Create Image saves the graph as an image file of the size chosen in the form.
+    <Fact>
+    Public Sub CreateImageSavesTheGraphAsPng()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   main.OpenFile(dir, "ruby01.txt")
+                   Dim size = main.ScatterGraph1.Size
+                   main.CopyGraphImageToClipboardToolStripMenuItem.PerformClick()
+                   Dim form = Ui.OpenForm(Of CopyImage)()
+                   form.RadioButtonSizeMini.Checked = True
+                   Dim png = Path.Combine(dir, "graph.png")
+                   AnswerFileDialog(png)
+                   form.Button4.PerformClick()
+                   Using image = New Bitmap(png)
+                       Assert.Equal(New Size(400, 300), image.Size)
+                       ' The spectrum's line is drawn: the image is not one colour.
+                       Dim colours As New HashSet(Of Integer)
+                       For x = 0 To 399 Step 3
+                           For y = 0 To 299 Step 3
+                               colours.Add(image.GetPixel(x, y).ToArgb())
+                           Next
+                       Next
+                       Assert.True(colours.Count > 2)
+                   End Using
+                   Assert.Equal(size, main.ScatterGraph1.Size)
+                   Assert.Null(Ui.OpenForm(Of CopyImage)())
+               End Sub)
+    End Sub
+
+    ' J45: Admin > Make Image for website saves the graph in the images folder of My Spectra.
+    <Fact>
+    Public Sub WebsiteImageIsSavedInTheImagesFolder()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   Directory.CreateDirectory(Path.Combine(dir, "images"))
+                   main.OpenFile(dir, "ruby01.txt")
+                   Dim old = Module1.MySpectraFolder
+                   Dim colour = main.ScatterGraph1.BackColor
+                   Try
+                       ' Joined with a backslash, as the default settings join the program folder and MySpectra.
+                       Module1.MySpectraFolder = Path.GetDirectoryName(dir) & "\" & Path.GetFileName(dir)
+                       main.MakeImageForWebsiteToolStripMenuItem.PerformClick()
+                   Finally
+                       Module1.MySpectraFolder = old
+                   End Try
+                   Using image = New Bitmap(Path.Combine(dir, "images", "BS" & main.LinkLabel1.Text & ".png"))
+                       Assert.Equal(main.ScatterGraph1.Size, image.Size)
+                       Assert.Equal(Color.WhiteSmoke.ToArgb(), image.GetPixel(2, 2).ToArgb())
+                   End Using
+                   Assert.Equal(colour, main.ScatterGraph1.BackColor)
+               End Sub)
+    End Sub
+
+    ' J43: Edit > Copy Data to Clipboard puts the spectrum on the clipboard as "x,y" lines, and the
+    ' "for Excel" item as tab-separated columns.
+    <Fact>
+    Public Sub CopyDataPutsTheSpectrumOnTheClipboard()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   MagiFile(dir, "ruby01.txt")
+                   main.OpenFile(dir, "ruby01.txt")
+                   Dim x = PlotX(main, 0), y = PlotY(main, 0)
+                   main.CopyToolStripMenuItem.PerformClick()
+                   Dim lines = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                   Assert.Equal(x.Length, lines.Length)
+                   Assert.Equal(x(160) & "," & y(160), lines(160))
+
+                   main.CopyDataToClipboardforExcelToolStripMenuItem.PerformClick()
+                   lines = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                   Assert.Equal(x(160) & vbTab & y(160), lines(160))
+               End Sub)
+    End Sub
+
 End Class
