@@ -368,4 +368,80 @@ Public Class FileTests
                End Sub)
     End Sub
 
+    Private Shared Function Items(main As Scan) As List(Of String)
+        Return main.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList()
+    End Function
+
+    Private Shared Sub SelectItem(main As Scan, text As String)
+        main.ListView1.SelectedItems.Clear()
+        main.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = text).Selected = True
+    End Sub
+
+    ' J44: on the Files tab, refresh the list, make a folder, copy a spectrum into it, and delete the copy.
+    <Fact>
+    Public Sub MySpectraFolderRefreshNewFolderCopyPasteDelete()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   Dim file = MagiFile(dir, "ruby01.txt")
+                   InFolder(dir, Sub()
+                                     main.TabControl1.SelectedTab = main.TabPage4
+                                     main.Button9.PerformClick()
+                                     Assert.Equal({"..", "ruby01.txt"}, Items(main))
+
+                                     main.CreateNewFolderToolStripMenuItem.PerformClick()
+                                     Dim form = Ui.OpenForm(Of PelvoVex.NewFolder)()
+                                     form.TextBox1.Text = "Rubies"
+                                     form.Button1.PerformClick()
+                                     Assert.True(Directory.Exists(Path.Combine(dir, "Rubies")))
+                                     Assert.Equal({"..", "Rubies", "ruby01.txt"}, Items(main))
+
+                                     SelectItem(main, "ruby01.txt")
+                                     main.CopyToolStripMenuItem1.PerformClick()
+                                     ' A double click on the folder opens it.
+                                     SelectItem(main, "Rubies")
+                                     GetType(Scan).GetMethod("ListView1_DoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main.ListView1, EventArgs.Empty})
+                                     Assert.Equal({".."}, Items(main))
+                                     main.PasteToolStripMenuItem.PerformClick()
+                                     Dim copy = Path.Combine(dir, "Rubies", "ruby01.txt")
+                                     Assert.Equal(IO.File.ReadAllText(file), IO.File.ReadAllText(copy))
+                                     Assert.Equal({"..", "ruby01.txt"}, Items(main))
+
+                                     SelectItem(main, "ruby01.txt")
+                                     Ui.Answer = DialogResult.Yes
+                                     Try
+                                         main.DeleteFileToolStripMenuItem.PerformClick()
+                                     Finally
+                                         Ui.Answer = DialogResult.OK
+                                     End Try
+                                     Assert.False(IO.File.Exists(copy))
+                                     Assert.True(IO.File.Exists(file))
+                                     Assert.Equal({".."}, Items(main))
+                                     main.TabControl1.SelectTab(0)
+                                 End Sub)
+               End Sub)
+    End Sub
+
+    ' J44: a folder that holds files is not deleted.
+    <Fact>
+    Public Sub DeleteRefusesAFolderThatHoldsFiles()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = NewFolder()
+                   Directory.CreateDirectory(Path.Combine(dir, "Rubies"))
+                   MagiFile(Path.Combine(dir, "Rubies"), "ruby01.txt")
+                   InFolder(dir, Sub()
+                                     main.TabControl1.SelectedTab = main.TabPage4
+                                     main.Button9.PerformClick()
+                                     SelectItem(main, "Rubies")
+                                     Ui.Messages.Clear()
+                                     main.DeleteFileToolStripMenuItem.PerformClick()
+                                     Ui.Wait(300)
+                                     Assert.Equal("There is 1 subfolders and/or files in the folder. Only empty folders can be deleted.", Ui.Messages.Single())
+                                     Assert.True(IO.File.Exists(Path.Combine(dir, "Rubies", "ruby01.txt")))
+                                     main.TabControl1.SelectTab(0)
+                                 End Sub)
+               End Sub)
+    End Sub
+
 End Class
