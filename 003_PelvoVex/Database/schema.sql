@@ -175,10 +175,10 @@ CREATE TABLE MS (
     SetName TEXT COLLATE NOCASE,
     ShowOrder INT,
     Active YESNO NOT NULL ON CONFLICT REPLACE DEFAULT 0,
-    DefaultNormalizeMin DOUBLE,
-    DefaultNormalizeMax DOUBLE,
-    DefaultTrimMin DOUBLE,
-    DefaultTrimMax DOUBLE,
+    DefaultNormalizeMin DOUBLE DEFAULT 0,
+    DefaultNormalizeMax DOUBLE DEFAULT 0,
+    DefaultTrimMin DOUBLE DEFAULT 0,
+    DefaultTrimMax DOUBLE DEFAULT 0,
     UseSavGol YESNO NOT NULL ON CONFLICT REPLACE DEFAULT 0
 );
 

@@ -1,0 +1,167 @@
+Imports PelvoVex
+
+''' <summary>Colour and UV-Vis-NIR jobs, run through the program's own menus, forms and routines.</summary>
+Public Class ColourTests
+
+    ''' <summary>The program's default form instances (they belong to the UI thread, so they are fetched there).</summary>
+    Private Shared ReadOnly Property Forms As Global.PelvoVex.My.MyProject.MyForms
+        Get
+            Return Global.PelvoVex.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Puts a spectrum (x from, to, step; y of x) into plot 0 of the main graph as the current spectrum.</summary>
+    Private Shared Sub ShowSpectrum(main As PelvoVex.Scan, type As Integer, first As Double, last As Double, stepNm As Double, y As Func(Of Double, Double))
+        Dim xs As New List(Of Double)
+        Dim ys As New List(Of Double)
+        Dim x = first
+        While x <= last + 0.000001
+            xs.Add(x)
+            ys.Add(y(x))
+            x += stepNm
+        End While
+        main.ScatterGraph1.Plots(0).ClearData()
+        main.ScatterGraph1.Plots(0).PlotXY(xs.ToArray(), ys.ToArray())
+        Module1.CurrentSpectrumType = type
+        Module1.CurrentSpectrumExists = True
+        Module1.PrimarySpectrum = 0
+    End Sub
+
+    ''' <summary>J56: a transmission spectrum that lets little blue through is yellow: L*a*b* on CIEForm.</summary>
+    <Fact>
+    Public Sub ColourAnalysisShowsLabOfTheSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim oldType = Module1.CurrentSpectrumType
+                   Try
+                       ShowSpectrum(main, 4, 360, 800, 2, Function(x) If(x < 490, 20.0, 90.0))
+                       main.ColorAnalysisToolStripMenuItem1.PerformClick()
+                       Ui.Wait(300)
+                       Dim f = Ui.OpenForm(Of PelvoVex.CIEForm)()
+                       Assert.NotNull(f)
+                       Dim L = CDbl(f.LabelL.Text), a = CDbl(f.Labela.Text), b = CDbl(f.Labelb.Text)
+                       Assert.InRange(L, 80, 99)
+                       Assert.InRange(b, 30, 120)
+                       Assert.Equal(Math.Sqrt(a * a + b * b), CDbl(f.LabelC.Text), 2)
+                       Assert.InRange(CDbl(f.LabelH.Text), 70, 110)
+                       Assert.Contains("Yellow", f.LabelHWord.Text)
+                       f.Close()
+                   Finally
+                       Module1.CurrentSpectrumType = oldType
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J56 rule: a Raman spectrum is refused with the code's message.</summary>
+    <Fact>
+    Public Sub ColourAnalysisRefusesARamanSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim oldType = Module1.CurrentSpectrumType
+                   Try
+                       ShowSpectrum(main, 1, 200, 2000, 10, Function(x) 100)
+                       Ui.Messages.Clear()
+                       main.ColorAnalysisToolStripMenuItem1.PerformClick()
+                       Ui.Wait(300)
+                       Assert.Contains("Color Analysis requires absorption or transmission spectrum.", Ui.Messages)
+                   Finally
+                       Module1.CurrentSpectrumType = oldType
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J57: a new master set is made and saved in DiaColorMasterSets/DiaColorMasterSet, two master stones get
+    ''' their spectra imported from the graph, and DiaColor grades the spectrum in the graph between them.
+    ''' </summary>
+    <Fact>
+    Public Sub DiamondColourGradingAgainstAMasterSet()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim oldDb = Module1.DiaColorDatabase
+                   Dim db = IO.Path.Combine(IO.Path.GetTempPath(), "pv-diacolor-" & Guid.NewGuid().ToString("N") & ".accdb")
+                   IO.File.Copy(IO.Path.Combine(Module1.App_Path(), "QuavaLia.accdb"), db)
+                   Module1.DiaColorDatabase = db
+                   Try
+                       main.DiamondColorGradingToolStripMenuItem2.PerformClick()
+                       Ui.Wait(300)
+                       Forms.DiaColor.Button3.PerformClick()
+                       Ui.Wait(300)
+                       Forms.DiaColorMasterSets.btnNew.PerformClick()
+                       Ui.Wait(300)
+                       Dim editor = Forms.DiaColorMasterSet
+                       Dim setId = CInt(editor.txtMasterSetID.Text)
+                       editor.txtMasterSetName.Text = "Test masters"
+                       editor.NumericUpDownTrimMin.Value = 400
+                       editor.NumericUpDownTrimMax.Value = 450
+                       editor.NumericUpDownNormMin.Value = 700
+                       editor.NumericUpDownNormMax.Value = 750
+                       editor.CheckBoxVisible.Checked = True
+                       editor.Button1.PerformClick()
+                       Ui.Wait(300)
+
+                       ' The program has no button that adds master stones; they are rows of MSStones.
+                       Dim cn As New ADODB.Connection
+                       cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & db & ";"
+                       cn.Open()
+                       Dim com As New ADODB.Command
+                       com.ActiveConnection = cn
+                       com.CommandText = "INSERT INTO MSStones (SetID, ShowOrder, Stone, Position, Weight) VALUES (?, ?, ?, ?, ?)"
+                       com.Execute(, New Object() {setId, 1, "E", "1", 0.5})
+                       com.Execute(, New Object() {setId, 2, "H", "2", 0.6})
+                       cn.Close()
+
+                       For row = 0 To 1
+                           Dim level = If(row = 0, 0.1, 0.5)
+                           Dim sets = Forms.DiaColorMasterSets
+                           sets.MasterSetListGrid.CurrentCell = sets.MasterSetListGrid.Rows(sets.MasterSetListGrid.Rows.Count - 1).Cells(1)
+                           sets.btnEdit.PerformClick()
+                           Ui.Wait(300)
+                           editor = Forms.DiaColorMasterSet
+                           Assert.Equal("Test masters", editor.txtMasterSetName.Text)
+                           Assert.Equal(2, editor.MasterStoneList.Rows.Count)
+                           editor.MasterStoneList.CurrentCell = editor.MasterStoneList.Rows(row).Cells(1)
+                           ShowSpectrum(main, 3, 380, 800, 5, Function(x) If(x <= 460, level, 0.05))
+                           editor.Button2.PerformClick()
+                           editor.Button6.PerformClick()
+                           Ui.Wait(200)
+                       Next
+                       Forms.DiaColorMasterSets.Button6.PerformClick()
+                       Ui.Wait(300)
+
+                       Dim grading = Forms.DiaColor
+                       Assert.Equal("Test masters", grading.ComboBoxMasterSet.Text)
+                       Assert.Equal(2, grading.ListView1.Items.Count)
+                       Assert.Equal("0.0500", grading.ListView1.Items(0).SubItems(3).Text)
+                       ShowSpectrum(main, 3, 380, 800, 5, Function(x) If(x <= 460, 0.2, 0.05))
+                       grading.Button1.PerformClick()
+                       Assert.Contains("Color value 0.1500", grading.LabelResult.Text)
+                       Assert.Contains("Grade: E (between E and H)", grading.LabelResult.Text)
+                       grading.Close()
+                   Finally
+                       Module1.DiaColorDatabase = oldDb
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J57 rule: grading with no spectrum open gives the code's message.</summary>
+    <Fact>
+    Public Sub DiamondColourGradingNeedsASpectrum()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim old = Module1.CurrentSpectrumExists
+                   Try
+                       main.DiamondColorGradingToolStripMenuItem2.PerformClick()
+                       Ui.Wait(300)
+                       Module1.CurrentSpectrumExists = False
+                       Ui.Messages.Clear()
+                       Forms.DiaColor.Button1.PerformClick()
+                       Assert.Contains("Open or acquire an absorption spectrum first and then try again.", Ui.Messages)
+                       Forms.DiaColor.Close()
+                   Finally
+                       Module1.CurrentSpectrumExists = old
+                   End Try
+               End Sub)
+    End Sub
+
+End Class
