@@ -164,4 +164,133 @@ Public Class ColourTests
                End Sub)
     End Sub
 
+    ''' <summary>A two-column spectrum file (nm, counts per second) in a temp folder.</summary>
+    Private Shared Function SpectrumFile(name As String, y As Func(Of Double, Double)) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "pv-colour-" & name & ".txt")
+        Dim lines As New List(Of String)
+        For nm = 300 To 1100 Step 2
+            lines.Add(nm.ToString(Globalization.CultureInfo.InvariantCulture) & " " & y(nm).ToString("R", Globalization.CultureInfo.InvariantCulture))
+        Next
+        IO.File.WriteAllLines(path, lines)
+        Return path
+    End Function
+
+    ''' <summary>Lamp light reaching the detector with the sample chamber empty: a smooth hump, counts per second.</summary>
+    Private Shared Function Lamp(nm As Double) As Double
+        Return 200000 * Math.Exp(-((nm - 650) / 300) ^ 2)
+    End Function
+
+    Private Shared ReadOnly WrapperField As Reflection.FieldInfo = GetType(PelvoVex.Scan).GetField("wrapper")
+
+    ''' <summary>
+    ''' Runs body in UV-Vis-NIR mode with a simulated MAGA spectrometer (USB2000+), connected as InitializeSpectrometer
+    ''' leaves it after a good licence key (the key check itself stays in force and is not run), then puts the
+    ''' Raman state back.
+    ''' </summary>
+    Private Shared Sub InUvnMode(body As Action(Of PelvoVex.Scan))
+        Dim main = Ui.StartProgram()
+        Dim oldWrapper = WrapperField.GetValue(Nothing)
+        Dim old = (Module1.SoftwareMode, Module1.ConnectedSpectrometer, Module1.ConnectedSpectrometerModel, Module1.Hardware,
+                   Module1.FirstPixelOfTheSpectrometer, Module1.LastPixelOfTheSpectrometer, main.NumericUpDownAverages.Value, main.NumericUpDownIntTime.Value)
+        Dim oldEnv = {"PELVOVEX_SPECTROMETER_MODEL", "PELVOVEX_SPECTROMETER_SERIAL", "PELVOVEX_SPECTRUM_FILE"}.Select(Function(v) Environment.GetEnvironmentVariable(v)).ToArray()
+        Try
+            Environment.SetEnvironmentVariable("PELVOVEX_SPECTROMETER_MODEL", "USB2000+")
+            Environment.SetEnvironmentVariable("PELVOVEX_SPECTROMETER_SERIAL", "MAGA00001")
+            Dim w As Object = Activator.CreateInstance(WrapperField.FieldType)
+            w.openAllSpectrometers()
+            WrapperField.SetValue(Nothing, w)
+            Module1.SoftwareMode = "UVN"
+            Module1.spectrometerIndex = 0
+            Module1.ConnectedSpectrometer = CStr(w.getSerialNumber(0))
+            Module1.ConnectedSpectrometerModel = CStr(w.getName(0))
+            Module1.Hardware = "MAGI SelladexSphere"
+            Module1.UVNMinWavelenght = 360
+            Module1.UVNMaxWavelenght = 1000
+            Module1.FirstPixelOfTheSpectrometer = 25
+            Module1.LastPixelOfTheSpectrometer = 2047
+            Module1.UVOption = False
+            Module1.UseUVOption = False
+            Module1.UVVisNirPreScanTreshold = 200
+            Module1.UVVisNirLightSourceStabilizationTime = 10
+            Module1.UVVisNirLongLightSourceStabilizationTime = 10
+            Module1.UVCutout = 2.1
+            main.NumericUpDownIntTime.Minimum = 1
+            main.NumericUpDownIntTime.Value = 10
+            main.NumericUpDownAverages.Value = 3
+            w.setIntegrationTime(0, 10000)
+            w.setScansToAverage(0, 1)
+            Module1.LinearityCorrectedSaturationLevelSafetyFactor = 0.87
+            Module1.CalculateSaturationTreshold()
+            Module1.SpectrometerScale = w.getWavelengths(0)
+            Module1.SpectrometerPixelCount = UBound(Module1.SpectrometerScale)
+            Module1.EnableAllSpectrometerRelatedControls()
+            body(main)
+        Finally
+            WrapperField.SetValue(Nothing, oldWrapper)
+            Module1.SoftwareMode = old.Item1
+            Module1.ConnectedSpectrometer = old.Item2
+            Module1.ConnectedSpectrometerModel = old.Item3
+            Module1.Hardware = old.Item4
+            Module1.FirstPixelOfTheSpectrometer = old.Item5
+            Module1.LastPixelOfTheSpectrometer = old.Item6
+            main.NumericUpDownAverages.Value = old.Item7
+            main.NumericUpDownIntTime.Value = old.Item8
+            For i = 0 To 2
+                Environment.SetEnvironmentVariable({"PELVOVEX_SPECTROMETER_MODEL", "PELVOVEX_SPECTROMETER_SERIAL", "PELVOVEX_SPECTRUM_FILE"}(i), oldEnv(i))
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds (or the time is up).</summary>
+    Private Shared Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
+        Dim until = Now.AddSeconds(seconds)
+        While Not condition()
+            If Now > until Then Return False
+            Ui.Wait(100)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>The value of plot 0 of the main graph nearest the wavelength.</summary>
+    Private Shared Function PlotValueAt(main As PelvoVex.Scan, nm As Double) As Double
+        Dim xs As Double() = main.ScatterGraph1.Plots(0).GetXData()
+        Dim ys As Double() = main.ScatterGraph1.Plots(0).GetYData()
+        Dim best = 0
+        For i = 1 To xs.Length - 1
+            If Math.Abs(xs(i) - nm) < Math.Abs(xs(best) - nm) Then best = i
+        Next
+        Return ys(best)
+    End Function
+
+    ''' <summary>
+    ''' J22/J23: the AutoScan wizard takes the light source (pre-scan, dark, source scan), then the sample (a filter
+    ''' that lets 10 % through around 550 nm), and shows the sample's absorbance: 1 at 550 nm, 0 where it lets all through.
+    ''' </summary>
+    <Fact>
+    Public Sub UvnAutoScanShowsTheSampleAbsorbance()
+        Ui.Run(Sub()
+                   InUvnMode(Sub(main)
+                                 Module1.UVNWizPreviousSourceSpectrumExists = False
+                                 Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("lamp", AddressOf Lamp))
+                                 main.AutoScanUVVisNirToolStripMenuItem.PerformClick()
+                                 Ui.Wait(300)
+                                 Dim wiz = Forms.UVNWiz
+                                 wiz.TrimMin.Value = 400
+                                 wiz.TrimMax.Value = 900
+                                 wiz.RadioButtonABS.Checked = True
+                                 wiz.Button2.PerformClick()
+                                 Assert.Equal(1, Module1.UVNWizStage)
+                                 wiz.Button2.PerformClick()
+                                 Assert.True(WaitFor(Function() Module1.UVNWizStage = 5 OrElse Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
+                                 Assert.True(Module1.UVNWizPreviousSourceSpectrumExists)
+                                 Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("sample", Function(nm) Lamp(nm) * If(Math.Abs(nm - 550) <= 20, 0.1, 1.0)))
+                                 wiz.Button2.PerformClick()
+                                 Assert.True(WaitFor(Function() Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
+                                 Assert.Equal(3, Module1.CurrentSpectrumType)
+                                 Assert.Equal(1.0, PlotValueAt(main, 550), 1)
+                                 Assert.Equal(0.0, PlotValueAt(main, 750), 1)
+                             End Sub)
+               End Sub)
+    End Sub
+
 End Class
