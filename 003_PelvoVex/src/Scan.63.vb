@@ -232,7 +232,7 @@ Partial Public Class Scan
         'Find range maximum and Use it for calculating "Precision parameter" for SPAM
 
         NumMath = New SPAM.NETNumericalMethods()
-        MaxX = dataArrayX(NumMath.findLargestElement(dataArrayX))
+        MaxX = dataArray(NumMath.findLargestElement(dataArray))
         NumMath.Dispose()
 
         ' Plot 5 is used as scratch space: its earlier data is discarded and it is hidden before
@@ -253,8 +253,8 @@ Partial Public Class Scan
         ArrayY = ScatterGraph1.Plots(5).GetYData
         ArrayX = ScatterGraph1.Plots(5).GetXData
 
-        ' The search precision is one hundredth of the largest X in the full plot. Example: MaxX =
-        ' 800 gives 8.
+        ' The finder's baseline is one hundredth of the largest value in the full plot, as in the
+        ' other peak searches. Example: MaxX = 0.8 gives 0.008.
         Dim Precision As Double = (MaxX / 100) * 1.0
         NewPeak = 1
         Dim NewPeakType As Integer = 3

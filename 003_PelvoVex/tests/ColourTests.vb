@@ -168,7 +168,7 @@ Public Class ColourTests
     Private Shared Function SpectrumFile(name As String, y As Func(Of Double, Double)) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "pv-colour-" & name & ".txt")
         Dim lines As New List(Of String)
-        For nm = 300 To 1100 Step 2
+        For nm = 300.0 To 1100.0 Step 0.5
             lines.Add(nm.ToString(Globalization.CultureInfo.InvariantCulture) & " " & y(nm).ToString("R", Globalization.CultureInfo.InvariantCulture))
         Next
         IO.File.WriteAllLines(path, lines)
@@ -289,6 +289,62 @@ Public Class ColourTests
                                  Assert.Equal(3, Module1.CurrentSpectrumType)
                                  Assert.Equal(1.0, PlotValueAt(main, 550), 1)
                                  Assert.Equal(0.0, PlotValueAt(main, 750), 1)
+                             End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>J22 rule: the wizard refuses a wavelength range that ends below its start.</summary>
+    <Fact>
+    Public Sub UvnAutoScanRefusesAnEmptyRange()
+        Ui.Run(Sub()
+                   InUvnMode(Sub(main)
+                                 main.AutoScanUVVisNirToolStripMenuItem.PerformClick()
+                                 Ui.Wait(300)
+                                 Dim wiz = Forms.UVNWiz
+                                 wiz.TrimMin.Value = 900
+                                 wiz.TrimMax.Value = 400
+                                 Ui.Messages.Clear()
+                                 wiz.Button2.PerformClick()
+                                 Assert.Contains("The end of the wavelength range must be above its start.", Ui.Messages)
+                                 Assert.Equal(0, Module1.UVNWizStage)
+                                 wiz.Close()
+                             End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J23 and J20: the light source is scanned (Scan source), then colourless diamond screening runs the pre-scan,
+    ''' dark and sample scans of a stone with the N3 absorption line at 415 nm and finds it.
+    ''' </summary>
+    <Fact>
+    Public Sub N3ScreeningFindsTheN3Line()
+        Ui.Run(Sub()
+                   InUvnMode(Sub(main)
+                                 Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("lamp", AddressOf Lamp))
+                                 Module1.UVNWizPreviousSourceSpectrumExists = False
+                                 main.ScanSourceToolStripMenuItem_Click(main, EventArgs.Empty)
+                                 Assert.True(WaitFor(Function() Module1.UVNWizPreviousSourceSpectrumExists AndAlso Not Forms.Full.IsHandleCreated, 30))
+                                 Assert.True(Module1.UvVisNirSpectrum(1000, 2) > 0)
+                                 Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("n3", Function(nm) Lamp(nm) * (1 - 0.6 * Math.Exp(-((nm - 415.2) / 2.5) ^ 2))))
+                                 main.ColorlessDiamondScreeningToolStripMenuItem.PerformClick()
+                                 Dim wiz = Forms.UVNDiamondN3Wiz
+                                 Assert.True(WaitFor(Function() wiz.Button1.Enabled, 60), wiz.LabelResult.Text)
+                                 Assert.StartsWith("N3 absorption peak at 415 nm detected.", wiz.LabelResult.Text)
+                                 Assert.InRange(PlotValueAt(main, 415.2) - PlotValueAt(main, 405), 0.25, 0.5)
+                                 wiz.Close()
+                             End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>J20 rule: screening needs a recorded light source spectrum.</summary>
+    <Fact>
+    Public Sub N3ScreeningNeedsALightSourceSpectrum()
+        Ui.Run(Sub()
+                   InUvnMode(Sub(main)
+                                 Module1.UVNWizPreviousSourceSpectrumExists = False
+                                 main.ColorlessDiamondScreeningToolStripMenuItem.PerformClick()
+                                 Assert.StartsWith("No light source spectrum has been recorded.", Forms.UVNDiamondN3Wiz.LabelResult.Text)
+                                 Forms.UVNDiamondN3Wiz.Close()
                              End Sub)
                End Sub)
     End Sub
