@@ -349,4 +349,36 @@ Public Class ColourTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' J21: DiaGuard shows its instructions (UVTransStart); Start calibrates on the empty stage, and a stone that
+    ''' lets 1 % of the indicator light through passes the UV transparency test.
+    ''' </summary>
+    <Fact>
+    Public Sub DiaGuardPassesAUvTransparentStone()
+        Ui.Run(Sub()
+                   InUvnMode(Sub(main)
+                                 Dim ini As New PelvoVex.IniFile(Module1.App_Path() & "\QuavaLia.ini")
+                                 Dim oldTip = ini.GetString("Tips", "ShowTipDiaGuard", "True")
+                                 Dim indicator = Function(nm As Double) If((nm > 540 And nm < 558) Or (nm > 578 And nm < 598) Or (nm > 615 And nm < 630), 100000.0, 0.0)
+                                 Try
+                                     ini.WriteString("Tips", "ShowTipDiaGuard", "True")
+                                     Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("indicator", indicator))
+                                     main.DiaGuardTypeIIDiamondScreeningToolStripMenuItem.PerformClick()
+                                     Ui.Wait(300)
+                                     Assert.True(Forms.UVTransStart.Visible)
+                                     Forms.UVTransStart.Button1.PerformClick()
+                                     Dim test = Forms.UVTransparency
+                                     Assert.True(WaitFor(Function() test.Button2.Enabled, 30), test.LabelInitial.Text)
+                                     Assert.False(Forms.UVTransStart.IsHandleCreated)
+                                     Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("stone", Function(nm) indicator(nm) * 0.01))
+                                     test.Button2.PerformClick()
+                                     Assert.Equal("Pass: 1.0%", test.LabelUVPass.Text)
+                                     test.Close()
+                                 Finally
+                                     ini.WriteString("Tips", "ShowTipDiaGuard", oldTip)
+                                 End Try
+                             End Sub)
+               End Sub)
+    End Sub
+
 End Class
