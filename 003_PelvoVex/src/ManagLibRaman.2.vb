@@ -416,6 +416,8 @@ Partial Public Class ManagLibRaman
         If GridRefreshLock = True Then
             Exit Sub
         End If
+        ' Mono raises this while Rows.Add is still filling the new row, whose ID cell is then empty.
+        If DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value Is Nothing Then Exit Sub
         ' The cell holds the ID as text; it is converted to Integer for newID, and a non-numeric
         ' value throws.
         SelChanged(DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value)

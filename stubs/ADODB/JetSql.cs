@@ -114,6 +114,8 @@ namespace ADODB
             if (t == "YESNO" || t.Contains("BOOL") || t == "BIT" || t == "LOGICAL") return !empty && ToBoolean(v);
             if (empty) return DBNull.Value;
             if (t.Contains("CHAR") || t.Contains("TEXT") || t.Contains("CLOB")) return v is string ? v : Convert.ToString(v, CultureInfo.CurrentCulture);
+            // An empty text written to a number column stores Null.
+            if (v is string && ((string)v).Trim().Length == 0) return DBNull.Value;
             if (t == "SMALLINT") return Convert.ToInt16(v, CultureInfo.CurrentCulture);
             if (t.Contains("INT")) return Convert.ToInt32(v, CultureInfo.CurrentCulture);
             if (t.Contains("REAL") || t.Contains("DOUB") || t.Contains("FLOA")) return Convert.ToDouble(v, CultureInfo.CurrentCulture);

@@ -1,0 +1,215 @@
+Imports System.IO
+Imports System.Reflection
+Imports PelvoVex
+
+''' <summary>
+''' Spectral library jobs: searching the Raman and PL libraries, browsing them, choosing and creating library
+''' databases, managing and importing reference spectra, compiling the search tables, adding and changing DBID.
+''' Every library here is a new file made from the program's template, filled through the program's own import.
+''' </summary>
+Public Class LibraryTests
+
+    ' ---- helpers ------------------------------------------------------------------------------------------------
+
+    ''' <summary>A folder of its own for one test's files.</summary>
+    Private Shared Function TempDir() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "pelvovex-lib-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Writes a spectrum file in the program's own text format (CR LF lines, as the program writes them on
+    ''' Windows): header lines, then "x,y" points from x0 to x1 with Gaussian peaks (centre, height) on a low base.
+    ''' </summary>
+    Private Shared Function WriteSpectrum(dir As String, name As String, material As String, x0 As Double, x1 As Double,
+                                          stepX As Double, ParamArray peaks As Double()) As String
+        Dim sb As New Text.StringBuilder
+        sb.Append("# QuavaLia Spectrum File" & vbCrLf)
+        sb.Append("# HardwareVersion=MAGI test" & vbCrLf)
+        sb.Append("# ExposureTime=1000" & vbCrLf & "# Averages=2" & vbCrLf)
+        sb.Append("# Material=" & material & vbCrLf & "# Color=Colorless" & vbCrLf)
+        Dim x = x0
+        While x <= x1
+            Dim y = 50.0
+            For p = 0 To peaks.Length - 2 Step 2
+                y += peaks(p + 1) * Math.Exp(-((x - peaks(p)) / 6) ^ 2)
+            Next
+            sb.Append(x.ToString(Globalization.CultureInfo.InvariantCulture) & "," & y.ToString("0.###", Globalization.CultureInfo.InvariantCulture) & vbCrLf)
+            x += stepX
+        End While
+        Dim f = Path.Combine(dir, name)
+        File.WriteAllText(f, sb.ToString())
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Answers the next file dialog the code opens as a user does: types the path into its file name box and
+    ''' presses its Open/Save button.
+    ''' </summary>
+    Private Shared Sub AnswerFileDialog(fileName As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   Dim ownerField As FieldInfo = Nothing
+                                   Dim ft = f.GetType()
+                                   While ownerField Is Nothing AndAlso ft IsNot Nothing
+                                       ownerField = ft.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       ft = ft.BaseType
+                                   End While
+                                   Dim dlg = TryCast(ownerField?.GetValue(f), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox)
+                                   Dim ok = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button)
+                                   box.Text = fileName
+                                   ok.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Closes a form of type T (a modal tip) as soon as the code shows it; Seen tells whether it came.</summary>
+    Private Class Closer(Of T As Form)
+        Public Seen As Boolean
+        Private ReadOnly Timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        Public Sub New()
+            AddHandler Timer.Tick, Sub()
+                                       Dim f = Ui.OpenForm(Of T)()
+                                       If f IsNot Nothing AndAlso f.Visible Then
+                                           Seen = True
+                                           f.Close()
+                                       End If
+                                   End Sub
+            Timer.Start()
+        End Sub
+        Public Sub [Stop]()
+            Timer.Stop()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Database › Create New Database…, answered with a new file: the program copies its template, opens the
+    ''' copy as the current library and opens the library manager on it.
+    ''' </summary>
+    Private Shared Function UseNewLibrary(dir As String) As String
+        Dim file = Path.Combine(dir, "Test.accdb")
+        AnswerFileDialog(file)
+        Ui.OpenForm(Of Scan)().CreateNewDatabaseToolStripMenuItem.PerformClick()
+        Return file
+    End Function
+
+    ''' <summary>Back to the library the program ships, as the other tests expect.</summary>
+    Private Shared Sub UseShippedLibrary()
+        Ui.OpenForm(Of ManagLibRaman)()?.Close()
+        ChangeDataBase(App_Path(), "QuavaLia.accdb")
+    End Sub
+
+    ''' <summary>
+    ''' In the library manager (opened if needed): a new entry (New), its Raman spectrum imported from a file in
+    ''' the program's own format (Import…), published and saved. Returns the entry's id.
+    ''' </summary>
+    Private Shared Function ImportRaman(file As String) As Integer
+        Dim manager = Global.PelvoVex.My.MyProject.Forms.ManagLibRaman
+        If Not manager.Visible Then manager.Show()
+        manager.Button1.PerformClick()
+        Dim id = CInt(Val(manager.TextBoxID.Text))
+        ' The new entry is named "New"; emptied, the name comes from the file.
+        manager.TextBoxRamGem.Text = ""
+        manager.Button6.PerformClick()
+        Dim import = Global.PelvoVex.My.MyProject.Forms.ManagLibRamanImport
+        import.RadioButtonMAGI.Checked = True
+        AnswerFileDialog(file)
+        import.Button1.PerformClick()
+        manager.CheckBoxPublished.Checked = True
+        manager.ButtonSave.PerformClick()
+        Return id
+    End Function
+
+    ''' <summary>Value of one column of one RamanSpectras row, read through the program's database layer.</summary>
+    Private Shared Function Column(sql As String, name As String) As Object
+        Dim cn As New ADODB.Connection
+        cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";"
+        cn.Open()
+        Dim rs As New ADODB.Recordset
+        rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        rs.Open(sql, cn)
+        Dim v As Object = If(rs.EOF, Nothing, rs.Fields(name).Value)
+        rs.Close()
+        cn.Close()
+        Return v
+    End Function
+
+    ' ---- J30 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J30: Library manager › New, Import… a Raman spectrum file, Published, Save: the entry holds the file's
+    ''' header values and points, its search points are compiled, and it appears in the Raman list of Scan.
+    ''' </summary>
+    <Fact>
+    Public Sub ManagerImportsARamanSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = TempDir()
+                   Try
+                       UseNewLibrary(dir)
+                       Dim file = WriteSpectrum(dir, "ruby.txt", "Ruby", 200, 1200, 2, 417, 1000, 750, 400)
+                       Dim id = ImportRaman(file)
+                       Assert.True(id > 0)
+                       Assert.Equal("Ruby", Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Gem"))
+                       Assert.Equal(1000, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "IntegrationTime2")))
+                       Assert.Equal(501, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & id, "n")))
+                       Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & id, "n")) > 900)
+                       Dim manager = Ui.OpenForm(Of ManagLibRaman)()
+                       Assert.Contains(manager.DataGridView1.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = CStr(id) AndAlso CStr(r.Cells(2).Value) = "Ruby")
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J25 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J25: Tools › Search against the Raman library, with three imported references and the sample in the graph:
+    ''' the list comes back ranked with the matching reference first; a sample that matches none gives the
+    ''' no-result tip.
+    ''' </summary>
+    <Fact>
+    Public Sub RamanSearchRanksTheMatchFirst()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = TempDir()
+                   Try
+                       UseNewLibrary(dir)
+                       ImportRaman(WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 2, 464, 1000, 206, 300))
+                       Dim calcite = ImportRaman(WriteSpectrum(dir, "calcite.txt", "Calcite", 200, 1200, 2, 1086, 1000, 282, 250, 712, 200))
+                       ImportRaman(WriteSpectrum(dir, "diamond.txt", "Diamond", 200, 1200, 2, 1032, 1000))
+                       Ui.OpenForm(Of ManagLibRaman)().Close()
+
+                       ' The sample: calcite measured on another grid, opened as a user opens a file.
+                       WriteSpectrum(dir, "sample.txt", "Unknown", 150, 1300, 1.5, 1086, 900, 282, 240, 712, 170)
+                       main.OpenFile(dir, "sample.txt")
+                       Dim ready As New Closer(Of SearchRamReady)
+                       main.SearchAgainstFingerprintLibraryToolStripMenuItem.PerformClick()
+                       Ui.Wait(500)
+                       ready.Stop()
+                       Assert.True(ready.Seen, String.Join("|", Ui.Messages) & " M=" & CStr(Column("SELECT MAX([M%]) AS m FROM RamanSpectras", "m")) & " rows=" & main.DataGridView1.RowCount)
+                       Assert.Equal(calcite, CInt(main.DataGridView1.Rows(0).Cells(0).Value))
+                       Assert.True(CDbl(Column("SELECT * FROM RamanSpectras WHERE id=" & calcite, "M%")) > 80)
+
+                       ' A sample with peaks where no reference has one.
+                       WriteSpectrum(dir, "other.txt", "Other", 150, 1300, 1.5, 600, 900, 900, 500)
+                       main.OpenFile(dir, "other.txt")
+                       main.SearchAgainstFingerprintLibraryToolStripMenuItem.PerformClick()
+                       Ui.Wait(300)
+                       Dim tip = Ui.OpenForm(Of TipNoResult)()
+                       Assert.NotNull(tip)
+                       tip.Close()
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+End Class
