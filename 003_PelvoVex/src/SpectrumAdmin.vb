@@ -939,9 +939,7 @@ Public Class SpectrumAdmin
 
                 .Caption = MainTitle
                 .Refresh()
-                ' This path saves to a fixed images folder, independent of the MySpectraFolder
-                ' used by the full compilation.
-                .ToImage.Save("C:/QuavaLiaSpectrumFiles/532/images/" & "532FP" & rs.Fields("id").Value & ".png")
+                .ToImage.Save(MySpectraFolder & "/images/" & "532FP" & rs.Fields("id").Value & ".png")
 
 
             End With

@@ -106,24 +106,57 @@ Public Class LibraryTests
     End Sub
 
     ''' <summary>
-    ''' In the library manager (opened if needed): a new entry (New), its Raman spectrum imported from a file in
-    ''' the program's own format (Import…), published and saved. Returns the entry's id.
+    ''' In the library manager (opened if needed): a new entry (New), its Raman spectrum and, if given, its PL
+    ''' spectrum imported from files in the program's own format (Import…), published and saved. Returns its id.
     ''' </summary>
-    Private Shared Function ImportRaman(file As String) As Integer
+    Private Shared Function ImportRaman(file As String, Optional plFile As String = Nothing) As Integer
         Dim manager = Global.PelvoVex.My.MyProject.Forms.ManagLibRaman
         If Not manager.Visible Then manager.Show()
         manager.Button1.PerformClick()
         Dim id = CInt(Val(manager.TextBoxID.Text))
         ' The new entry is named "New"; emptied, the name comes from the file.
         manager.TextBoxRamGem.Text = ""
-        manager.Button6.PerformClick()
+        ImportFile(manager.Button6, file)
+        If plFile IsNot Nothing Then ImportFile(manager.Button7, plFile)
+        manager.CheckBoxPublished.Checked = True
+        manager.ButtonSave.PerformClick()
+        Return id
+    End Function
+
+    Private Shared Sub ImportFile(importButton As Button, file As String)
+        importButton.PerformClick()
         Dim import = Global.PelvoVex.My.MyProject.Forms.ManagLibRamanImport
         import.RadioButtonMAGI.Checked = True
         AnswerFileDialog(file)
         import.Button1.PerformClick()
-        manager.CheckBoxPublished.Checked = True
-        manager.ButtonSave.PerformClick()
-        Return id
+    End Sub
+
+    Private Shared Reference As String
+
+    ''' <summary>
+    ''' A library made once through the program (new database, three entries with Raman spectra, two of them
+    ''' with PL spectra too); each test opens its own copy of it.
+    ''' </summary>
+    Private Shared Function OpenReferenceLibrary() As String
+        If Reference Is Nothing Then
+            Dim dir = TempDir()
+            Dim file = UseNewLibrary(dir)
+            ImportRaman(WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 2, 464, 1000, 206, 300),
+                        WriteSpectrum(dir, "quartzpl.txt", "Quartz", 450, 850, 1, 550, 800))
+            ImportRaman(WriteSpectrum(dir, "calcite.txt", "Calcite", 200, 1200, 2, 1086, 1000, 282, 250, 712, 200),
+                        WriteSpectrum(dir, "calcitepl.txt", "Calcite", 450, 850, 1, 700, 900, 620, 300))
+            ImportRaman(WriteSpectrum(dir, "diamond.txt", "Diamond", 200, 1200, 2, 1032, 1000))
+            Ui.OpenForm(Of ManagLibRaman)().Close()
+            Reference = file
+        End If
+        Dim copyDir = TempDir()
+        File.Copy(Reference, Path.Combine(copyDir, "Library.accdb"))
+        ChangeDataBase(copyDir, "Library.accdb")
+        Return copyDir
+    End Function
+
+    Private Shared Function IdOf(gem As String) As Integer
+        Return CInt(Column("SELECT * FROM RamanSpectras WHERE Gem='" & gem & "'", "id"))
     End Function
 
     ''' <summary>Value of one column of one RamanSpectras row, read through the program's database layer.</summary>
@@ -144,7 +177,7 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J30: Library manager › New, Import… a Raman spectrum file, Published, Save: the entry holds the file's
-    ''' header values and points, its search points are compiled, and it appears in the Raman list of Scan.
+    ''' header values and points, its search points are compiled, and it is listed in the manager.
     ''' </summary>
     <Fact>
     Public Sub ManagerImportsARamanSpectrum()
@@ -181,11 +214,8 @@ Public Class LibraryTests
                    Dim main = Ui.StartProgram()
                    Dim dir = TempDir()
                    Try
-                       UseNewLibrary(dir)
-                       ImportRaman(WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 2, 464, 1000, 206, 300))
-                       Dim calcite = ImportRaman(WriteSpectrum(dir, "calcite.txt", "Calcite", 200, 1200, 2, 1086, 1000, 282, 250, 712, 200))
-                       ImportRaman(WriteSpectrum(dir, "diamond.txt", "Diamond", 200, 1200, 2, 1032, 1000))
-                       Ui.OpenForm(Of ManagLibRaman)().Close()
+                       OpenReferenceLibrary()
+                       Dim calcite = IdOf("Calcite")
 
                        ' The sample: calcite measured on another grid, opened as a user opens a file.
                        WriteSpectrum(dir, "sample.txt", "Unknown", 150, 1300, 1.5, 1086, 900, 282, 240, 712, 170)
@@ -207,6 +237,231 @@ Public Class LibraryTests
                        Assert.NotNull(tip)
                        tip.Close()
                    Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J26 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J26: Tools › Search against the PL library with a PL sample in the graph: the PL list comes back ranked with
+    ''' the matching reference first, and the PL tip is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub PLSearchRanksTheMatchFirst()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       Dim calcite = IdOf("Calcite")
+                       WriteSpectrum(dir, "plsample.txt", "Unknown", 440, 860, 0.5, 700, 850, 620, 280)
+                       main.OpenFile(dir, "plsample.txt")
+                       Dim tip As New Closer(Of TipPL)
+                       main.SearchAgainstBroadScanLibraryToolStripMenuItem.PerformClick()
+                       Ui.Wait(500)
+                       tip.Stop()
+                       Assert.True(tip.Seen)
+                       Assert.Equal(2, main.DataGridView2.RowCount)
+                       Assert.Equal(calcite, CInt(CType(main.DataGridView2.Rows(0).DataBoundItem, DataRowView)("id")))
+                       Assert.True(CDbl(Column("SELECT * FROM RamanSpectras WHERE id=" & calcite, "M%BS")) > 80)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J27 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J27: the Raman tab lists the library's references; typing in its filter box narrows the list, and selecting
+    ''' a reference draws its spectrum in the graph; the filter's clear button shows all again.
+    ''' </summary>
+    <Fact>
+    Public Sub BrowseFilterAndShowAReference()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Try
+                       OpenReferenceLibrary()
+                       main.TabControl1.SelectTab(main.TabPage2)
+                       Assert.Equal(3, main.DataGridView1.RowCount)
+                       main.TextBox4.Text = "calc"
+                       GetType(Scan).GetMethod("TextBox4_KeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main.TextBox4, New KeyEventArgs(Keys.C)})
+                       Assert.Equal(1, main.DataGridView1.RowCount)
+                       main.DataGridView1.CurrentCell = main.DataGridView1.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                       main.DataGridView1_SelectionChanged(main.DataGridView1, EventArgs.Empty)
+                       Dim x As Double() = main.ScatterGraph1.Plots(1).GetXData()
+                       Assert.Equal(501, x.Length)
+                       Assert.Equal(200.0, x(0))
+                       main.ButtonFilterRaman.PerformClick()
+                       Assert.Equal(3, main.DataGridView1.RowCount)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J28 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J28: Database › Change Database › Custom… opens another library file and fills the lists from it; the
+    ''' built-in item goes back to the library the program ships.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeToACustomLibraryAndBack()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       UseShippedLibrary()
+                       AnswerFileDialog(Path.Combine(dir, "Library.accdb"))
+                       main.CustomDatabaseToolStripMenuItem.PerformClick()
+                       Assert.EndsWith("Library.accdb", Databaselocation)
+                       Assert.True(main.CustomDatabaseToolStripMenuItem.Checked)
+                       Assert.Equal(3, main.QuavaLiaDataSet.List1.Count)
+                       main.MAGIDatabaseToolStripMenuItem.PerformClick()
+                       Assert.Equal(App_Path() & "\QuavaLia.accdb", Databaselocation)
+                       Assert.True(main.MAGIDatabaseToolStripMenuItem.Checked)
+                       Assert.Equal(0, main.QuavaLiaDataSet.List1.Count)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J29 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J29: Database › Create New Database… copies the template to the new file, marks its first entry as a Raman
+    ''' entry (DBID 0), makes it the current library and opens the manager on it. A name holding a shipped library's
+    ''' name is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub CreateANewLibrary()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = TempDir()
+                   Try
+                       Dim file = UseNewLibrary(dir)
+                       Assert.True(IO.File.Exists(file))
+                       Assert.Equal(dir & "\Test.accdb", Databaselocation)
+                       Assert.Equal(0, CInt(Column("SELECT * FROM RamanSpectras", "DBID")))
+                       Assert.Contains("New database Test.accdb has been created.", Ui.Messages)
+                       Assert.Contains("Test.accdb", Ui.OpenForm(Of ManagLibRaman)().Text)
+                       UseShippedLibrary()
+
+                       AnswerFileDialog(Path.Combine(dir, "QuavaLia.accdb"))
+                       main.CreateNewDatabaseToolStripMenuItem.PerformClick()
+                       Assert.StartsWith("This database name is forbidden.", Ui.Messages.Last())
+                       Assert.False(IO.File.Exists(Path.Combine(dir, "QuavaLia.accdb")))
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J31 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J31: Admin › Library Composition › Compose, "Compile selected F" with a reference selected in the Raman list:
+    ''' its points are rebuilt from its file in the spectra folder, its search points compiled and its picture saved.
+    ''' </summary>
+    <Fact>
+    Public Sub CompileTheSearchTables()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim savedFolder = MySpectraFolder
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       Dim quartz = IdOf("Quartz")
+                       ' The file as the library names it, in the spectra folder, measured anew.
+                       Dim cn As New ADODB.Connection
+                       cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";"
+                       cn.Open()
+                       Dim cmd As New ADODB.Command
+                       cmd.ActiveConnection = cn
+                       cmd.CommandText = "UPDATE RamanSpectras SET Spectra2File=? WHERE id=?"
+                       cmd.Execute(, New Object() {"quartz.txt", quartz})
+                       cn.Close()
+                       WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 4, 464, 1000)
+                       Directory.CreateDirectory(Path.Combine(dir, "images"))
+                       MySpectraFolder = dir
+                       main.TabControl1.SelectTab(main.TabPage2)
+                       main.DataGridView1.CurrentCell = main.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = quartz).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                       main.AddNewToolStripMenuItem.PerformClick()
+                       Dim admin = Ui.OpenForm(Of SpectrumAdmin)()
+                       admin.TextBox1.Text = dir
+                       admin.Button7.PerformClick()
+                       Assert.Equal(251, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & quartz, "n")))
+                       Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & quartz, "n")) > 900)
+                       Assert.True(IO.File.Exists(Path.Combine(dir, "images", "532FP" & quartz & ".png")))
+                       admin.Close()
+                   Finally
+                       MySpectraFolder = savedFolder
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J32 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J32: Admin › Library Composition › Add New stores the spectrum in the graph as a new library entry with its
+    ''' points; without a gem name it asks for one.
+    ''' </summary>
+    <Fact>
+    Public Sub AddTheSpectrumInTheGraph()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       WriteSpectrum(dir, "spinel.txt", "Spinel", 200, 1200, 2, 405, 1000, 766, 300)
+                       main.OpenFile(dir, "spinel.txt")
+                       main.AddNewToolStripMenuItem1.PerformClick()
+                       Dim add = Ui.OpenForm(Of AddNew)()
+                       add.Button1.PerformClick()
+                       Assert.Equal("Enter the gem name.", Ui.Messages.Last())
+                       add.TextBoxGem.Text = "Spinel"
+                       add.Button1.PerformClick()
+                       Dim id = IdOf("Spinel")
+                       Assert.Equal(501, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & id, "n")))
+                       Assert.Equal(0, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "DBID")))
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' ---- J33 -----------------------------------------------------------------------------------------------------
+
+    ''' <summary>
+    ''' J33: Admin › Change DBID shows the current sub-library number; OK with another number shows that sub-library
+    ''' in the PL list.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangeTheDBIDOfTheList()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim saved = DBIDNumber
+                   Dim savedFilter = main.List2BindingSource.Filter
+                   Try
+                       OpenReferenceLibrary()
+                       main.ChangeDBIDToolStripMenuItem.PerformClick()
+                       Dim form = Ui.OpenForm(Of PelvoVex.DBID)()
+                       Assert.Equal(CStr(saved), form.TextBox1.Text)
+                       form.TextBox1.Text = "2"
+                       form.Button1.PerformClick()
+                       Assert.Equal(2, DBIDNumber)
+                       Assert.Equal("DBID=2", main.List2BindingSource.Filter)
+                       Assert.Equal(0, main.DataGridView2.RowCount)
+                       main.ChangeDBIDToolStripMenuItem.PerformClick()
+                       form = Ui.OpenForm(Of PelvoVex.DBID)()
+                       form.TextBox1.Text = "0"
+                       form.Button1.PerformClick()
+                       Assert.Equal(2, main.DataGridView2.RowCount)
+                   Finally
+                       DBIDNumber = saved
+                       main.List2BindingSource.Filter = savedFilter
                        UseShippedLibrary()
                    End Try
                End Sub)
