@@ -97,11 +97,10 @@ Public Class FtirTests
     End Sub
 
     ''' <summary>
-    ''' J24: with the spectrometer connected (the state the key check leaves), a background scan and then an
-    ''' absorbance sample scan on the bench; the sample absorbs half the light in 2800-3000 cm-1.
+    ''' Runs body in FTIR mode with the spectrometer connected (the state the key check leaves) on the bench with
+    ''' instant scans, 2 averages at 4 cm-1, and puts the Raman mode back.
     ''' </summary>
-    <Fact>
-    Public Sub BackgroundThenSampleGivesTheAbsorbance()
+    Private Shared Sub OnTheBench(body As Action(Of Scan))
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
                    Dim ini = WriteFtirIni()
@@ -112,8 +111,33 @@ Public Class FtirTests
                        Module1.EnableAllSpectrometerRelatedControls()
                        main.NumericUpDownFTIRAverages.Value = 2
                        main.ComboBoxFTIRResolution.Text = "4"
-                       main.ComboBoxFTIRResult.SelectedItem = "Absorption"
+                       Ui.Messages.Clear()
+                       body(main)
+                   Finally
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", Nothing)
+                       Module1.FTIRAutoScanMode = "none"
+                       Module1.ConnectedSpectrometer = ""
+                       LeaveFtirMode(main)
+                       File.Delete(ini)
+                   End Try
+               End Sub)
+    End Sub
 
+    ''' <summary>Mean of plot 0 of the main graph over the wavenumbers between lo and hi.</summary>
+    Private Shared Function MeanBetween(main As Scan, lo As Double, hi As Double) As Double
+        Dim xs = CType(main.ScatterGraph1.Plots(0).GetXData(), Double())
+        Dim ys = CType(main.ScatterGraph1.Plots(0).GetYData(), Double())
+        Return Enumerable.Range(0, xs.Length).Where(Function(i) xs(i) > lo And xs(i) < hi).Select(Function(i) ys(i)).Average()
+    End Function
+
+    ''' <summary>
+    ''' J24: Acquisition › Scan Background, then Scan Sample as absorbance; the sample absorbs half the light in
+    ''' 2800-3000 cm-1.
+    ''' </summary>
+    <Fact>
+    Public Sub BackgroundThenSampleGivesTheAbsorbance()
+        OnTheBench(Sub(main)
+                       main.ComboBoxFTIRResult.SelectedItem = "Absorption"
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", 0, 0, 1))
                        main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
                        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
@@ -124,19 +148,72 @@ Public Class FtirTests
                        main.FTIRScanSampleToolStripMenuItem.PerformClick()
                        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
                        Assert.Equal(5, Module1.CurrentSpectrumType)
-                       Dim xs = CType(main.ScatterGraph1.Plots(0).GetXData(), Double())
-                       Dim ys = CType(main.ScatterGraph1.Plots(0).GetYData(), Double())
-                       Dim inBand = Enumerable.Range(0, xs.Length).Where(Function(i) xs(i) > 2850 And xs(i) < 2950).Select(Function(i) ys(i)).Average()
-                       Dim outside = Enumerable.Range(0, xs.Length).Where(Function(i) xs(i) > 4000 And xs(i) < 5000).Select(Function(i) ys(i)).Average()
-                       Assert.InRange(inBand, 0.25, 0.35)
-                       Assert.InRange(outside, -0.03, 0.03)
-                   Finally
-                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", Nothing)
-                       Module1.ConnectedSpectrometer = ""
-                       LeaveFtirMode(main)
-                       File.Delete(ini)
-                   End Try
-               End Sub)
+                       Assert.InRange(MeanBetween(main, 2850, 2950), 0.25, 0.35)
+                       Assert.InRange(MeanBetween(main, 4000, 5000), -0.03, 0.03)
+                   End Sub)
+    End Sub
+
+    ''' <summary>A sample scan before any background scan is refused with the code's notice.</summary>
+    <Fact>
+    Public Sub SampleWithoutBackgroundIsRefused()
+        OnTheBench(Sub(main)
+                       Dim kept = Module1.FTIRLatestBackgroundAverages
+                       Module1.FTIRLatestBackgroundAverages = 0
+                       Try
+                           main.FTIRScanSampleToolStripMenuItem.PerformClick()
+                           Assert.Contains("No background spectrum recorded. Please remove the sample from the sample stage and perform a BkgScan.", Ui.Messages)
+                           Assert.Null(Ui.OpenForm(Of FTIRScan)())
+                       Finally
+                           Module1.FTIRLatestBackgroundAverages = kept
+                       End Try
+                   End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J24: the AutoScan toolbar button opens FTIRWizard; Transmission + Start scans the background, then
+    ''' TipFTIRBkgCompletedAT's Scan sample scans the sample as transmittance.
+    ''' </summary>
+    <Fact>
+    Public Sub WizardScansBackgroundThenTransmission()
+        OnTheBench(Sub(main)
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", 0, 0, 1))
+                       main.ToolStripButton1.PerformClick()
+                       Dim wizard = Ui.OpenForm(Of FTIRWizard)()
+                       Assert.NotNull(wizard)
+                       wizard.RadioButtonTrans.Checked = True
+                       wizard.Button1.PerformClick()
+                       WaitWhile(Function() Ui.OpenForm(Of TipFTIRBkgCompletedAT)() Is Nothing, 60)
+                       Assert.Null(Ui.OpenForm(Of FTIRWizard)())
+                       Assert.Null(Ui.OpenForm(Of FTIRScan)())
+                       Dim tip = Ui.OpenForm(Of TipFTIRBkgCompletedAT)()
+                       Assert.Equal("FTIR AutoScan - Transmission", tip.Text)
+
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", 2800, 3000, 0.5))
+                       tip.Button1.PerformClick()
+                       Assert.Null(Ui.OpenForm(Of TipFTIRBkgCompletedAT)())
+                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       Assert.Equal(6, Module1.CurrentSpectrumType)
+                       Assert.InRange(MeanBetween(main, 2850, 2950), 45, 55)
+                       Assert.InRange(MeanBetween(main, 4000, 5000), 97, 103)
+                   End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J24: the Adjust toolbar button scans continuously at 32 cm-1 until Stop. The scans take their real time
+    ''' here (0.3 s), so that Stop falls during a scan as it does for a user.
+    ''' </summary>
+    <Fact>
+    Public Sub AdjustScansUntilStopped()
+        OnTheBench(Sub(main)
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_NOWAIT", "0")
+                       main.ToolStripButtonFTIRAdjust.PerformClick()
+                       Dim scan = Ui.OpenForm(Of FTIRScan)()
+                       WaitWhile(Function() scan.FTAveragesPerformed < 3, 30)
+                       Assert.Equal(32, Module1.FTIRCurrentResolution)
+                       Assert.True(scan.ScatterGraph1.Plots(0).HistoryCount > 100)
+                       scan.Button4.PerformClick()
+                       WaitWhile(Function() scan.IsHandleCreated, 30)
+                   End Sub)
     End Sub
 
 End Class
