@@ -25,17 +25,17 @@ Public Class FtirTests
         Return path
     End Function
 
-    ''' <summary>A bench source file: flat 1.0 from 400 to 7500 cm-1, times the given transmittance in the band.</summary>
-    Private Shared Function WriteSource(name As String, bandFrom As Double, bandTo As Double, transmittance As Double) As String
+    ''' <summary>A bench source file, 400-7500 cm-1 in 2 cm-1 steps: intensity(wavenumber) relative to the source.</summary>
+    Private Shared Function WriteSource(name As String, intensity As Func(Of Double, Double)) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "ftirtest-" & name & ".txt")
-        Dim lines As New List(Of String)
-        For x As Double = 400 To 7500 Step 10
-            lines.Add(x.ToString(Globalization.CultureInfo.InvariantCulture) & " " &
-                      If(x >= bandFrom And x <= bandTo, transmittance, 1.0).ToString(Globalization.CultureInfo.InvariantCulture))
-        Next
-        File.WriteAllLines(path, lines)
+        Dim inv = Globalization.CultureInfo.InvariantCulture
+        File.WriteAllLines(path, Enumerable.Range(0, 3551).Select(Function(i) (400 + 2 * i).ToString(inv) & " " & intensity(400 + 2 * i).ToString(inv)))
         Return path
     End Function
+
+    ''' <summary>The source itself, and a sample that lets half the light through in 2800-3000 cm-1.</summary>
+    Private Shared ReadOnly Open As Func(Of Double, Double) = Function(x) 1.0
+    Private Shared ReadOnly HalfIn2800To3000 As Func(Of Double, Double) = Function(x) If(x >= 2800 And x <= 3000, 0.5, 1.0)
 
     ''' <summary>Behind the licence check: FTIR mode as the mode menu sets it once the key has enabled the item.</summary>
     Private Shared Sub EnterFtirMode(main As Scan)
@@ -138,13 +138,13 @@ Public Class FtirTests
     Public Sub BackgroundThenSampleGivesTheAbsorbance()
         OnTheBench(Sub(main)
                        main.ComboBoxFTIRResult.SelectedItem = "Absorption"
-                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", 0, 0, 1))
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
                        main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
                        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
                        Assert.StartsWith("Current Background: 2 x 4", main.StatusDark.Text)
                        Assert.Equal(7, Module1.CurrentSpectrumType)
 
-                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", 2800, 3000, 0.5))
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", HalfIn2800To3000))
                        main.FTIRScanSampleToolStripMenuItem.PerformClick()
                        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
                        Assert.Equal(5, Module1.CurrentSpectrumType)
@@ -176,7 +176,7 @@ Public Class FtirTests
     <Fact>
     Public Sub WizardScansBackgroundThenTransmission()
         OnTheBench(Sub(main)
-                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", 0, 0, 1))
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
                        main.ToolStripButton1.PerformClick()
                        Dim wizard = Ui.OpenForm(Of FTIRWizard)()
                        Assert.NotNull(wizard)
@@ -188,7 +188,7 @@ Public Class FtirTests
                        Dim tip = Ui.OpenForm(Of TipFTIRBkgCompletedAT)()
                        Assert.Equal("FTIR AutoScan - Transmission", tip.Text)
 
-                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", 2800, 3000, 0.5))
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", HalfIn2800To3000))
                        tip.Button1.PerformClick()
                        Assert.Null(Ui.OpenForm(Of TipFTIRBkgCompletedAT)())
                        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
@@ -213,6 +213,67 @@ Public Class FtirTests
                        Assert.True(scan.ScatterGraph1.Plots(0).HistoryCount > 100)
                        scan.Button4.PerformClick()
                        WaitWhile(Function() scan.IsHandleCreated, 30)
+                   End Sub)
+    End Sub
+
+    ''' <summary>Scans a background, then a sample of the given absorbance(wavenumber) as absorbance.</summary>
+    Private Shared Sub ScanAbsorbance(main As Scan, absorbance As Func(Of Double, Double))
+        main.ComboBoxFTIRResult.SelectedItem = "Absorption"
+        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
+        main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
+        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", Function(x) 10 ^ -absorbance(x)))
+        main.FTIRScanSampleToolStripMenuItem.PerformClick()
+        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+    End Sub
+
+    Private Shared Function Band(x As Double, centre As Double, width As Double, height As Double) As Double
+        Return height * Math.Exp(-(x - centre) ^ 2 / (2 * width * width))
+    End Function
+
+    ''' <summary>
+    ''' J58: the panel's Diamond Type Analysis on the absorbance of a diamond (the intrinsic two- and three-phonon
+    ''' bands, a weak band near 3200 cm-1) with a nitrogen A-centre band at 1282 cm-1: DiaN reports type IaA with
+    ''' moderate nitrogen.
+    ''' </summary>
+    <Fact>
+    Public Sub DiamondAnalysisFindsNitrogen()
+        OnTheBench(Sub(main)
+                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 2500, 80, 0.2) +
+                                                        Band(x, 3200, 300, 0.05) + Band(x, 1282, 40, 1.0))
+                       main.Button6.PerformClick()
+                       Dim report = Ui.OpenForm(Of DiaN)()
+                       Assert.NotNull(report)
+                       Assert.Equal("IaA", report.LabelType.Text)
+                       Assert.Equal("Moderate", report.LabelN.Text)
+                       Assert.Equal("Yes", report.ListView1.Items(0).SubItems(4).Text)
+                       report.Close()
+                   End Sub)
+    End Sub
+
+    ''' <summary>J58: an absorbance without the diamond's intrinsic bands opens the NotDiamond notice.</summary>
+    <Fact>
+    Public Sub NonDiamondIsTold()
+        OnTheBench(Sub(main)
+                       ScanAbsorbance(main, Function(x) 0.2 + Band(x, 2300, 60, 0.8))
+                       main.Button6.PerformClick()
+                       Assert.Null(Ui.OpenForm(Of DiaN)())
+                       Dim notice = Ui.OpenForm(Of NotDiamond)()
+                       Assert.NotNull(notice)
+                       notice.Close()
+                   End Sub)
+    End Sub
+
+    ''' <summary>The analysis needs an absorbance: after a background scan (raw spectrum) the code says so.</summary>
+    <Fact>
+    Public Sub AnalysisOfARawSpectrumIsRefused()
+        OnTheBench(Sub(main)
+                       Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
+                       main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
+                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       main.Button6.PerformClick()
+                       Assert.Contains("Current spectrum type must be FTIR Absorption spectrum before executing this tool.", Ui.Messages)
+                       Assert.Null(Ui.OpenForm(Of DiaN)())
                    End Sub)
     End Sub
 
