@@ -100,9 +100,10 @@ Public Class FtirTests
     ''' Runs body in FTIR mode with the spectrometer connected (the state the key check leaves) on the bench with
     ''' instant scans, 2 averages at 4 cm-1, and puts the Raman mode back.
     ''' </summary>
-    Private Shared Sub OnTheBench(body As Action(Of Scan))
+    Private Shared Sub OnTheBench(body As Action(Of Scan), Optional subLibrary As String = Nothing)
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
+                   If subLibrary IsNot Nothing Then SetLibraryRows(subLibrary, Nothing)
                    Dim ini = WriteFtirIni()
                    Environment.SetEnvironmentVariable("PELVOVEX_FTIR_NOWAIT", "1")
                    EnterFtirMode(main)
@@ -119,6 +120,7 @@ Public Class FtirTests
                        Module1.ConnectedSpectrometer = ""
                        LeaveFtirMode(main)
                        File.Delete(ini)
+                       If subLibrary IsNot Nothing Then SetLibraryRows(Nothing, subLibrary)
                    End Try
                End Sub)
     End Sub
@@ -275,6 +277,53 @@ Public Class FtirTests
                        Assert.Contains("Current spectrum type must be FTIR Absorption spectrum before executing this tool.", Ui.Messages)
                        Assert.Null(Ui.OpenForm(Of DiaN)())
                    End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Adds to (or takes out of) the FTIR library the rows an emerald test needs: the Emerald sub-library (DBID
+    ''' group 100) and a filler substance with its three C-H stretching peaks. The SQL takes its values as parameters.
+    ''' </summary>
+    Private Shared Sub SetLibraryRows(add As String, remove As String)
+        Dim con As New ADODB.Connection
+        con.ConnectionString = "Data Source=" & App_Path() & "/SelladexFtir.accdb"
+        con.Open()
+        Dim cmd As New ADODB.Command With {.ActiveConnection = con}
+        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?"}
+            cmd.CommandText = statement
+            cmd.Execute(, New Object() {9150})
+        Next
+        If add IsNot Nothing Then
+            cmd.CommandText = "INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (?, ?, 100, -1)"
+            cmd.Execute(, New Object() {9150, add})
+            cmd.CommandText = "INSERT INTO Polymers (ID, Substance, Origin, Type) VALUES (?, ?, ?, ?)"
+            cmd.Execute(, New Object() {9150, "Test resin", "Synthetic", "Epoxy"})
+            cmd.CommandText = "INSERT INTO PolymersPeakList (ID, Peak) VALUES (?, ?)"
+            For Each peak In {2870, 2930, 2965}
+                cmd.Execute(, New Object() {9150, peak})
+            Next
+        End If
+        con.Close()
+    End Sub
+
+    ''' <summary>
+    ''' J59: with the Emerald sub-library chosen, the panel's Emerald Clarity Enhancement Analysis on the absorbance
+    ''' of an emerald filled with a resin (C-H bands at 2870, 2930, 2965 cm-1): EmeOil lists the resin and reports
+    ''' a significant enhancement.
+    ''' </summary>
+    <Fact>
+    Public Sub EmeraldOilAnalysisFindsTheResin()
+        OnTheBench(Sub(main)
+                       main.ComboBoxDRIFT.SelectedItem = "Emerald"
+                       Assert.Equal("Emerald Clarity Enhancement Analysis", main.Button6.Text)
+                       ScanAbsorbance(main, Function(x) 0.3 + Band(x, 2870, 12, 0.3) + Band(x, 2930, 12, 0.5) + Band(x, 2965, 10, 0.4))
+                       main.Button6.PerformClick()
+                       Dim report = Ui.OpenForm(Of EmeOil)()
+                       Assert.NotNull(report)
+                       Assert.Equal("Test resin", report.ListView1.Items(0).SubItems(2).Text)
+                       Assert.Equal("Detected", report.LabelR2.Text)
+                       Assert.Equal("Significant", report.LabelR3.Text)
+                       report.Close()
+                   End Sub, "Emerald")
     End Sub
 
 End Class
