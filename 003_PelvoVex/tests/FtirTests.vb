@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.IO
 Imports PelvoVex
 
@@ -66,6 +67,7 @@ Public Class FtirTests
                        Assert.Equal("SelladexFtir.accdb", Module1.DatabaseName)
                        Assert.Contains("SelladexFtir.accdb", CStr(Global.PelvoVex.My.Settings("QuavaLiaDB1")))
                        Assert.Equal("Diamond Type Analysis", main.Button6.Text)
+                       Assert.False(main.SearchAgainstBroadScanLibraryToolStripMenuItem.Available)
                    Finally
                        LeaveFtirMode(main)
                    End Try
@@ -100,10 +102,11 @@ Public Class FtirTests
     ''' Runs body in FTIR mode with the spectrometer connected (the state the key check leaves) on the bench with
     ''' instant scans, 2 averages at 4 cm-1, and puts the Raman mode back.
     ''' </summary>
-    Private Shared Sub OnTheBench(body As Action(Of Scan), Optional subLibrary As String = Nothing)
+    Private Shared Sub OnTheBench(body As Action(Of Scan), Optional subLibrary As String = Nothing, Optional searchAllowed As Boolean = False)
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
                    If subLibrary IsNot Nothing Then SetLibraryRows(subLibrary, Nothing)
+                   Module1.FTIRSearchAllowed = searchAllowed
                    Dim ini = WriteFtirIni()
                    Environment.SetEnvironmentVariable("PELVOVEX_FTIR_NOWAIT", "1")
                    EnterFtirMode(main)
@@ -121,6 +124,7 @@ Public Class FtirTests
                        LeaveFtirMode(main)
                        File.Delete(ini)
                        If subLibrary IsNot Nothing Then SetLibraryRows(Nothing, subLibrary)
+                       Module1.FTIRSearchAllowed = False
                    End Try
                End Sub)
     End Sub
@@ -280,26 +284,30 @@ Public Class FtirTests
     End Sub
 
     ''' <summary>
-    ''' Adds to (or takes out of) the FTIR library the rows an emerald test needs: the Emerald sub-library (DBID
-    ''' group 100) and a filler substance with its three C-H stretching peaks. The SQL takes its values as parameters.
+    ''' Adds to the FTIR library (or takes out of it) a test sub-library of the given name (group 100, DBID 950)
+    ''' and a filler substance with its three C-H stretching peaks; taking out also removes the library spectra a
+    ''' test put in that sub-library. The SQL takes its values as parameters.
     ''' </summary>
     Private Shared Sub SetLibraryRows(add As String, remove As String)
         Dim con As New ADODB.Connection
         con.ConnectionString = "Data Source=" & App_Path() & "/SelladexFtir.accdb"
         con.Open()
         Dim cmd As New ADODB.Command With {.ActiveConnection = con}
-        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?"}
+        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?",
+                               "DELETE FROM RamanSearchDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
+                               "DELETE FROM RamanDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
+                               "DELETE FROM RamanSpectras WHERE DBID = ?"}
             cmd.CommandText = statement
-            cmd.Execute(, New Object() {9150})
+            cmd.Execute(, New Object() {950})
         Next
         If add IsNot Nothing Then
             cmd.CommandText = "INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (?, ?, 100, -1)"
-            cmd.Execute(, New Object() {9150, add})
+            cmd.Execute(, New Object() {950, add})
             cmd.CommandText = "INSERT INTO Polymers (ID, Substance, Origin, Type) VALUES (?, ?, ?, ?)"
-            cmd.Execute(, New Object() {9150, "Test resin", "Synthetic", "Epoxy"})
+            cmd.Execute(, New Object() {950, "Test resin", "Synthetic", "Epoxy"})
             cmd.CommandText = "INSERT INTO PolymersPeakList (ID, Peak) VALUES (?, ?)"
             For Each peak In {2870, 2930, 2965}
-                cmd.Execute(, New Object() {9150, peak})
+                cmd.Execute(, New Object() {950, peak})
             Next
         End If
         con.Close()
@@ -323,7 +331,43 @@ Public Class FtirTests
                        Assert.Equal("Detected", report.LabelR2.Text)
                        Assert.Equal("Significant", report.LabelR3.Text)
                        report.Close()
-                   End Sub, "Emerald")
+                   End Sub, "Test FTIR")
+    End Sub
+
+    ''' <summary>
+    ''' The FTIR library search (behind its switch, FTIRSearchAllowed, which the ini's hash sets): two library
+    ''' spectra in the test sub-library, one of the sample's own shape and one of another; the search ranks the
+    ''' sample's own first with a score near 100.
+    ''' </summary>
+    <Fact>
+    Public Sub LibrarySearchRanksTheMatchingSpectrumFirst()
+        Dim sample As Func(Of Double, Double) = Function(x) 0.2 + Band(x, 1100, 60, 1.5) + Band(x, 3000, 80, 0.8)
+        Dim other As Func(Of Double, Double) = Function(x) 0.2 + Band(x, 1800, 60, 1.5) + Band(x, 4500, 80, 0.8)
+        OnTheBench(Sub(main)
+                       Dim con As New ADODB.Connection
+                       con.ConnectionString = "Data Source=" & App_Path() & "/SelladexFtir.accdb"
+                       con.Open()
+                       Dim cmd As New ADODB.Command With {.ActiveConnection = con}
+                       For Each entry In {Tuple.Create(9151, "Test sample-like", sample), Tuple.Create(9152, "Test other", other)}
+                           cmd.CommandText = "INSERT INTO RamanSpectras (id, Published, Gem, Type, Color, SpectrumType, SampleNo, DBID, Spectra1File) VALUES (?, -1, ?, 1, 'colourless', 'FTA', 'T1', 950, 'test.txt')"
+                           cmd.Execute(, New Object() {entry.Item1, entry.Item2})
+                           For Each table In {"RamanSearchDataBS (SpectrumID, WaveNumber, AU)", "RamanDataBS (SpectrumID, WaveNumber, [Count])"}
+                               cmd.CommandText = "INSERT INTO " & table & " VALUES (?, ?, ?)"
+                               For w = 451 To 6991 Step 10
+                                   cmd.Execute(, New Object() {entry.Item1, w, entry.Item3(w)})
+                               Next
+                           Next
+                       Next
+                       con.Close()
+                       main.ComboBoxDRIFT.SelectedItem = "Show All"
+                       Assert.True(main.SearchAgainstBroadScanLibraryToolStripMenuItem.Available)
+
+                       ScanAbsorbance(main, sample)
+                       main.SearchAgainstBroadScanLibraryToolStripMenuItem.PerformClick()
+                       Dim best = CType(main.List2BindingSource(0), DataRowView)
+                       Assert.Equal(9151, CInt(best("id")))
+                       Assert.InRange(CDbl(best("M%BS")), 95, 100.01)
+                   End Sub, "Test FTIR", searchAllowed:=True)
     End Sub
 
 End Class
