@@ -370,4 +370,53 @@ Public Class FtirTests
                    End Sub, "Test FTIR", searchAllowed:=True)
     End Sub
 
+    ''' <summary>
+    ''' J60: in Raman mode, Special App › Emerald PL on an opened emerald photoluminescence spectrum (the chromium
+    ''' R lines at 4102 and 4166 cm-1 Raman shift from 532 nm): the reference spectrum of the application (put in
+    ''' the library by the test, with parameters) is drawn beside it as a coloured snapshot and the R lines are
+    ''' marked.
+    ''' </summary>
+    <Fact>
+    Public Sub EmeraldPhotoluminescenceOverlaysTheReference()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Assert.Equal("Ram", Module1.SoftwareMode)
+                   Dim con As New ADODB.Connection
+                   con.ConnectionString = "Data Source=" & App_Path() & "/QuavaLia.accdb"
+                   con.Open()
+                   Dim cmd As New ADODB.Command With {.ActiveConnection = con}
+                   cmd.CommandText = "INSERT INTO ApplicationSpectra (ID, ApplicationID, Color, DisplayOrder, Offset, Annotation) VALUES (?, 1, '#00FF00', 1, 0, ?)"
+                   cmd.Execute(, New Object() {9160, "Natural emerald"})
+                   cmd.CommandText = "INSERT INTO ApplicationData (ApplicationSpectraID, WaveNumber, [Count]) VALUES (?, ?, ?)"
+                   For w = 4050 To 4300 Step 5
+                       cmd.Execute(, New Object() {9160, w, 50 + Band(w, 4102, 8, 500)})
+                   Next
+                   Dim dir = IO.Path.GetTempPath()
+                   File.WriteAllText(IO.Path.Combine(dir, "ftirtest-emerald-pl.txt"), "##NAMES=Test emerald" & vbCrLf & "# LaserWavelengthCalibration=532" & vbCrLf &
+                       String.Join("", Enumerable.Range(3900, 501).Select(Function(w) w & "," & (100 + Band(w, 4102, 8, 1000) + Band(w, 4166, 8, 700)).ToString(Globalization.CultureInfo.InvariantCulture) & vbCrLf)) & "#EOF" & vbCrLf)
+                   Dim plots = main.ScatterGraph1.Plots.Count
+                   Try
+                       main.OpenFile(dir, "ftirtest-emerald-pl.txt")
+                       main.EmeraldPhotolumToolStripMenuItem.PerformClick()
+                       Assert.Equal(plots + 1, main.ScatterGraph1.Plots.Count)
+                       Dim reference = main.ScatterGraph1.Plots(plots)
+                       Assert.Equal(51, reference.HistoryCount)
+                       Assert.Equal(System.Drawing.Color.FromArgb(0, 255, 0).ToArgb(), reference.LineColor.ToArgb())
+                       Assert.Equal("Natural emerald", CStr(Module1.CustomSnapShots(plots, 2)))
+                       Dim marks = main.ScatterGraph1.Annotations.OfType(Of NationalInstruments.UI.XYPointAnnotation)().Where(Function(a) (CStr(a.Tag) & "").StartsWith("PeakFind")).Select(Function(a) a.XPosition).ToList()
+                       Assert.Contains(marks, Function(x) Math.Abs(x - 4102) < 3)
+                       Assert.Contains(marks, Function(x) Math.Abs(x - 4166) < 3)
+                   Finally
+                       While main.ScatterGraph1.Plots.Count > plots
+                           main.ScatterGraph1.Plots.RemoveAt(main.ScatterGraph1.Plots.Count - 1)
+                       End While
+                       For Each statement In {"DELETE FROM ApplicationData WHERE ApplicationSpectraID = ?", "DELETE FROM ApplicationSpectra WHERE ID = ?"}
+                           cmd.CommandText = statement
+                           cmd.Execute(, New Object() {9160})
+                       Next
+                       con.Close()
+                   End Try
+               End Sub)
+    End Sub
+
 End Class
