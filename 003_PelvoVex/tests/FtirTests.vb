@@ -407,9 +407,7 @@ Public Class FtirTests
                        Assert.Contains(marks, Function(x) Math.Abs(x - 4102) < 3)
                        Assert.Contains(marks, Function(x) Math.Abs(x - 4166) < 3)
                    Finally
-                       While main.ScatterGraph1.Plots.Count > plots
-                           main.ScatterGraph1.Plots.RemoveAt(main.ScatterGraph1.Plots.Count - 1)
-                       End While
+                       main.ClearAllSpectraToolStripMenuItem1.PerformClick()
                        For Each statement In {"DELETE FROM ApplicationData WHERE ApplicationSpectraID = ?", "DELETE FROM ApplicationSpectra WHERE ID = ?"}
                            cmd.CommandText = statement
                            cmd.Execute(, New Object() {9160})
