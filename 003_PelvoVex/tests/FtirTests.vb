@@ -46,6 +46,7 @@ Public Class FtirTests
 
     Private Shared Sub LeaveFtirMode(main As Scan)
         main.RamanToolStripMenuItem1.PerformClick()
+        main.FTIRToolStripMenuItem2.Enabled = False
     End Sub
 
     Private Shared Sub WaitWhile(condition As Func(Of Boolean), seconds As Integer)
@@ -56,11 +57,15 @@ Public Class FtirTests
         End While
     End Sub
 
-    ''' <summary>J6: Settings › Software mode › FTIR loads the FTIR library and skin; Raman switches back.</summary>
+    ''' <summary>
+    ''' J6: without the FTIR key the FTIR mode item stays disabled; behind the check, Settings › Software mode › FTIR
+    ''' loads the FTIR library and skin (the library search hidden without its switch); Raman switches back.
+    ''' </summary>
     <Fact>
     Public Sub SwitchesModeToFtirAndBack()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
+                   Assert.False(main.FTIRToolStripMenuItem2.Enabled)
                    EnterFtirMode(main)
                    Try
                        Assert.Equal("FTIR", Module1.SoftwareMode)
