@@ -125,6 +125,7 @@ Partial Class LaserPowerMeter
         '
         'Timer1
         '
+        Me.Timer1.Enabled = True
         Me.Timer1.Interval = 250
         '
         'Panel2

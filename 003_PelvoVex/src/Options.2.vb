@@ -44,7 +44,7 @@ Partial Public Class Options
         TextBox4.Text = MySpectraFolder
         TextBoxImgFolder.Text = MainIni.GetString("Settings", "ImageFolder", "")
         TextBoxCrystalSleuth.Text = MainIni.GetString("Settings", "CrystalSleuthInstallationFolder", "")
-        If ComboBoxColorTheme.Items.Contains(CurrentColorTheme) Then
+        If CurrentColorTheme IsNot Nothing AndAlso ComboBoxColorTheme.Items.Contains(CurrentColorTheme) Then
             ComboBoxColorTheme.SelectedItem = CurrentColorTheme
         Else
             ComboBoxColorTheme.SelectedIndex = 0
