@@ -170,6 +170,34 @@ Public Class ServiceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub FtirPreferencesSaveWritesTheFtirSettings()
+        Ui.Run(Sub()
+                   Dim main = Start()
+                   Dim ftirIni = Ini("SelladexFtir.ini")
+                   Dim kept As Byte() = If(File.Exists(ftirIni), File.ReadAllBytes(ftirIni), Nothing)
+                   Dim keptMain = File.ReadAllBytes(Ini("QuavaLia.ini"))
+                   Dim OldMode = SoftwareMode, OldWidth = LineWidth, OldTheme = CurrentColorTheme
+                   Try
+                       If kept Is Nothing Then File.WriteAllText(ftirIni, "[USB]" & vbCrLf & "Device_Serial_Number=FT00001" & vbCrLf)
+                       SoftwareMode = "FTIR"
+                       main.OptionsToolStripMenuItem.PerformClick()
+                       Dim f = Ui.OpenForm(Of OptionsFTIR)()
+                       Assert.NotNull(f)
+                       f.NumericUpDownAverages.Value = 16
+                       f.Button1.PerformClick()
+                       Assert.Equal(16, New IniFile(ftirIni).GetInteger("FTIR", "DefaultAverages", 0))
+                   Finally
+                       Ui.OpenForm(Of OptionsFTIR)()?.Close()
+                       If kept Is Nothing Then File.Delete(ftirIni) Else File.WriteAllBytes(ftirIni, kept)
+                       File.WriteAllBytes(Ini("QuavaLia.ini"), keptMain)
+                       SoftwareMode = OldMode
+                       LineWidth = OldWidth
+                       CurrentColorTheme = OldTheme
+                   End Try
+               End Sub)
+    End Sub
+
     ' J9 -------------------------------------------------------------------------------------------
 
     <Fact>
@@ -322,6 +350,25 @@ Public Class ServiceTests
                    Assert.Contains("Software mode: " & SoftwareMode, f.Label2.Text)
                    f.Button1.PerformClick()
                    Assert.Null(Ui.OpenForm(Of Admin)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FtirShortcutIsWrittenToTheDesktop()
+        Ui.Run(Sub()
+                   Dim main = Start()
+                   Dim desktop = Path.Combine(Path.GetTempPath(), "pvx-desktop-" & Guid.NewGuid().ToString("N"))
+                   Dim old = Environment.GetEnvironmentVariable("XDG_DESKTOP_DIR")
+                   Directory.CreateDirectory(desktop)
+                   Try
+                       Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop)
+                       main.CreateShortcutToolStripMenuItem.PerformClick()
+                       Dim text = File.ReadAllText(Path.Combine(desktop, "SelladexFtir.lnk"))
+                       Assert.Contains("Exec=" & App_Path() & "/QuavaLia.exe -FTIR", text)
+                   Finally
+                       Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", old)
+                       Directory.Delete(desktop, True)
+                   End Try
                End Sub)
     End Sub
 
