@@ -30,6 +30,9 @@ Public Class Probe
 
         Dim Strobe As OmniDriver.NETContinuousStrobe = Scan.wrapper.getFeatureControllerContinuousStrobe(spectrometerIndex)
         Strobe.setContinuousStrobeDelay(16000)
+        ' The lamp line and the UV line are opened as PreScan and Full open them in UV-Vis-NIR mode.
+        If UseUVOption = True Then OpenUV(1)
+        OpenHalogen(UVVisNirLightSourceStabilizationTime)
         Scan.wrapper.setStrobeEnable(spectrometerIndex, 1)
 
         Do
@@ -56,6 +59,8 @@ Public Class Probe
         Loop
 
         Scan.wrapper.setStrobeEnable(spectrometerIndex, 0)
+        If UseUVOption = True Then CloseUV()
+        CloseHalogen(1)
 
         Scan.NumericUpDownStrobe.Value = Best
         Scan.wrapper.setIntegrationTime(spectrometerIndex, Scan.NumericUpDownIntTime.Value * 1000)

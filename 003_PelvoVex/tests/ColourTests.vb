@@ -11,7 +11,7 @@ Public Class ColourTests
     End Property
 
     ''' <summary>Puts a spectrum (x from, to, step; y of x) into plot 0 of the main graph as the current spectrum.</summary>
-    Private Shared Sub ShowSpectrum(main As PelvoVex.Scan, type As Integer, first As Double, last As Double, stepNm As Double, y As Func(Of Double, Double))
+    Friend Shared Sub ShowSpectrum(main As PelvoVex.Scan, type As Integer, first As Double, last As Double, stepNm As Double, y As Func(Of Double, Double))
         Dim xs As New List(Of Double)
         Dim ys As New List(Of Double)
         Dim x = first
@@ -165,7 +165,7 @@ Public Class ColourTests
     End Sub
 
     ''' <summary>A two-column spectrum file (nm, counts per second) in a temp folder.</summary>
-    Private Shared Function SpectrumFile(name As String, y As Func(Of Double, Double)) As String
+    Friend Shared Function SpectrumFile(name As String, y As Func(Of Double, Double)) As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "pv-colour-" & name & ".txt")
         Dim lines As New List(Of String)
         For nm = 300.0 To 1100.0 Step 0.5
@@ -176,7 +176,7 @@ Public Class ColourTests
     End Function
 
     ''' <summary>Lamp light reaching the detector with the sample chamber empty: a smooth hump, counts per second.</summary>
-    Private Shared Function Lamp(nm As Double) As Double
+    Friend Shared Function Lamp(nm As Double) As Double
         Return 200000 * Math.Exp(-((nm - 650) / 300) ^ 2)
     End Function
 
@@ -187,7 +187,7 @@ Public Class ColourTests
     ''' leaves it after a good licence key (the key check itself stays in force and is not run), then puts the
     ''' Raman state back.
     ''' </summary>
-    Private Shared Sub InUvnMode(body As Action(Of PelvoVex.Scan))
+    Friend Shared Sub InUvnMode(body As Action(Of PelvoVex.Scan))
         Dim main = Ui.StartProgram()
         Dim oldWrapper = WrapperField.GetValue(Nothing)
         Dim old = (Module1.SoftwareMode, Module1.ConnectedSpectrometer, Module1.ConnectedSpectrometerModel, Module1.Hardware,
@@ -242,7 +242,7 @@ Public Class ColourTests
     End Sub
 
     ''' <summary>Pumps messages until the condition holds (or the time is up).</summary>
-    Private Shared Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
+    Friend Shared Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
         Dim until = Now.AddSeconds(seconds)
         While Not condition()
             If Now > until Then Return False

@@ -1,0 +1,108 @@
+Imports PelvoVex
+
+''' <summary>UV-Vis-NIR diamond tests (J61) and the xenon Probe wizard, run through the program's own menus and forms.</summary>
+Public Class UvnDiamondTests
+
+    Private Shared ReadOnly Property Forms As Global.PelvoVex.My.MyProject.MyForms
+        Get
+            Return Global.PelvoVex.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Probe: with the xenon source, the UV-Vis-NIR pre-scan doubles the flash count until the lamp's peak
+    ''' (200000 counts/s at 650 nm, 3200 counts per 16 ms flash over a dark level of 1000) passes 87 % of
+    ''' saturation: 16 flashes (52200 counts) is the last below it, so strobe 16 and 256 ms.
+    ''' </summary>
+    <Fact>
+    Public Sub ProbeFindsTheXenonFlashCount()
+        Ui.Run(Sub()
+                   ColourTests.InUvnMode(Sub(main)
+                                             Try
+                                                 Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", ColourTests.SpectrumFile("lamp", AddressOf ColourTests.Lamp))
+                                                 main.btnXenon.Checked = True
+                                                 Probe.Succeeded = False
+                                                 main.PreScanuvvisnirToolStripMenuItem_Click(main, EventArgs.Empty)
+                                                 Assert.True(Probe.Succeeded)
+                                                 Assert.False(Forms.Probe.IsHandleCreated)
+                                                 Assert.Equal(16D, main.NumericUpDownStrobe.Value)
+                                                 Assert.Equal(256D, main.NumericUpDownIntTime.Value)
+                                             Finally
+                                                 main.btnHalogen.Checked = True
+                                             End Try
+                                         End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>Probe rule: with no spectrometer connected it asks for one and finds nothing.</summary>
+    <Fact>
+    Public Sub ProbeNeedsASpectrometer()
+        Ui.Run(Sub()
+                   ColourTests.InUvnMode(Sub(main)
+                                             Try
+                                                 main.btnXenon.Checked = True
+                                                 Module1.ConnectedSpectrometer = ""
+                                                 Ui.Messages.Clear()
+                                                 main.PreScanuvvisnirToolStripMenuItem_Click(main, EventArgs.Empty)
+                                                 Assert.Contains("Connect the spectrometer first.", Ui.Messages)
+                                                 Assert.False(Probe.Succeeded)
+                                             Finally
+                                                 main.btnHalogen.Checked = True
+                                             End Try
+                                         End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>J61 Cape test: an absorbance spectrum higher in the blue (435 nm) than at 605 nm is a cape series stone.</summary>
+    <Fact>
+    Public Sub CapeTestFindsACapeStone()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   ColourTests.ShowSpectrum(main, 3, 380, 820, 2, Function(x) If(x < 520, 0.5, 0.2))
+                   Ui.Messages.Clear()
+                   main.DiamondCapeTestToolStripMenuItem.PerformClick()
+                   Assert.Contains(Ui.Messages, Function(m) m.StartsWith("CapeRatio: -0.0019") AndAlso m.EndsWith("Cape series stone: True"))
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J61 Natural diamond PL: the screening scan runs until aborted and marks the stone natural once three frames
+    ''' in a row show the N3 emission shape (415 nm line and its bands at 431, 442 and 455 nm). The 200 ms
+    ''' exposure lets Abort land while a read is in progress, which is when the worker takes the cancel.
+    ''' </summary>
+    <Fact>
+    Public Sub NaturalDiamondPlFindsN3Emission()
+        Ui.Run(Sub()
+                   ColourTests.InUvnMode(Sub(main)
+                                             Dim g = Function(nm As Double, c As Double, w As Double) Math.Exp(-((nm - c) / w) ^ 2)
+                                             Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", ColourTests.SpectrumFile("pl",
+                                                 Function(nm) 5000.0 + 50000.0 * g(nm, 415, 2) + 25000.0 * g(nm, 431, 3) + 75000.0 * g(nm, 442, 3) + 60000.0 * g(nm, 455, 3)))
+                                             main.NumericUpDownIntTime.Value = 200
+                                             main.NatDiamondPLToolStripMenuItem.PerformClick()
+                                             Dim full = Forms.Full
+                                             Assert.True(ColourTests.WaitFor(Function() full.LabelID.Visible, 30), full.Label2.Text)
+                                             Assert.Equal("1111111", full.Label2.Text)
+                                             full.Button1.PerformClick()
+                                             Assert.True(ColourTests.WaitFor(Function() Not full.IsHandleCreated, 30))
+                                             Assert.False(Module1.PhotoBleachingMode)
+                                         End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>J61 −10 nm: the spectrum in the graph moves 10 nm down the wavelength axis, its values unchanged.</summary>
+    <Fact>
+    Public Sub Minus10nmShiftsTheSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   ColourTests.ShowSpectrum(main, 3, 400, 800, 5, Function(x) x / 1000)
+                   main.Minus10nmToolStripMenuItem.PerformClick()
+                   Dim xs As Double() = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim ys As Double() = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.Equal(81, xs.Length)
+                   Assert.Equal(390.0, xs(0), 6)
+                   Assert.Equal(0.4, ys(0), 6)
+                   Assert.Equal(790.0, xs(80), 6)
+               End Sub)
+    End Sub
+
+End Class
