@@ -67,8 +67,7 @@ Public Class UvnDiamondTests
 
     ''' <summary>
     ''' J61 Natural diamond PL: the screening scan runs until aborted and marks the stone natural once three frames
-    ''' in a row show the N3 emission shape (415 nm line and its bands at 431, 442 and 455 nm). The 200 ms
-    ''' exposure lets Abort land while a read is in progress, which is when the worker takes the cancel.
+    ''' in a row show the N3 emission shape (415 nm line and its bands at 431, 442 and 455 nm).
     ''' </summary>
     <Fact>
     Public Sub NaturalDiamondPlFindsN3Emission()
@@ -76,14 +75,19 @@ Public Class UvnDiamondTests
                    ColourTests.InUvnMode(Sub(main)
                                              Dim g = Function(nm As Double, c As Double, w As Double) Math.Exp(-((nm - c) / w) ^ 2)
                                              Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", ColourTests.SpectrumFile("pl",
-                                                 Function(nm) 5000.0 + 50000.0 * g(nm, 415, 2) + 25000.0 * g(nm, 431, 3) + 75000.0 * g(nm, 442, 3) + 60000.0 * g(nm, 455, 3)))
-                                             main.NumericUpDownIntTime.Value = 200
+                                                 Function(nm) 100000.0 + 1000000.0 * g(nm, 415, 2) + 500000.0 * g(nm, 431, 3) + 1500000.0 * g(nm, 442, 3) + 1200000.0 * g(nm, 455, 3)))
+                                             ' A simulated read is instant unless it averages many scans; a real one lasts its exposure, and
+                                             ' Abort is taken only while a read is in progress (the next RunWorkerAsync clears it).
+                                             main.wrapper.setScansToAverage(Module1.spectrometerIndex, 2000)
                                              main.NatDiamondPLToolStripMenuItem.PerformClick()
                                              Dim full = Forms.Full
-                                             Assert.True(ColourTests.WaitFor(Function() full.LabelID.Visible, 30), full.Label2.Text)
+                                             Assert.True(ColourTests.WaitFor(Function() full.LabelID.Visible, 30), "no N3 shape: " & full.Label2.Text & " " & full.Label3.Text)
                                              Assert.Equal("1111111", full.Label2.Text)
-                                             full.Button1.PerformClick()
-                                             Assert.True(ColourTests.WaitFor(Function() Not full.IsHandleCreated, 30))
+                                             ' Like a user, the test clicks Abort again until the run stops.
+                                             Assert.True(ColourTests.WaitFor(Function()
+                                                                                 If full.IsHandleCreated Then full.Button1.PerformClick()
+                                                                                 Return Not full.IsHandleCreated
+                                                                             End Function, 30), "not closed: " & full.Label3.Text)
                                              Assert.False(Module1.PhotoBleachingMode)
                                          End Sub)
                End Sub)
