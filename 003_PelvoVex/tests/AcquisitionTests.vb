@@ -20,7 +20,7 @@ Public Class AcquisitionTests
         Dim lines As New List(Of String)
         For i = 0 To 399
             Dim nm = 530 + i * 0.45
-            Dim counts = 20000 + 40 * (nm - 530) + 300000 * Math.Exp(-((nm - 572.6) / 0.4) ^ 2)
+            Dim counts = 20000 + 40 * (nm - 530) + 100000 * Math.Exp(-((nm - 572.6) / 0.4) ^ 2)
             lines.Add(nm.ToString(Globalization.CultureInfo.InvariantCulture) & vbTab & counts.ToString(Globalization.CultureInfo.InvariantCulture))
         Next
         File.WriteAllLines(path, lines)
@@ -52,7 +52,7 @@ Public Class AcquisitionTests
         main.NumericUpDownAverages.Value = 3
         main.NumericUpDownIntTime.Value = 100
         Scan.wrapper.setIntegrationTime(0, 100000)
-        Scan.wrapper.setCorrectForElectricalDark(0, 1)
+        Scan.wrapper.setCorrectForElectricalDark(0, 0)
         LinearityCorrectedSaturationLevelSafetyFactor = 0.87
         CalculateSaturationTreshold()
         FirstPixelOfTheSpectrometer = 1 : LastPixelOfTheSpectrometer = 1023
@@ -61,6 +61,24 @@ Public Class AcquisitionTests
         EnableAllSpectrometerRelatedControls()
         CalibrationDone = True
         Return main
+    End Function
+
+    ''' <summary>
+    ''' Closes the modal dialog of the given type as soon as it shows (as a user clicks it away), so a
+    ''' ShowDialog in the code under test returns. The function returned stops this and tells how many it closed.
+    ''' </summary>
+    Private Shared Function DismissDialogs(Of T As Form)() As Func(Of Integer)
+        Dim closed = 0
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Ui.OpenForm(Of T)()
+                                   If f IsNot Nothing AndAlso f.Modal Then f.Close() : closed += 1
+                               End Sub
+        timer.Start()
+        Return Function()
+                   timer.Stop()
+                   Return closed
+               End Function
     End Function
 
     ''' <summary>Waits until the form of the type is closed (or the time is over).</summary>
@@ -84,8 +102,144 @@ Public Class AcquisitionTests
                    Dim x = main.ScatterGraph1.Plots(0).GetXData()
                    Dim y = main.ScatterGraph1.Plots(0).GetYData()
                    Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
-                   Dim top = Array.IndexOf(y, y.Max())
-                   Assert.InRange(x(top), 1325, 1340)
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                   ' away from the line, the counts are the file's background for 100 ms with the dark taken off
+                   Dim nm = main.ScatterGraph1.Plots(3).GetXData()
+                   Dim counts = main.ScatterGraph1.Plots(3).GetYData()
+                   For i = 0 To nm.Length - 1
+                       If Math.Abs(nm(i) - 572.6) > 3 Then Assert.InRange(counts(i), 0.1 * (20000 + 40 * (nm(i) - 530)) - 15, 0.1 * (20000 + 40 * (nm(i) - 530)) + 15)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FindSpectrometerStopsAtTheLicenceForm()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.FindSpectrometerToolStripMenuItem.PerformClick()
+                   Ui.Wait(500)
+                   Dim lic = Ui.OpenForm(Of License)()
+                   Assert.NotNull(lic)
+                   Assert.Equal("QEP00001", lic.LabelSN.Text)
+                   Assert.Equal("", ConnectedSpectrometer)
+                   Assert.False(main.Led1.Value)
+                   lic.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloseConnectionStopsCooling()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.CloseSpectrometerConnectionToolStripMenuItem.PerformClick()
+                   Assert.Equal("", ConnectedSpectrometer)
+                   Assert.Equal("", Scan.wrapper.getSerialNumber(0))
+                   Assert.False(main.ThermoelectricCoolingToolStripMenuItem.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PreScanFindsTheExposure()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.PreScanToolStripMenuItem1.PerformClick()
+                   Dim pre = Ui.OpenForm(Of PreScan)()
+                   pre.Button2.PerformClick()
+                   WaitClosed(Of PreScan)(30)
+                   Assert.True(CurrentSpectrumExists, String.Join("|", Ui.Messages))
+                   Assert.InRange(CInt(main.NumericUpDownIntTime.Value), 100, 6000)
+                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DarkAndFullInOneGo()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.DarkFullToolStripMenuItem.PerformClick()
+                   WaitClosed(Of Dark)(20)
+                   WaitClosed(Of Full)(20)
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.True(y.Length > 500, String.Join("|", Ui.Messages))
+                   Assert.False(DarkAndFullIsInitiated)
+               End Sub)
+    End Sub
+
+    ''' <summary>Runs an AutoScan from the PreScan form's button (Raman or PL) until the chain is over.</summary>
+    Private Shared Sub AutoScan(main As Scan, button As Func(Of PreScan, Button), folder As String)
+        Dim readDirBefore = ReadDir
+        ReadDir = folder
+        AutoSaveRaman = True
+        Try
+            main.AutoScanToolStripMenuItem.PerformClick()
+            button(Ui.OpenForm(Of PreScan)()).PerformClick()
+            Dim until = Now.AddSeconds(60)
+            While AutoScanIsInitiated AndAlso Now < until
+                Ui.Wait(200)
+            End While
+        Finally
+            ReadDir = readDirBefore
+            AutoSaveRaman = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RamanAutoScanTrimsRemovesBackgroundSavesAndSearches()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "acq-autosave-raman")
+                   If Directory.Exists(folder) Then Directory.Delete(folder, True)
+                   Directory.CreateDirectory(folder)
+                   main.TextBoxPost.Text = ""
+                   AutoScan(main, Function(f) f.Button2, folder)
+                   Assert.False(AutoScanIsInitiated, String.Join("|", Ui.Messages))
+                   Assert.EndsWith("TrimFP BkgCorr ", main.TextBoxPost.Text)
+                   Assert.Single(Directory.GetFiles(folder, "AutoSave *.txt"))
+                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.InRange(x.Min(), DefaultFingerprintZoneMin, DefaultFingerprintZoneMax)
+                   Assert.InRange(x.Max(), DefaultFingerprintZoneMin, DefaultFingerprintZoneMax)
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                   ' the fluorescence background is gone: away from the line the counts are near zero
+                   Assert.InRange(y(Array.FindIndex(x, Function(v) v > 800)), -0.05 * y.Max(), 0.05 * y.Max())
+                   ' the search ran last; the library has no reference yet, so it ends with the no-result tip
+                   Dim tip = Ui.OpenForm(Of TipNoResult)()
+                   Assert.NotNull(tip)
+                   tip.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PLAutoScanSearchesTheBroadScanLibrary()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "acq-autosave-pl")
+                   If Directory.Exists(folder) Then Directory.Delete(folder, True)
+                   Directory.CreateDirectory(folder)
+                   Dim tips = DismissDialogs(Of TipPL)()
+                   AutoScan(main, Function(f) f.Button3, folder)
+                   Assert.Equal(1, tips())
+                   Assert.False(AutoScanIsInitiated, String.Join("|", Ui.Messages))
+                   Assert.Single(Directory.GetFiles(folder, "AutoSave *.txt"))
+                   Assert.Equal(2, main.TabControl1.SelectedIndex)
+                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FullScanRefusesAStaleDark()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   LatestDarkSpectrumIntegrationtime = 50
+                   Ui.Messages.Clear()
+                   main.FullScanToolStripMenuItem.PerformClick()
+                   Ui.Wait(300)
+                   Assert.Null(Ui.OpenForm(Of Full)())
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("Please acquire DarkScan first"))
                End Sub)
     End Sub
 
