@@ -208,6 +208,7 @@ Partial Public Class Scan
 
         'Ouverture du fichier intensity calibration
         Dim sw As New StreamWriter(App_Path & "\Tools\" & "ICALIB_BC" & NumericUpDownBoxCar.Value & "_" & wrapper.getSerialNumber(0) & ".txt")
+        sw.NewLine = vbCrLf ' ReadIntensityCalibrationFile splits the lines at CR
 
         'Ajout des headers
         sw.WriteLine("########################################################")

@@ -59,6 +59,9 @@ Public Class AcquisitionTests
         SpectrometerScale = Scan.wrapper.getWavelengths(0)
         SpectrometerPixelCount = UBound(SpectrometerScale)
         EnableAllSpectrometerRelatedControls()
+        main.ThermoelectricCoolingToolStripMenuItem.Enabled = True
+        Scan.wrapper.getFeatureControllerThermoElectric(0).setTECEnable(True)
+        Scan.wrapper.getFeatureControllerThermoElectric(0).setDetectorSetPointCelsius(-20)
         CalibrationDone = True
         Return main
     End Function
@@ -240,6 +243,137 @@ Public Class AcquisitionTests
                    Ui.Wait(300)
                    Assert.Null(Ui.OpenForm(Of Full)())
                    Assert.Contains(Ui.Messages, Function(m) m.Contains("Please acquire DarkScan first"))
+               End Sub)
+    End Sub
+
+    ''' <summary>A flat background with the diamond line (1331.8 cm-1) as a laser at laserNm puts it.</summary>
+    Private Shared Function DiamondFile(laserNm As Double) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "acq-diamond.txt")
+        Dim line = 10000000.0 / (10000000.0 / laserNm - 1331.8)
+        Dim lines As New List(Of String)
+        For i = 0 To 501
+            Dim nm = If(i = 0, 530, If(i = 501, 710, 560 + i * 0.05))
+            Dim counts = 2000 + 200000 * Math.Exp(-((nm - line) / 0.4) ^ 2)
+            lines.Add(nm.ToString(Globalization.CultureInfo.InvariantCulture) & vbTab & counts.ToString(Globalization.CultureInfo.InvariantCulture))
+        Next
+        File.WriteAllLines(path, lines)
+        Return path
+    End Function
+
+    <Fact>
+    Public Sub LaserCalibrationFindsTheLaserWavelength()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", DiamondFile(532.25))
+                   CalibrationDone = False
+                   main.CalibrationToolStripMenuItem.PerformClick()
+                   Ui.OpenForm(Of Calibration1)().Button1.PerformClick()
+                   Dim calib = Ui.OpenForm(Of Calibration2)()
+                   Assert.True(calib.Button3.Enabled, calib.LabelError.Text)
+                   Dim tips = DismissDialogs(Of CalibrationReady)()
+                   calib.Button3.PerformClick()
+                   Assert.Equal(1, tips())
+                   Assert.True(CalibrationDone)
+                   Assert.InRange(CDbl(main.NumericUpDown1.Value), 532.22, 532.28)
+                   Assert.Null(Ui.OpenForm(Of Calibration2)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LaserCalibrationWithoutTheDiamondIsRefused()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", Nothing)
+                   main.CalibrationToolStripMenuItem.PerformClick()
+                   Ui.OpenForm(Of Calibration1)().Button1.PerformClick()
+                   Dim calib = Ui.OpenForm(Of Calibration2)()
+                   Assert.True(calib.LabelError.Visible)
+                   Assert.False(calib.Button3.Enabled)
+                   calib.Button1.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IntensityCalibrationWritesTheResponseFile()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Dim calibFile = Path.Combine(App_Path(), "Tools", "ICALIB_BC0_QEP00001.txt")
+                   Ui.Answer = DialogResult.Yes
+                   Try
+                       main.UnitResponseCalibrationModeToolStripMenuItem.PerformClick()
+                       Assert.True(IntensityCalibrationMode)
+                       main.DarkSpectrumToolStripMenuItem.PerformClick()
+                       WaitClosed(Of Dark)(20)
+                       main.FullScanToolStripMenuItem.PerformClick()
+                       WaitClosed(Of Full)(20)
+                       main.SaveSpectrumToolStripMenuItem.PerformClick()
+                       main.UnitResponseCalibrationModeToolStripMenuItem.PerformClick()
+                       Assert.False(IntensityCalibrationMode)
+                       Dim data = File.ReadAllLines(calibFile).Where(Function(l) Not l.StartsWith("#")).ToArray()
+                       Assert.Equal(main.ScatterGraph1.Plots(0).GetXData().Length, data.Length)
+                       Dim factors = data.Select(Function(l) Val(l.Split(","c)(1))).ToArray()
+                       Assert.Equal(1.0, factors.Min(), 6)
+                       ReadIntensityCalibrationFile()
+                       Assert.True(IntensityCalibrationExists)
+                       Assert.Equal(factors(0), CurrentSpectrum(FirstPixelOfTheSpectrometer, 7), 6)
+                   Finally
+                       Ui.Answer = DialogResult.OK
+                       IntensityCalibrationMode = False
+                       If File.Exists(calibFile) Then File.Delete(calibFile)
+                       IntensityCalibrationExists = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PhotoBleachingRunsAndShowsTheLastSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.NumericUpDownIntTime.Value = 300
+                   main.PhotoBleachingToolStripMenuItem.PerformClick()
+                   WaitClosed(Of Full)(60)
+                   Assert.False(PhotoBleachingMode)
+                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThermoSendsTheSetpointAndReadsTheTemperature()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.CloseSpectrometerConnectionToolStripMenuItem.PerformClick()
+                   main = Connected()
+                   main.ThermoelectricCoolingToolStripMenuItem.PerformClick()
+                   Dim thermo = Ui.OpenForm(Of Thermo)()
+                   thermo.CheckBox1.Checked = True
+                   thermo.NumericUpDownTemp.Value = -10
+                   Ui.Wait(4500)
+                   Assert.Equal(-10.0, TECSetpointCelsius)
+                   Assert.True(UseTEC)
+                   ' the detector cools from the 25 °C ambient towards the setpoint
+                   Assert.InRange(thermo.Thermometer1.Value, -10.0, 15.0)
+                   thermo.Button1.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AutoScanWaitsForTheRequiredCalibration()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   RequireCalibration = True
+                   CalibrationDone = False
+                   Ui.Messages.Clear()
+                   Try
+                       main.AutoScanToolStripMenuItem.PerformClick()
+                       Ui.Wait(300)
+                   Finally
+                       RequireCalibration = False
+                   End Try
+                   Assert.Null(Ui.OpenForm(Of PreScan)())
+                   Assert.Contains("Please perform calibration first.", Ui.Messages)
                End Sub)
     End Sub
 
