@@ -116,6 +116,21 @@ Public Class AcquisitionTests
     End Sub
 
     <Fact>
+    Public Sub ScanOnceTakesOneDarkCorrectedSpectrum()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   main.DarkSpectrumToolStripMenuItem.PerformClick()
+                   WaitClosed(Of Dark)(20)
+                   main.PreScanToolStripMenuItem.PerformClick()
+                   WaitClosed(Of Full)(20)
+                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                   Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
+                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FindSpectrometerStopsAtTheLicenceForm()
         Ui.Run(Sub()
                    Dim main = Connected()
