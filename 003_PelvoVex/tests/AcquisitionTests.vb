@@ -8,8 +8,6 @@ Imports PelvoVex
 ''' </summary>
 Public Class AcquisitionTests
 
-    Private Shared ReadOnly Forms As Global.PelvoVex.My.MyProject.MyForms = Global.PelvoVex.My.MyProject.Forms
-
     ''' <summary>
     ''' A Raman spectrum in counts per second of exposure: a sloping fluorescence background and the diamond
     ''' line at 1332 cm-1 (572.6 nm with the 532 nm laser), written to a temp file the simulated spectrometer
@@ -29,8 +27,9 @@ Public Class AcquisitionTests
 
     ''' <summary>
     ''' The program started, the simulated spectrometer opened and the state InitializeSpectrometer sets after a
-    ''' good key (Scan.6.vb, after the licence check) for a QE-PRO on a QuavaLia-532SG, with a fresh dark
-    ''' spectrum unless told otherwise.
+    ''' good key (Scan.6.vb, after the licence check) for a QE-PRO on a QuavaLia-532SG: 100 ms exposure, 3 averages,
+    ''' laser at 532 nm, cooling on, calibration done. Electric dark correction is off (the ini setting
+    ''' ElectricDarkCorrection=False), so the dark level is taken off by the dark spectrum alone.
     ''' </summary>
     Private Shared Function Connected() As Scan
         Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile())
