@@ -4,80 +4,28 @@ Option Explicit On
 Namespace QuavaLiaDataSetTableAdapters
     
     '''<summary>
-    '''Fills the List1 table through ADODB (Mono has no OleDb provider).
+    '''Fills the List1 table through ADODB.
     '''</summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
      Global.System.ComponentModel.ToolboxItem(true)>  _
     Partial Public Class List1TableAdapter
-        Inherits Global.System.ComponentModel.Component
+        Inherits Global.PelvoVex.AdodbTableAdapter
         
-        Private _connection As ADODB.Connection
-        
-        Private _clearBeforeFill As Boolean = true
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Friend ReadOnly Property Connection() As ADODB.Connection
-            Get
-                If (Me._connection Is Nothing) Then
-                    Me._connection = New ADODB.Connection
-                    Me._connection.ConnectionString = Global.PelvoVex.My.MySettings.Default.QuavaLiaDB1
-                End If
-                Return Me._connection
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set
-                Me._clearBeforeFill = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overridable Function Fill(ByVal dataTable As QuavaLiaDataSet.List1DataTable) As Integer
-            Return Global.PelvoVex.TableAdapterFill.FillFromRecordset(Me.Connection, "SELECT * FROM List1", dataTable, Me.ClearBeforeFill)
+            Return Me.FillFromQuery("SELECT * FROM List1", dataTable)
         End Function
     End Class
     
     '''<summary>
-    '''Fills the RamanSpectras table through ADODB (Mono has no OleDb provider).
+    '''Fills the RamanSpectras table through ADODB.
     '''</summary>
     <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
      Global.System.ComponentModel.ToolboxItem(true)>  _
     Partial Public Class RamanSpectrasTableAdapter
-        Inherits Global.System.ComponentModel.Component
+        Inherits Global.PelvoVex.AdodbTableAdapter
         
-        Private _connection As ADODB.Connection
-        
-        Private _clearBeforeFill As Boolean = true
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Friend ReadOnly Property Connection() As ADODB.Connection
-            Get
-                If (Me._connection Is Nothing) Then
-                    Me._connection = New ADODB.Connection
-                    Me._connection.ConnectionString = Global.PelvoVex.My.MySettings.Default.QuavaLiaDB1
-                End If
-                Return Me._connection
-            End Get
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property ClearBeforeFill() As Boolean
-            Get
-                Return Me._clearBeforeFill
-            End Get
-            Set
-                Me._clearBeforeFill = value
-            End Set
-        End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overridable Function Fill(ByVal dataTable As QuavaLiaDataSet.RamanSpectrasDataTable) As Integer
-            Return Global.PelvoVex.TableAdapterFill.FillFromRecordset(Me.Connection, "SELECT * FROM RamanSpectras", dataTable, Me.ClearBeforeFill)
+            Return Me.FillFromQuery("SELECT * FROM RamanSpectras", dataTable)
         End Function
     End Class
 End Namespace

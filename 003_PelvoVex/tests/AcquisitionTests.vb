@@ -85,11 +85,8 @@ Public Class AcquisitionTests
 
     ''' <summary>Waits until the form of the type is closed (or the time is over).</summary>
     Private Shared Sub WaitClosed(Of T As Form)(seconds As Integer)
-        Dim until = Now.AddSeconds(seconds)
         Ui.Wait(200)
-        While Ui.OpenForm(Of T)() IsNot Nothing AndAlso Ui.OpenForm(Of T)().Visible AndAlso Now < until
-            Ui.Wait(100)
-        End While
+        Ui.WaitFor(Function() Ui.OpenForm(Of T)() Is Nothing OrElse Not Ui.OpenForm(Of T)().Visible, seconds)
     End Sub
 
     <Fact>

@@ -241,16 +241,6 @@ Public Class ColourTests
         End Try
     End Sub
 
-    ''' <summary>Pumps messages until the condition holds (or the time is up).</summary>
-    Friend Shared Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
-        Dim until = Now.AddSeconds(seconds)
-        While Not condition()
-            If Now > until Then Return False
-            Ui.Wait(100)
-        End While
-        Return True
-    End Function
-
     ''' <summary>The value of plot 0 of the main graph nearest the wavelength.</summary>
     Private Shared Function PlotValueAt(main As PelvoVex.Scan, nm As Double) As Double
         Dim xs As Double() = main.ScatterGraph1.Plots(0).GetXData()
@@ -281,11 +271,11 @@ Public Class ColourTests
                                  wiz.Button2.PerformClick()
                                  Assert.Equal(1, Module1.UVNWizStage)
                                  wiz.Button2.PerformClick()
-                                 Assert.True(WaitFor(Function() Module1.UVNWizStage = 5 OrElse Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
+                                 Assert.True(Ui.WaitFor(Function() Module1.UVNWizStage = 5 OrElse Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
                                  Assert.True(Module1.UVNWizPreviousSourceSpectrumExists)
                                  Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("sample", Function(nm) Lamp(nm) * If(Math.Abs(nm - 550) <= 20, 0.1, 1.0)))
                                  wiz.Button2.PerformClick()
-                                 Assert.True(WaitFor(Function() Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
+                                 Assert.True(Ui.WaitFor(Function() Not wiz.IsHandleCreated, 60), "stage " & Module1.UVNWizStage)
                                  Assert.Equal(3, Module1.CurrentSpectrumType)
                                  Assert.Equal(1.0, PlotValueAt(main, 550), 1)
                                  Assert.Equal(0.0, PlotValueAt(main, 750), 1)
@@ -323,12 +313,12 @@ Public Class ColourTests
                                  Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("lamp", AddressOf Lamp))
                                  Module1.UVNWizPreviousSourceSpectrumExists = False
                                  main.ScanSourceToolStripMenuItem_Click(main, EventArgs.Empty)
-                                 Assert.True(WaitFor(Function() Module1.UVNWizPreviousSourceSpectrumExists AndAlso Not Forms.Full.IsHandleCreated, 30))
+                                 Assert.True(Ui.WaitFor(Function() Module1.UVNWizPreviousSourceSpectrumExists AndAlso Not Forms.Full.IsHandleCreated, 30))
                                  Assert.True(Module1.UvVisNirSpectrum(1000, 2) > 0)
                                  Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("n3", Function(nm) Lamp(nm) * (1 - 0.6 * Math.Exp(-((nm - 415.2) / 2.5) ^ 2))))
                                  main.ColorlessDiamondScreeningToolStripMenuItem.PerformClick()
                                  Dim wiz = Forms.UVNDiamondN3Wiz
-                                 Assert.True(WaitFor(Function() wiz.Button1.Enabled, 60), wiz.LabelResult.Text)
+                                 Assert.True(Ui.WaitFor(Function() wiz.Button1.Enabled, 60), wiz.LabelResult.Text)
                                  Assert.StartsWith("N3 absorption peak at 415 nm detected.", wiz.LabelResult.Text)
                                  Assert.InRange(PlotValueAt(main, 415.2) - PlotValueAt(main, 405), 0.25, 0.5)
                                  wiz.Close()
@@ -368,7 +358,7 @@ Public Class ColourTests
                                      Assert.True(Forms.UVTransStart.Visible)
                                      Forms.UVTransStart.Button1.PerformClick()
                                      Dim test = Forms.UVTransparency
-                                     Assert.True(WaitFor(Function() test.Button2.Enabled, 30), test.LabelInitial.Text)
+                                     Assert.True(Ui.WaitFor(Function() test.Button2.Enabled, 30), test.LabelInitial.Text)
                                      Assert.False(Forms.UVTransStart.IsHandleCreated)
                                      Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", SpectrumFile("stone", Function(nm) indicator(nm) * 0.01))
                                      test.Button2.PerformClick()

@@ -9,13 +9,6 @@ Imports PelvoVex
 ''' </summary>
 Public Class FileTests
 
-    ''' <summary>A new empty folder for one test.</summary>
-    Private Shared Function NewFolder() As String
-        Dim dir = Path.Combine(Path.GetTempPath(), "pelvovex-files-" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(dir)
-        Return dir
-    End Function
-
     ''' <summary>Writes lines with CR LF endings, as the program's files have them on Windows.</summary>
     Private Shared Function WriteLines(file As String, lines As IEnumerable(Of String)) As String
         IO.File.WriteAllText(file, String.Join(vbCrLf, lines) & vbCrLf)
@@ -36,21 +29,6 @@ Public Class FileTests
     Private Shared Function Points() As List(Of PointF)
         Return Enumerable.Range(0, 300).Select(Function(i) New PointF(200 + i * 5, CSng(100 + 5000 * Math.Exp(-((200 + i * 5 - 1000) / 20.0) ^ 2)))).ToList()
     End Function
-
-    ''' <summary>Answers the next file dialog the program opens with the given file, as a user types it and clicks Open/Save.</summary>
-    Private Shared Sub AnswerFileDialog(file As String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
-                               If form Is Nothing Then Exit Sub
-                               t.Stop()
-                               Dim dialog = form.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
-                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                               CType(field("fileNameComboBox"), ComboBox).Text = file
-                               CType(field("openSaveButton"), Button).PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
 
     Private Shared Function PlotX(main As Scan, plot As Integer) As Double()
         Return main.ScatterGraph1.Plots(plot).GetXData()
@@ -76,10 +54,10 @@ Public Class FileTests
     Public Sub OpenMenuDrawsTheSpectrumFile()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    Dim file = MagiFile(dir, "ruby01.txt")
                    InFolder(dir, Sub()
-                                     AnswerFileDialog(file)
+                                     Ui.AnswerFileDialog(file)
                                      main.OpenToolStripMenuItem.PerformClick()
                                      Ui.Wait(300)
                                      Dim expected = Points()
@@ -100,7 +78,7 @@ Public Class FileTests
     Public Sub GatedCsvOpensOnlyWhenAllowed()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    Dim lines As New List(Of String) From {"Created by Instrument: FTIR", "cm-1,A"}
                    lines.AddRange(Enumerable.Range(0, 200).Select(Function(i) (4000 - i * 10) & "," & (0.5 + i / 1000.0)))
                    WriteLines(Path.Combine(dir, "pe.csv"), lines)
@@ -130,7 +108,7 @@ Public Class FileTests
     Public Sub SavedSpectrumReopensWithTheSameData()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    InFolder(dir, Sub()
                                      main.OpenFile(dir, "ruby01.txt")
@@ -164,7 +142,7 @@ Public Class FileTests
     Public Sub SaveRefusesAPathCharacterInTheName()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    InFolder(dir, Sub()
                                      main.OpenFile(dir, "ruby01.txt")
@@ -186,7 +164,7 @@ Public Class FileTests
     Public Sub ImportReadsAGLRamanFile()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    Dim file = WriteLines(Path.Combine(dir, "gl.rruff"), Points().Select(Function(p) p.X & "," & p.Y))
                    Dim old = Module1.AllowGLRamanFiles
                    Try
@@ -211,7 +189,7 @@ Public Class FileTests
     Public Sub ExportWritesTheSpectrumForCrystalSleuth()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    Dim cs = Path.Combine(dir, "CrystalSleuth")
                    Directory.CreateDirectory(Path.Combine(cs, "RazorSoft"))
@@ -243,7 +221,7 @@ Public Class FileTests
     Public Sub ExportWithoutCrystalSleuthSaysSo()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    Dim ini As New IniFile(App_Path() & "\QuavaLia.ini")
                    Dim old = ini.GetString("Settings", "CrystalSleuthInstallationFolder", "(none)")
@@ -265,7 +243,7 @@ Public Class FileTests
     Public Sub PrintWritesAReportWithDataAndGraph()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    main.OpenFile(dir, "ruby01.txt")
                    Dim pdf = Path.Combine(App_Path(), "Tools", "tpmpdf.pdf")
@@ -295,7 +273,7 @@ Public Class FileTests
     Public Sub CreateImageSavesTheGraphAsPng()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    main.OpenFile(dir, "ruby01.txt")
                    Dim size = main.ScatterGraph1.Size
@@ -303,7 +281,7 @@ Public Class FileTests
                    Dim form = Ui.OpenForm(Of CopyImage)()
                    form.RadioButtonSizeMini.Checked = True
                    Dim png = Path.Combine(dir, "graph.png")
-                   AnswerFileDialog(png)
+                   Ui.AnswerFileDialog(png)
                    form.Button4.PerformClick()
                    Using image = New Bitmap(png)
                        Assert.Equal(New Size(400, 300), image.Size)
@@ -326,7 +304,7 @@ Public Class FileTests
     Public Sub WebsiteImageIsSavedInTheImagesFolder()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    Directory.CreateDirectory(Path.Combine(dir, "images"))
                    main.OpenFile(dir, "ruby01.txt")
@@ -353,7 +331,7 @@ Public Class FileTests
     Public Sub CopyDataPutsTheSpectrumOnTheClipboard()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
                    main.OpenFile(dir, "ruby01.txt")
                    Dim x = PlotX(main, 0), y = PlotY(main, 0)
@@ -382,7 +360,7 @@ Public Class FileTests
     Public Sub MySpectraFolderRefreshNewFolderCopyPasteDelete()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    Dim file = MagiFile(dir, "ruby01.txt")
                    InFolder(dir, Sub()
                                      main.TabControl1.SelectedTab = main.TabPage4
@@ -427,7 +405,7 @@ Public Class FileTests
     Public Sub DeleteRefusesAFolderThatHoldsFiles()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = NewFolder()
+                   Dim dir = Ui.NewFolder()
                    Directory.CreateDirectory(Path.Combine(dir, "Rubies"))
                    MagiFile(Path.Combine(dir, "Rubies"), "ruby01.txt")
                    InFolder(dir, Sub()

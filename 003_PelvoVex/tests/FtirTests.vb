@@ -49,14 +49,6 @@ Public Class FtirTests
         main.FTIRToolStripMenuItem2.Enabled = False
     End Sub
 
-    Private Shared Sub WaitWhile(condition As Func(Of Boolean), seconds As Integer)
-        Dim until = Now.AddSeconds(seconds)
-        While condition()
-            If Now > until Then Throw New TimeoutException()
-            Ui.Wait(100)
-        End While
-    End Sub
-
     ''' <summary>
     ''' J6: without the FTIR key the FTIR mode item stays disabled; behind the check, Settings › Software mode › FTIR
     ''' loads the FTIR library and skin (the library search hidden without its switch); Raman switches back.
@@ -151,13 +143,13 @@ Public Class FtirTests
                        main.ComboBoxFTIRResult.SelectedItem = "Absorption"
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
                        main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
-                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
                        Assert.StartsWith("Current Background: 2 x 4", main.StatusDark.Text)
                        Assert.Equal(7, Module1.CurrentSpectrumType)
 
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", HalfIn2800To3000))
                        main.FTIRScanSampleToolStripMenuItem.PerformClick()
-                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
                        Assert.Equal(5, Module1.CurrentSpectrumType)
                        Assert.InRange(MeanBetween(main, 2850, 2950), 0.25, 0.35)
                        Assert.InRange(MeanBetween(main, 4000, 5000), -0.03, 0.03)
@@ -193,7 +185,7 @@ Public Class FtirTests
                        Assert.NotNull(wizard)
                        wizard.RadioButtonTrans.Checked = True
                        wizard.Button1.PerformClick()
-                       WaitWhile(Function() Ui.OpenForm(Of TipFTIRBkgCompletedAT)() Is Nothing, 60)
+                       Assert.True(Ui.WaitFor(Function() Ui.OpenForm(Of TipFTIRBkgCompletedAT)() IsNot Nothing, 60))
                        Assert.Null(Ui.OpenForm(Of FTIRWizard)())
                        Assert.Null(Ui.OpenForm(Of FTIRScan)())
                        Dim tip = Ui.OpenForm(Of TipFTIRBkgCompletedAT)()
@@ -202,7 +194,7 @@ Public Class FtirTests
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", HalfIn2800To3000))
                        tip.Button1.PerformClick()
                        Assert.Null(Ui.OpenForm(Of TipFTIRBkgCompletedAT)())
-                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
                        Assert.Equal(6, Module1.CurrentSpectrumType)
                        Assert.InRange(MeanBetween(main, 2850, 2950), 45, 55)
                        Assert.InRange(MeanBetween(main, 4000, 5000), 97, 103)
@@ -219,11 +211,11 @@ Public Class FtirTests
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_NOWAIT", "0")
                        main.ToolStripButtonFTIRAdjust.PerformClick()
                        Dim scan = Ui.OpenForm(Of FTIRScan)()
-                       WaitWhile(Function() scan.FTAveragesPerformed < 3, 30)
+                       Assert.True(Ui.WaitFor(Function() scan.FTAveragesPerformed >= 3, 30))
                        Assert.Equal(32, Module1.FTIRCurrentResolution)
                        Assert.True(scan.ScatterGraph1.Plots(0).HistoryCount > 100)
                        scan.Button4.PerformClick()
-                       WaitWhile(Function() scan.IsHandleCreated, 30)
+                       Assert.True(Ui.WaitFor(Function() Not scan.IsHandleCreated, 30))
                    End Sub)
     End Sub
 
@@ -232,10 +224,10 @@ Public Class FtirTests
         main.ComboBoxFTIRResult.SelectedItem = "Absorption"
         Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
         main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
-        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+        Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
         Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("sample", Function(x) 10 ^ -absorbance(x)))
         main.FTIRScanSampleToolStripMenuItem.PerformClick()
-        WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+        Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
     End Sub
 
     Private Shared Function Band(x As Double, centre As Double, width As Double, height As Double) As Double
@@ -281,7 +273,7 @@ Public Class FtirTests
         OnTheBench(Sub(main)
                        Environment.SetEnvironmentVariable("PELVOVEX_FTIR_SPECTRUM_FILE", WriteSource("bkg", Open))
                        main.FTIRScanBackgroundToolStripMenuItem.PerformClick()
-                       WaitWhile(Function() Forms.FTIRScan.IsHandleCreated, 60)
+                       Assert.True(Ui.WaitFor(Function() Not Forms.FTIRScan.IsHandleCreated, 60))
                        main.Button6.PerformClick()
                        Assert.Contains("Current spectrum type must be FTIR Absorption spectrum before executing this tool.", Ui.Messages)
                        Assert.Null(Ui.OpenForm(Of DiaN)())

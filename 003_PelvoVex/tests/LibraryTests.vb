@@ -11,13 +11,6 @@ Public Class LibraryTests
 
     ' ---- helpers ------------------------------------------------------------------------------------------------
 
-    ''' <summary>A folder of its own for one test's files.</summary>
-    Private Shared Function TempDir() As String
-        Dim d = Path.Combine(Path.GetTempPath(), "pelvovex-lib-" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
     ''' <summary>
     ''' Writes a spectrum file in the program's own text format (CR LF lines, as the program writes them on
     ''' Windows): header lines, then "x,y" points from x0 to x1 with Gaussian peaks (centre, height) on a low base.
@@ -42,32 +35,6 @@ Public Class LibraryTests
         File.WriteAllText(f, sb.ToString())
         Return f
     End Function
-
-    ''' <summary>
-    ''' Answers the next file dialog the code opens as a user does: types the path into its file name box and
-    ''' presses its Open/Save button.
-    ''' </summary>
-    Private Shared Sub AnswerFileDialog(fileName As String)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   Dim ownerField As FieldInfo = Nothing
-                                   Dim ft = f.GetType()
-                                   While ownerField Is Nothing AndAlso ft IsNot Nothing
-                                       ownerField = ft.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       ft = ft.BaseType
-                                   End While
-                                   Dim dlg = TryCast(ownerField?.GetValue(f), FileDialog)
-                                   If dlg Is Nothing Then Continue For
-                                   t.Stop()
-                                   Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox)
-                                   Dim ok = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button)
-                                   box.Text = fileName
-                                   ok.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
 
     ''' <summary>Closes a form of type T (a modal tip) as soon as the code shows it; Seen tells whether it came.</summary>
     Private Class Closer(Of T As Form)
@@ -94,7 +61,7 @@ Public Class LibraryTests
     ''' </summary>
     Private Shared Function UseNewLibrary(dir As String) As String
         Dim file = Path.Combine(dir, "Test.accdb")
-        AnswerFileDialog(file)
+        Ui.AnswerFileDialog(file)
         Ui.OpenForm(Of Scan)().CreateNewDatabaseToolStripMenuItem.PerformClick()
         Return file
     End Function
@@ -127,7 +94,7 @@ Public Class LibraryTests
         importButton.PerformClick()
         Dim import = Global.PelvoVex.My.MyProject.Forms.ManagLibRamanImport
         import.RadioButtonMAGI.Checked = True
-        AnswerFileDialog(file)
+        Ui.AnswerFileDialog(file)
         import.Button1.PerformClick()
     End Sub
 
@@ -139,7 +106,7 @@ Public Class LibraryTests
     ''' </summary>
     Private Shared Function OpenReferenceLibrary() As String
         If Reference Is Nothing Then
-            Dim dir = TempDir()
+            Dim dir = Ui.NewFolder()
             Dim file = UseNewLibrary(dir)
             ImportRaman(WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 2, 464, 1000, 206, 300),
                         WriteSpectrum(dir, "quartzpl.txt", "Quartz", 450, 850, 1, 550, 800))
@@ -149,7 +116,7 @@ Public Class LibraryTests
             Ui.OpenForm(Of ManagLibRaman)().Close()
             Reference = file
         End If
-        Dim copyDir = TempDir()
+        Dim copyDir = Ui.NewFolder()
         File.Copy(Reference, Path.Combine(copyDir, "Library.accdb"))
         ChangeDataBase(copyDir, "Library.accdb")
         Return copyDir
@@ -183,7 +150,7 @@ Public Class LibraryTests
     Public Sub ManagerImportsARamanSpectrum()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = TempDir()
+                   Dim dir = Ui.NewFolder()
                    Try
                        UseNewLibrary(dir)
                        Dim file = WriteSpectrum(dir, "ruby.txt", "Ruby", 200, 1200, 2, 417, 1000, 750, 400)
@@ -212,7 +179,7 @@ Public Class LibraryTests
     Public Sub RamanSearchRanksTheMatchFirst()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = TempDir()
+                   Dim dir = Ui.NewFolder()
                    Try
                        OpenReferenceLibrary()
                        Dim calcite = IdOf("Calcite")
@@ -314,7 +281,7 @@ Public Class LibraryTests
                    Try
                        Dim dir = OpenReferenceLibrary()
                        UseShippedLibrary()
-                       AnswerFileDialog(Path.Combine(dir, "Library.accdb"))
+                       Ui.AnswerFileDialog(Path.Combine(dir, "Library.accdb"))
                        main.CustomDatabaseToolStripMenuItem.PerformClick()
                        Assert.EndsWith("Library.accdb", Databaselocation)
                        Assert.True(main.CustomDatabaseToolStripMenuItem.Checked)
@@ -340,7 +307,7 @@ Public Class LibraryTests
     Public Sub CreateANewLibrary()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim dir = TempDir()
+                   Dim dir = Ui.NewFolder()
                    Try
                        Dim file = UseNewLibrary(dir)
                        Assert.True(IO.File.Exists(file))
@@ -350,7 +317,7 @@ Public Class LibraryTests
                        Assert.Contains("Test.accdb", Ui.OpenForm(Of ManagLibRaman)().Text)
                        UseShippedLibrary()
 
-                       AnswerFileDialog(Path.Combine(dir, "QuavaLia.accdb"))
+                       Ui.AnswerFileDialog(Path.Combine(dir, "QuavaLia.accdb"))
                        main.CreateNewDatabaseToolStripMenuItem.PerformClick()
                        Assert.StartsWith("This database name is forbidden.", Ui.Messages.Last())
                        Assert.False(IO.File.Exists(Path.Combine(dir, "QuavaLia.accdb")))

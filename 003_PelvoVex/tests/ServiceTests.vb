@@ -100,15 +100,6 @@ Public Class ServiceTests
         End Sub
     End Class
 
-    ''' <summary>Waits, pumping messages, until the condition holds.</summary>
-    Private Shared Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 15)
-        Dim until = Now.AddSeconds(seconds)
-        While Not condition()
-            If Now > until Then Throw New TimeoutException()
-            Ui.Wait(50)
-        End While
-    End Sub
-
     ' J8 -------------------------------------------------------------------------------------------
 
     <Fact>
@@ -209,7 +200,7 @@ Public Class ServiceTests
                        main.TempTool1ToolStripMenuItem.PerformClick()
                        Dim f = Ui.OpenForm(Of LaserPowerMeter)()
                        Assert.NotNull(f)
-                       WaitFor(Function() f.Label1.Text = "123.4")
+                       Assert.True(Ui.WaitFor(Function() f.Label1.Text = "123.4"))
                        Assert.Equal(123.4, f.Gauge1.Value, 3)
                        Assert.Equal(" Laser power mW:123", main.LibraryUpdateAvailableToolStripMenuItem.Text)
                        f.Close()
@@ -282,7 +273,7 @@ Public Class ServiceTests
                                        f.NumericUpDown1.Value = 2
                                        f.NumericUpDown2.Value = f.NumericUpDown2.Minimum
                                        f.Button1.PerformClick()
-                                       WaitFor(Function() f.Button1.Enabled)
+                                       Assert.True(Ui.WaitFor(Function() f.Button1.Enabled))
                                        Assert.Equal("Cycles done: 2", f.Label3.Text)
                                        Assert.False(Device(main).getFeatureControllerGPIO(0).getValueBits().get(9))
                                        f.Close()
@@ -435,7 +426,7 @@ Public Class ServiceTests
                            f.Button1.PerformClick()
                            RemoveHandler client.DownloadFileCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.AsyncCompletedEventHandler), f, "filereader_DownloadCompleted"), ComponentModel.AsyncCompletedEventHandler)
                            AddHandler client.DownloadFileCompleted, Sub(s, e) done = (e.Error Is Nothing)
-                           WaitFor(Function() done)
+                           Assert.True(Ui.WaitFor(Function() done))
                            Assert.Equal(File.ReadAllBytes(Path.Combine(server.Folder, "TempQuavaLia.accdb")), File.ReadAllBytes(target))
                            f.Close()
                        Finally
@@ -457,7 +448,7 @@ Public Class ServiceTests
                            NewLibraryVersionAvailableFlag = False
                            main.LibraryUpdateAvailableToolStripMenuItem.Visible = False
                            main.AsyncUpdateCheckToolStripMenuItem.PerformClick()
-                           WaitFor(Function() Ui.OpenForm(Of LibraryUpdateAsync)() Is Nothing)
+                           Assert.True(Ui.WaitFor(Function() Ui.OpenForm(Of LibraryUpdateAsync)() Is Nothing))
                            Assert.Equal("QEX99999", BlacklistedKey(0))
                            Assert.Equal("XXXXXX", BlacklistedKey(2))
                            Assert.True(NewLibraryVersionAvailableFlag)

@@ -79,6 +79,46 @@ Public Module Ui
 
     Public LicenseAtStart As Boolean
 
+    ''' <summary>Pumps messages until the condition holds; False when the time is up first.</summary>
+    Public Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 15) As Boolean
+        Dim until = Now.AddSeconds(seconds)
+        While Not condition()
+            If Now > until Then Return False
+            Wait(100)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>A new empty folder for one test's files.</summary>
+    Public Function NewFolder() As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "pelvovex-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        IO.Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ''' <summary>Answers the next file dialog the program opens with the given file, as a user types it and presses Open/Save.</summary>
+    Public Sub AnswerFileDialog(fileName As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   Dim ownerField As FieldInfo = Nothing
+                                   Dim ft = f.GetType()
+                                   While ownerField Is Nothing AndAlso ft IsNot Nothing
+                                       ownerField = ft.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       ft = ft.BaseType
+                                   End While
+                                   Dim dlg = TryCast(ownerField?.GetValue(f), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), ComboBox)
+                                   Dim ok = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg), Button)
+                                   box.Text = fileName
+                                   ok.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>The open form of the given type, or Nothing.</summary>
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()

@@ -81,10 +81,10 @@ Public Class UvnDiamondTests
                                              main.wrapper.setScansToAverage(Module1.spectrometerIndex, 2000)
                                              main.NatDiamondPLToolStripMenuItem.PerformClick()
                                              Dim full = Forms.Full
-                                             Assert.True(ColourTests.WaitFor(Function() full.LabelID.Visible, 30), "no N3 shape: " & full.Label2.Text & " " & full.Label3.Text)
+                                             Assert.True(Ui.WaitFor(Function() full.LabelID.Visible, 30), "no N3 shape: " & full.Label2.Text & " " & full.Label3.Text)
                                              Assert.Equal("1111111", full.Label2.Text)
                                              ' Like a user, the test clicks Abort again until the run stops.
-                                             Assert.True(ColourTests.WaitFor(Function()
+                                             Assert.True(Ui.WaitFor(Function()
                                                                                  If full.IsHandleCreated Then full.Button1.PerformClick()
                                                                                  Return Not full.IsHandleCreated
                                                                              End Function, 30), "not closed: " & full.Label3.Text)
