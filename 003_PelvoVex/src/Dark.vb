@@ -336,8 +336,7 @@ Public Class Dark
     End Sub
 
     ''' <summary>
-    ''' This merges the final spectrum into AveragedDark. It relies on DarkMiddle having seeded the
-    ''' array, which only happens when MeasurementCount is at least 2.
+    ''' This merges the final spectrum into AveragedDark, or seeds it when it is the only one.
     ''' </summary>
     Private Sub DarkLast()
 
@@ -348,7 +347,10 @@ Public Class Dark
             If (i >= FirstPixelOfTheSpectrometer And i <= LastPixelOfTheSpectrometer) Then
                 a(i) = pixels(i)
 
-                AveragedDark(i) = (AveragedDark(i) * DarkScanCounter + a(i)) / (DarkScanCounter + 1)
+                If (DarkScanCounter = 1) Then
+                    AveragedDark(i) = a(i)
+                Else : AveragedDark(i) = (AveragedDark(i) * DarkScanCounter + a(i)) / (DarkScanCounter + 1)
+                End If
 
                 If SoftwareMode = "Ram" Then 'Modification to improve drawing time
                     If (RamanScaleLast > MaxShift) Then

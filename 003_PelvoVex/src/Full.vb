@@ -240,7 +240,7 @@ Public Class Full
 
         ' Pixel view is set last so it overrides the ranges chosen above.
         If ShowXAxisAsPixels = True Then
-            Me.ScatterGraph1.XAxes(0).Range = New NationalInstruments.UI.Range(0, Me.pixels.Length - 1)
+            Me.ScatterGraph1.XAxes(0).Range = New NationalInstruments.UI.Range(0, Me.wavelengths.Length - 1)
             Me.ScatterGraph1.XAxes(0).Caption = "Pixel"
         End If
 

@@ -171,7 +171,9 @@ Partial Module Module1
         ' Nothing is Date.MinValue here, so the first file always counts as newer.
         Dim LastWriteTime As Date = Nothing
         If Directory.Exists(DirectoryString) Then
-            For Each f As String In Directory.GetFiles(DirectoryString)
+            Dim Files() As String = Directory.GetFiles(DirectoryString)
+            Array.Sort(Files)
+            For Each f As String In Files
                 If System.IO.File.GetLastWriteTime(f) > LastWriteTime Then
                     LastWriteTime = System.IO.File.GetLastWriteTime(f)
                     FilenameAndPath = f

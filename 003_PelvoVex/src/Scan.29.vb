@@ -156,7 +156,7 @@ Partial Public Class Scan
         ScanSourceToolStripMenuItem.PerformClick()
     End Sub
 
-    Public Sub ToolStripButton23_Click(sender As Object, e As EventArgs)
+    Public Sub ToolStripButton23_Click(sender As Object, e As EventArgs) Handles ToolStripbuttonScanSample.Click
 
         If SoftwareMode = "FTIR" Then
             ' Does nothing while an FTIR scan window already exists, so a second scan cannot be

@@ -902,7 +902,7 @@ Partial Class Scan
         Me.DataGridView1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.Open, Me.Expr1, Me.Spectra2File, Me.Ref})
-        Me.DataGridView1.ContextMenuStrip = Me.ContextMenuStrip3
+        Me.DataGridView1.ContextMenuStrip = Me.ContextMenuStrip2
         Me.DataGridView1.DataSource = Me.List1BindingSource
     End Sub
 End Class

@@ -286,7 +286,7 @@ Partial Class Scan
         Me.DataGridView2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle16
         Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IdDataGridViewTextBoxColumn1, Me.MBSDataGridViewTextBoxColumn, Me.OpenDataGridViewTextBoxColumn, Me.Expr1DataGridViewTextBoxColumn, Me.Expr2, Me.Spectra1FileDataGridViewTextBoxColumn, Me.PublishedDataGridViewCheckBoxColumn, Me.RefDataGridViewTextBoxColumn, Me.DBIDDataGridViewTextBoxColumn})
-        Me.DataGridView2.ContextMenuStrip = Me.ContextMenuStrip3
+        Me.DataGridView2.ContextMenuStrip = Me.ContextMenuStrip2
         Me.DataGridView2.DataSource = Me.List2BindingSource
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle17.BackColor = System.Drawing.Color.White

@@ -337,7 +337,7 @@ Partial Public Class Scan
         YInput = ScatterGraph1.Plots(0).GetYData
         XInput = ScatterGraph1.Plots(0).GetXData
 
-        For c As Integer = 0 To UBound(XInput) - 1
+        For c As Integer = 0 To UBound(XInput)
             ' The "." is replaced by the system decimal separator so that a spreadsheet on this
             ' locale reads the values as numbers. Example: 532.5 becomes 532,5 when the separator
             ' is a comma.

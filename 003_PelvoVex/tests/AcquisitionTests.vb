@@ -93,20 +93,24 @@ Public Class AcquisitionTests
     Public Sub DarkThenFullShowsTheDarkCorrectedSpectrum()
         Ui.Run(Sub()
                    Dim main = Connected()
-                   main.DarkSpectrumToolStripMenuItem.PerformClick()
-                   WaitClosed(Of Dark)(20)
-                   Assert.Equal(100, LatestDarkSpectrumIntegrationtime)
-                   main.FullScanToolStripMenuItem.PerformClick()
-                   WaitClosed(Of Full)(20)
-                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
-                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
-                   Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
-                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
-                   ' away from the line, the counts are the file's background for 100 ms with the dark taken off
-                   Dim nm = main.ScatterGraph1.Plots(3).GetXData()
-                   Dim counts = main.ScatterGraph1.Plots(3).GetYData()
-                   For i = 0 To nm.Length - 1
-                       If Math.Abs(nm(i) - 572.6) > 3 Then Assert.InRange(counts(i), 0.1 * (20000 + 40 * (nm(i) - 530)) - 15, 0.1 * (20000 + 40 * (nm(i) - 530)) + 15)
+                   ' with 3 averages, and with 1 (the dark is then the one spectrum taken)
+                   For Each averages In {3, 1}
+                       main.NumericUpDownAverages.Value = averages
+                       main.DarkSpectrumToolStripMenuItem.PerformClick()
+                       WaitClosed(Of Dark)(20)
+                       Assert.Equal(100, LatestDarkSpectrumIntegrationtime)
+                       main.FullScanToolStripMenuItem.PerformClick()
+                       WaitClosed(Of Full)(20)
+                       Dim x = main.ScatterGraph1.Plots(0).GetXData()
+                       Dim y = main.ScatterGraph1.Plots(0).GetYData()
+                       Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
+                       Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                       ' away from the line, the counts are the file's background for 100 ms with the dark taken off
+                       Dim nm = main.ScatterGraph1.Plots(3).GetXData()
+                       Dim counts = main.ScatterGraph1.Plots(3).GetYData()
+                       For i = 0 To nm.Length - 1
+                           If Math.Abs(nm(i) - 572.6) > 3 Then Assert.InRange(counts(i), 0.1 * (20000 + 40 * (nm(i) - 530)) - 15, 0.1 * (20000 + 40 * (nm(i) - 530)) + 15)
+                       Next
                    Next
                End Sub)
     End Sub

@@ -268,7 +268,7 @@ Public Class FileTests
         Return output
     End Function
 
-    ' J42: Edit > Create Image saves the graph as an image file of the size chosen in the form.
+    ' J42: Edit > Create Image saves the graph as an image file of the size chosen in the form, and copies it to the clipboard.
     <Fact>
     Public Sub CreateImageSavesTheGraphAsPng()
         Ui.Run(Sub()
@@ -296,6 +296,11 @@ Public Class FileTests
                    End Using
                    Assert.Equal(size, main.ScatterGraph1.Size)
                    Assert.Null(Ui.OpenForm(Of CopyImage)())
+                   ' Copy to Clipboard puts the graph on the clipboard, which stays readable (Mono's clipboard tells
+                   ' that it holds an image but gives none back).
+                   main.CopyGraphImageToClipboardToolStripMenuItem.PerformClick()
+                   Ui.OpenForm(Of CopyImage)().Button3.PerformClick()
+                   Assert.True(Clipboard.ContainsImage())
                End Sub)
     End Sub
 
@@ -343,6 +348,7 @@ Public Class FileTests
                    main.CopyDataToClipboardforExcelToolStripMenuItem.PerformClick()
                    lines = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
                    Assert.Equal(x(160) & vbTab & y(160), lines(160))
+                   Assert.Equal(x.Length, lines.Length)
                End Sub)
     End Sub
 

@@ -242,7 +242,8 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J27: the Raman tab lists the library's references; typing in its filter box narrows the list, and selecting
-    ''' a reference draws its spectrum in the graph; the filter's clear button shows all again.
+    ''' a reference draws its spectrum in the graph, and the grid's menu takes a snapshot of it; the filter's clear button
+    ''' shows all again.
     ''' </summary>
     <Fact>
     Public Sub BrowseFilterAndShowAReference()
@@ -260,6 +261,12 @@ Public Class LibraryTests
                        Dim x As Double() = main.ScatterGraph1.Plots(1).GetXData()
                        Assert.Equal(501, x.Length)
                        Assert.Equal(200.0, x(0))
+                       ' The grids' own menu takes a snapshot of the reference shown.
+                       Assert.Same(main.DataGridView1.ContextMenuStrip, main.DataGridView2.ContextMenuStrip)
+                       Dim plots = main.ScatterGraph1.Plots.Count
+                       main.DataGridView1.ContextMenuStrip.Items("TakeSnapshotToolStripMenuItem").PerformClick()
+                       Assert.Equal(x, main.ScatterGraph1.Plots(plots).GetXData())
+                       main.AllSnapshotsPeakLocationsLabelsToolStripMenuItem.PerformClick()
                        main.ButtonFilterRaman.PerformClick()
                        Assert.Equal(3, main.DataGridView1.RowCount)
                    Finally

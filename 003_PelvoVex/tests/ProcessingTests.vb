@@ -308,14 +308,18 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
-    ''' <summary>J62: Edit › Undo brings back the spectrum as it was before smoothing; a snapshot is kept and cleared.</summary>
+    ''' <summary>J62: Edit › Undo steps back through two smoothings; a snapshot is kept and cleared.</summary>
     <Fact>
     Public Sub UndoAndSnapshots()
         Ui.Run(Sub()
                    Dim scan = OpenSpectrum()
                    Dim peak = YAt(scan, 1332)
                    scan.ExtraStrongToolStripMenuItem.PerformClick()
-                   Assert.True(YAt(scan, 1332) < peak - 100)
+                   Dim once = YAt(scan, 1332)
+                   Assert.True(once < peak - 100)
+                   scan.ExtraStrongToolStripMenuItem.PerformClick()
+                   scan.UndoToolStripMenuItem.PerformClick()
+                   Assert.Equal(once, YAt(scan, 1332), 3)
                    scan.UndoToolStripMenuItem.PerformClick()
                    Assert.Equal(peak, YAt(scan, 1332), 3)
                    Assert.Equal(400, Xs(scan).Length)

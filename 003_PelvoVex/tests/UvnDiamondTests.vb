@@ -93,6 +93,28 @@ Public Class UvnDiamondTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' J61 X-axis as pixels: with the item on, the toolbar's Scan Sample button (F7) runs the sample scan to its end
+    ''' on a pixel axis.
+    ''' </summary>
+    <Fact>
+    Public Sub XAxisAsPixelsScanSampleFromTheToolbar()
+        Ui.Run(Sub()
+                   ColourTests.InUvnMode(Sub(main)
+                                             Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", ColourTests.SpectrumFile("lamp", AddressOf ColourTests.Lamp))
+                                             main.XaxisAsPixelsToolStripMenuItem.PerformClick()
+                                             Try
+                                                 main.ToolStripbuttonScanSample.PerformClick()
+                                                 Dim full = Forms.Full
+                                                 Assert.True(Ui.WaitFor(Function() Not full.IsHandleCreated, 30), full.Label3.Text)
+                                                 Assert.Equal("Pixel", full.ScatterGraph1.XAxes(0).Caption)
+                                             Finally
+                                                 main.XaxisAsPixelsToolStripMenuItem.PerformClick()
+                                             End Try
+                                         End Sub)
+               End Sub)
+    End Sub
+
     ''' <summary>J61 −10 nm: the spectrum in the graph moves 10 nm down the wavelength axis, its values unchanged.</summary>
     <Fact>
     Public Sub Minus10nmShiftsTheSpectrum()

@@ -59,7 +59,7 @@ namespace NationalInstruments.UI.WindowsForms
 
         public void ToClipboard()
         {
-            using (var img = ToImage()) Clipboard.SetImage(img);
+            Clipboard.SetImage(ToImage());
         }
 
         protected override void OnPaint(PaintEventArgs e)
