@@ -9,10 +9,6 @@ Public Class AddNew
             MsgBox("Open or acquire a spectrum first and then try again.", , "No active spectrum")
             Exit Sub
         End If
-        If Trim(TextBoxGem.Text) = "" Then
-            MsgBox("Enter the gem name.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
 
         Dim XData As Object = Scan.ScatterGraph1.Plots(PrimarySpectrum).GetXData()
         Dim YData As Object = Scan.ScatterGraph1.Plots(PrimarySpectrum).GetYData()

@@ -11,10 +11,6 @@ Public Class Import
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If Not System.IO.File.Exists(TextBox1.Text) Then
-            MsgBox("The file was not found.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
         Scan.OpenFile(System.IO.Path.GetDirectoryName(TextBox1.Text), System.IO.Path.GetFileName(TextBox1.Text))
         Me.Close()
     End Sub

@@ -11,11 +11,6 @@ Public Class MD5Calculator
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If Not System.IO.File.Exists(TextBox1.Text) Then
-            MsgBox("The file was not found.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
-
         Dim Hash As Byte()
         Using Md5 As System.Security.Cryptography.MD5 = System.Security.Cryptography.MD5.Create()
             Using Stream As System.IO.FileStream = System.IO.File.OpenRead(TextBox1.Text)

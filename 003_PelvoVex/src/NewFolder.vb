@@ -7,15 +7,6 @@ Public Class NewFolder
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim FolderName As String = Trim(TextBox1.Text)
 
-        If FolderName = "" Or FolderName = "." Or FolderName = ".." Or FolderName.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0 Or InStr(FolderName, "\") > 0 Then
-            MsgBox("Enter a valid folder name.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
-        If System.IO.Directory.Exists(ReadDir & "\" & FolderName) Then
-            MsgBox("A folder with the same name already exists in this folder.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
-
         Try
             System.IO.Directory.CreateDirectory(ReadDir & "\" & FolderName)
         Catch ex As Exception

@@ -6,11 +6,6 @@
 Public Class PixelSpectrum
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If ConnectedSpectrometer = "" Then
-            MsgBox("Connect the spectrometer first.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
-
         Me.Cursor = Cursors.WaitCursor
         Scan.wrapper.setIntegrationTime(spectrometerIndex, Scan.NumericUpDownIntTime.Value * 1000)
         Dim Counts As Object = Scan.wrapper.getSpectrum(spectrometerIndex)

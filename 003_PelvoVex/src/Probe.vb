@@ -12,12 +12,6 @@ Public Class Probe
 
     Public Sub ProbeWizard()
         Succeeded = False
-        If ConnectedSpectrometer = "" Then
-            MsgBox("Connect the spectrometer first.", MsgBoxStyle.OkOnly, "Notice")
-            Me.Close()
-            Exit Sub
-        End If
-
         Me.Cursor = Cursors.WaitCursor
         TimerLocked = True
         Refresh()

@@ -8,10 +8,6 @@ Public Class ShutterTest
     Private ShutterOpen As Boolean = False
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If ConnectedSpectrometer = "" Then
-            MsgBox("Connect the spectrometer first.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
         CyclesDone = 0
         ShutterOpen = False
         Label3.Text = "Cycles done: 0"

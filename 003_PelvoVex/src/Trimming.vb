@@ -20,18 +20,13 @@ Public Class Trimming
         Dim MinX, MaxX As Double
         Dim PlotNumber As Integer
 
-        If Not Double.TryParse(TextBox2.Text, MinX) Or Not Double.TryParse(TextBox3.Text, MaxX) Or Not Integer.TryParse(TextBox1.Text, PlotNumber) Then
-            MsgBox("Enter the range as two numbers and the plot as a whole number.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
+        MinX = CDbl(TextBox2.Text)
+        MaxX = CDbl(TextBox3.Text)
+        PlotNumber = CInt(TextBox1.Text)
         If MinX > MaxX Then
             Dim Swap As Double = MinX
             MinX = MaxX
             MaxX = Swap
-        End If
-        If PlotNumber < 0 Or PlotNumber >= Scan.ScatterGraph1.Plots.Count Then
-            MsgBox("There is no plot number " & PlotNumber & ".", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
         End If
 
         Scan.Cursor = Cursors.WaitCursor

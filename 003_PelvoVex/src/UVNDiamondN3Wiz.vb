@@ -13,10 +13,6 @@ Public Class UVNDiamondN3Wiz
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If WaitStep <> 0 Then Exit Sub
-        If ConnectedSpectrometer = "" Then
-            LabelResult.Text = "Connect the spectrometer first."
-            Exit Sub
-        End If
         If UVNWizPreviousSourceSpectrumExists = False Then
             LabelResult.Text = "No light source spectrum has been recorded. Run the UV-Vis-NIR AutoScan once, then start the screening again."
             Exit Sub

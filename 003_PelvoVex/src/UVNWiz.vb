@@ -55,14 +55,6 @@ Public Class UVNWiz
     Private Sub NextStep()
         Select Case UVNWizStage
             Case 0
-                If TrimMax.Value <= TrimMin.Value Then
-                    MsgBox("The end of the wavelength range must be above its start.", MsgBoxStyle.OkOnly, "Notice")
-                    Exit Sub
-                End If
-                If ConnectedSpectrometer = "" Then
-                    MsgBox("Connect the spectrometer first.", MsgBoxStyle.OkOnly, "Notice")
-                    Exit Sub
-                End If
                 UVNWizLatestTrimMin = TrimMin.Value
                 UVNWizLatestTrimMax = TrimMax.Value
                 UVNWizLatestPreAveraging = CInt(NumericUpDownSpecAve.Value)

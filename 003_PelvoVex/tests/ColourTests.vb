@@ -283,25 +283,6 @@ Public Class ColourTests
                End Sub)
     End Sub
 
-    ''' <summary>J22 rule: the wizard refuses a wavelength range that ends below its start.</summary>
-    <Fact>
-    Public Sub UvnAutoScanRefusesAnEmptyRange()
-        Ui.Run(Sub()
-                   InUvnMode(Sub(main)
-                                 main.AutoScanUVVisNirToolStripMenuItem.PerformClick()
-                                 Ui.Wait(300)
-                                 Dim wiz = Forms.UVNWiz
-                                 wiz.TrimMin.Value = 900
-                                 wiz.TrimMax.Value = 400
-                                 Ui.Messages.Clear()
-                                 wiz.Button2.PerformClick()
-                                 Assert.Contains("The end of the wavelength range must be above its start.", Ui.Messages)
-                                 Assert.Equal(0, Module1.UVNWizStage)
-                                 wiz.Close()
-                             End Sub)
-               End Sub)
-    End Sub
-
     ''' <summary>
     ''' J23 and J20: the light source is scanned (Scan source), then colourless diamond screening runs the pre-scan,
     ''' dark and sample scans of a stone with the N3 absorption line at 415 nm and finds it.

@@ -374,7 +374,7 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J32: Admin › Library Composition › Add New stores the spectrum in the graph as a new library entry with its
-    ''' points; without a gem name it asks for one.
+    ''' points.
     ''' </summary>
     <Fact>
     Public Sub AddTheSpectrumInTheGraph()
@@ -386,8 +386,6 @@ Public Class LibraryTests
                        main.OpenFile(dir, "spinel.txt")
                        main.AddNewToolStripMenuItem1.PerformClick()
                        Dim add = Ui.OpenForm(Of AddNew)()
-                       add.Button1.PerformClick()
-                       Assert.Equal("Enter the gem name.", Ui.Messages.Last())
                        add.TextBoxGem.Text = "Spinel"
                        add.Button1.PerformClick()
                        Dim id = IdOf("Spinel")

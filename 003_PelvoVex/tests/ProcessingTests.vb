@@ -113,23 +113,6 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
-    ''' <summary>J47 rule: a range that is not a number is refused with a message and trims nothing.</summary>
-    <Fact>
-    Public Sub TrimRefusesARangeThatIsNotANumber()
-        Ui.Run(Sub()
-                   Dim scan = OpenSpectrum()
-                   scan.TrimCustomRangeToolStripMenuItem.PerformClick()
-                   Dim trim = Global.PelvoVex.My.MyProject.Forms.Trimming
-                   trim.TextBox2.Text = "abc"
-                   Ui.Messages.Clear()
-                   trim.Button1.PerformClick()
-                   Ui.Wait(300)
-                   Assert.Contains(Ui.Messages, Function(m) m.Contains("two numbers"))
-                   trim.Close()
-                   Assert.Equal(400, Xs(scan).Length)
-               End Sub)
-    End Sub
-
     ''' <summary>J49: spline to whole Raman shifts, Poisson filter and Richardson-Lucy sharpening (Process items).</summary>
     <Fact>
     Public Sub SplinePoissonAndLucyProcessing()

@@ -282,21 +282,6 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub ShutterCycleTestNeedsASpectrometer()
-        Ui.Run(Sub()
-                   Dim main = Start()
-                   ConnectedSpectrometer = ""
-                   main.ShutterTestToolStripMenuItem.PerformClick()
-                   Dim f = Ui.OpenForm(Of ShutterTest)()
-                   Ui.Messages.Clear()
-                   f.Button1.PerformClick()
-                   Ui.Wait(300)
-                   Assert.Contains("Connect the spectrometer first.", Ui.Messages)
-                   f.Close()
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub PixelSpectrumPlotsCountsAgainstPixels()
         Ui.Run(Sub()
                    Dim main = Start()

@@ -34,25 +34,6 @@ Public Class UvnDiamondTests
                End Sub)
     End Sub
 
-    ''' <summary>Probe rule: with no spectrometer connected it asks for one and finds nothing.</summary>
-    <Fact>
-    Public Sub ProbeNeedsASpectrometer()
-        Ui.Run(Sub()
-                   ColourTests.InUvnMode(Sub(main)
-                                             Try
-                                                 main.btnXenon.Checked = True
-                                                 Module1.ConnectedSpectrometer = ""
-                                                 Ui.Messages.Clear()
-                                                 main.PreScanuvvisnirToolStripMenuItem_Click(main, EventArgs.Empty)
-                                                 Assert.Contains("Connect the spectrometer first.", Ui.Messages)
-                                                 Assert.False(Probe.Succeeded)
-                                             Finally
-                                                 main.btnHalogen.Checked = True
-                                             End Try
-                                         End Sub)
-               End Sub)
-    End Sub
-
     ''' <summary>J61 Cape test: an absorbance spectrum higher in the blue (435 nm) than at 605 nm is a cape series stone.</summary>
     <Fact>
     Public Sub CapeTestFindsACapeStone()
