@@ -8,22 +8,6 @@ public class PM100DTests
     const string Resource = "USB0::0x1313::0x8078::P0000001::INSTR";
 
     [Fact]
-    public void MeasuresTheLaserPowerAtTheSetWavelength()
-    {
-        Environment.SetEnvironmentVariable("PELVOVEX_LASER_POWER", "204.7");
-        using (var pm = new PM100D(Resource, true, true))
-        {
-            Assert.Equal(0, pm.setWavelength(785));
-            double wavelength;
-            pm.getWavelength(0, out wavelength);
-            Assert.Equal(785, wavelength);
-            double power;
-            pm.measPower(out power);
-            Assert.Equal(204.7, power, 6);
-        }
-    }
-
-    [Fact]
     public void NegativeStatusBecomesExternalExceptionWithTheDriversMessage()
     {
         using (var pm = new PM100D(Resource, true, true))

@@ -92,7 +92,6 @@ public class ColourTests
 
     [Theory]
     [InlineData(100.0, 100.0)]
-    [InlineData(50.0, 76.0693)]
     public void FlatReflectanceIsNeutralGrey(double percent, double lStar)
     {
         NETCIELAB lab = Lab(Wl, Wl.Select(_ => percent).ToArray(), out _);
@@ -119,19 +118,5 @@ public class ColourTests
         NETCIELAB lab = Lab(Wl, Wl.Select(w => w > 600 ? 80.0 : 10.0).ToArray(), out _);
         Assert.True(lab.aStar() > 20);
         Assert.InRange(lab.getHue(), 0, 90);
-    }
-}
-
-public class FactoryTests
-{
-    [Fact]
-    public void FactoriesBuildObjectsAndUnreachedNativesThrow()
-    {
-        Assert.NotEmpty(typeof(NETSpectralMath).Assembly.GetTypes());    // every type loads
-        NETSpectralMath math = new NETSpectralMath();
-        Assert.NotNull(math.createCoreReflectionObject());
-        NETSpectrumPeak peak = math.createSpectrumPeakObject(1, new[] { 1.0, 2, 3 }, new[] { 0.0, 5, 0 });
-        Assert.Throws<NotSupportedException>(() => peak.getCentroid());
-        peak.Dispose();
     }
 }

@@ -43,12 +43,13 @@ Public MustInherit Class AdodbTableAdapter
                 Dim Row As DataRow = Table.NewRow()
                 For i As Integer = 0 To rs.Fields.Count - 1
                     Dim Column As DataColumn = Table.Columns(rs.Fields(i).Name)
-                    If Column Is Nothing Then Continue For
-                    Dim Value As Object = rs.Fields(i).Value
-                    If Value Is Nothing OrElse TypeOf Value Is DBNull Then
-                        Row(Column) = DBNull.Value
-                    Else
-                        Row(Column) = Convert.ChangeType(Value, Column.DataType, Globalization.CultureInfo.InvariantCulture)
+                    If Column IsNot Nothing Then
+                        Dim Value As Object = rs.Fields(i).Value
+                        If Value Is Nothing OrElse TypeOf Value Is DBNull Then
+                            Row(Column) = DBNull.Value
+                        Else
+                            Row(Column) = Convert.ChangeType(Value, Column.DataType, Globalization.CultureInfo.InvariantCulture)
+                        End If
                     End If
                 Next
                 Table.Rows.Add(Row)

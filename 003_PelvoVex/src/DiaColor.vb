@@ -9,11 +9,13 @@
 ''' </summary>
 Public Class DiaColor
 
-    Private SetIDs As New List(Of Integer)
+    ' SetIDs(i) is the ID of the master set of the selector's item i.
+    Private SetIDs() As Integer
     Private TrimMin, TrimMax, NormMin, NormMax As Double
     Private UseSavGol As Boolean
-    Private StoneNames As New List(Of String)
-    Private StoneValues As New List(Of Double)
+    Private StoneNames() As String
+    Private StoneValues() As Double
+    Private StoneCount As Integer = 0
 
     Private Sub DiaColor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The master sets are kept in the library database of the current mode unless a
@@ -46,13 +48,13 @@ Public Class DiaColor
         If ComboBoxMasterSet.SelectedIndex >= 0 Then SelectedID = SetIDs(ComboBoxMasterSet.SelectedIndex)
 
         ComboBoxMasterSet.Items.Clear()
-        SetIDs.Clear()
 
         Dim cn As ADODB.Connection = OpenConnection()
         Dim rs As ADODB.Recordset = Query(cn, "SELECT * FROM MS ORDER BY ShowOrder")
         While rs.EOF = False
             If rs.Fields("Active").Value = True Then
-                SetIDs.Add(CInt(rs.Fields("ID").Value))
+                ReDim Preserve SetIDs(ComboBoxMasterSet.Items.Count)
+                SetIDs(ComboBoxMasterSet.Items.Count) = CInt(rs.Fields("ID").Value)
                 ComboBoxMasterSet.Items.Add(CStr(rs.Fields("SetName").Value))
             End If
             rs.MoveNext()
@@ -60,9 +62,14 @@ Public Class DiaColor
         rs.Close()
         cn.Close()
 
-        If SetIDs.Count > 0 Then
-            Dim Index As Integer = SetIDs.IndexOf(SelectedID)
-            If Index < 0 Then Index = 0
+        If ComboBoxMasterSet.Items.Count > 0 Then
+            Dim Index As Integer = 0
+            For i As Integer = 0 To ComboBoxMasterSet.Items.Count - 1
+                If SetIDs(i) = SelectedID Then
+                    Index = i
+                    Exit For
+                End If
+            Next
             ComboBoxMasterSet.SelectedIndex = Index
         End If
     End Sub
@@ -72,8 +79,7 @@ Public Class DiaColor
     ''' </summary>
     Public Sub RefreshMasterSetData()
         ListView1.Items.Clear()
-        StoneNames.Clear()
-        StoneValues.Clear()
+        StoneCount = 0
         LabelResult.Text = ""
         If ComboBoxMasterSet.SelectedIndex < 0 Then Exit Sub
 
@@ -100,23 +106,28 @@ Public Class DiaColor
             Item.SubItems.Add(CStr(Stones.Fields("Position").Value))
             Item.SubItems.Add(CStr(Stones.Fields("Weight").Value))
 
-            Dim X As New List(Of Double)
-            Dim Y As New List(Of Double)
+            Dim X(-1) As Double
+            Dim Y(-1) As Double
             Dim Points As ADODB.Recordset = Query(cn, "SELECT * FROM MSData WHERE MSStonesID = ? ORDER BY Wavelength", Stones.Fields("ID").Value)
             While Points.EOF = False
-                X.Add(CDbl(Points.Fields("Wavelength").Value))
-                Y.Add(CDbl(Points.Fields("Abs").Value))
+                ReDim Preserve X(X.Length)
+                ReDim Preserve Y(Y.Length)
+                X(UBound(X)) = CDbl(Points.Fields("Wavelength").Value)
+                Y(UBound(Y)) = CDbl(Points.Fields("Abs").Value)
                 Points.MoveNext()
             End While
             Points.Close()
 
-            Dim Value As Double = ColorValue(X.ToArray(), Y.ToArray())
+            Dim Value As Double = ColorValue(X, Y)
             If Double.IsNaN(Value) Then
                 Item.SubItems.Add("no spectrum")
             Else
                 Item.SubItems.Add(Value.ToString("0.0000"))
-                StoneNames.Add(Name)
-                StoneValues.Add(Value)
+                ReDim Preserve StoneNames(StoneCount)
+                ReDim Preserve StoneValues(StoneCount)
+                StoneNames(StoneCount) = Name
+                StoneValues(StoneCount) = Value
+                StoneCount += 1
             End If
             ListView1.Items.Add(Item)
             Stones.MoveNext()
@@ -167,7 +178,7 @@ Public Class DiaColor
             MsgBox("Open or acquire an absorption spectrum first and then try again.", , "No active spectrum")
             Exit Sub
         End If
-        If StoneValues.Count = 0 Then
+        If StoneCount = 0 Then
             MsgBox("The selected master set has no master stone spectra.", , "Notice")
             Exit Sub
         End If
@@ -189,20 +200,22 @@ Public Class DiaColor
 
         ' The masters are taken in order of their color value; the stone lies at or between
         ' two of them, or beyond the first or the last.
-        Dim Order As New List(Of Integer)
-        For i As Integer = 0 To StoneValues.Count - 1
-            Order.Add(i)
+        Dim Keys(StoneCount - 1) As Double
+        Dim Order(StoneCount - 1) As Integer
+        For i As Integer = 0 To StoneCount - 1
+            Keys(i) = StoneValues(i)
+            Order(i) = i
         Next
-        Order.Sort(Function(a, b) StoneValues(a).CompareTo(StoneValues(b)))
+        Array.Sort(Keys, Order)
 
         Dim Grade As String
         If Value <= StoneValues(Order(0)) Then
             Grade = StoneNames(Order(0)) & " or better"
-        ElseIf Value >= StoneValues(Order(Order.Count - 1)) Then
-            Grade = StoneNames(Order(Order.Count - 1)) & " or below"
+        ElseIf Value >= StoneValues(Order(UBound(Order))) Then
+            Grade = StoneNames(Order(UBound(Order))) & " or below"
         Else
             Grade = ""
-            For k As Integer = 0 To Order.Count - 2
+            For k As Integer = 0 To UBound(Order) - 1
                 Dim Low As Double = StoneValues(Order(k))
                 Dim High As Double = StoneValues(Order(k + 1))
                 If Value >= Low And Value <= High Then

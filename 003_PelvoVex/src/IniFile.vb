@@ -15,11 +15,11 @@ Public Class IniFile
     End Sub
 
     Public Sub SetFileName(ByVal Path As String)
-        FileName = If(Path, "")
+        If Path Is Nothing Then FileName = "" Else FileName = Path
     End Sub
 
     Public Function GetString(ByVal Section As String, ByVal Key As String, ByVal DefaultValue As String) As String
-        Dim Lines As List(Of String) = ReadLines()
+        Dim Lines() As String = ReadLines()
         Dim Index As Integer = FindKey(Lines, Section, Key)
         If Index < 0 Then Return DefaultValue
         Dim Value As String = Lines(Index).Substring(Lines(Index).IndexOf("="c) + 1).Trim()
@@ -46,30 +46,38 @@ Public Class IniFile
     End Function
 
     Public Sub WriteString(ByVal Section As String, ByVal Key As String, ByVal Value As String)
-        Dim Lines As List(Of String) = ReadLines()
-        Dim NewLine As String = Key & "=" & If(Value, "")
+        Dim Lines() As String = ReadLines()
+        Dim NewLine As String = Key & "=" & Value
         Dim Index As Integer = FindKey(Lines, Section, Key)
         If Index >= 0 Then
             ' An existing key keeps its own spelling; only the value changes.
-            Lines(Index) = Lines(Index).Substring(0, Lines(Index).IndexOf("="c)).Trim() & "=" & If(Value, "")
+            Lines(Index) = Lines(Index).Substring(0, Lines(Index).IndexOf("="c)).Trim() & "=" & Value
         Else
             Dim SectionIndex As Integer = FindSection(Lines, Section)
             If SectionIndex < 0 Then
-                If Lines.Count > 0 AndAlso Lines(Lines.Count - 1).Trim() <> "" Then Lines.Add("")
-                Lines.Add("[" & Section & "]")
-                Lines.Add(NewLine)
+                If Lines.Length > 0 AndAlso Lines(UBound(Lines)).Trim() <> "" Then
+                    ReDim Preserve Lines(Lines.Length)
+                    Lines(UBound(Lines)) = ""
+                End If
+                ReDim Preserve Lines(Lines.Length + 1)
+                Lines(UBound(Lines) - 1) = "[" & Section & "]"
+                Lines(UBound(Lines)) = NewLine
             Else
                 ' The new key goes after the last non-blank line of its section.
                 Dim InsertAt As Integer = SectionIndex + 1
-                For i As Integer = SectionIndex + 1 To Lines.Count - 1
+                For i As Integer = SectionIndex + 1 To UBound(Lines)
                     If Lines(i).Trim().StartsWith("[") Then Exit For
                     If Lines(i).Trim() <> "" Then InsertAt = i + 1
                 Next
-                Lines.Insert(InsertAt, NewLine)
+                ReDim Preserve Lines(Lines.Length)
+                For i As Integer = UBound(Lines) To InsertAt + 1 Step -1
+                    Lines(i) = Lines(i - 1)
+                Next
+                Lines(InsertAt) = NewLine
             End If
         End If
         Try
-            File.WriteAllLines(LocalPath(), Lines.ToArray(), New UTF8Encoding(False))
+            File.WriteAllLines(LocalPath(), Lines, New UTF8Encoding(False))
         Catch ex As IOException
             ' Like the Windows call, a file that cannot be written is left alone without an error.
         Catch ex As UnauthorizedAccessException
@@ -86,19 +94,19 @@ Public Class IniFile
         Return FileName
     End Function
 
-    Private Function ReadLines() As List(Of String)
-        Dim Lines As New List(Of String)
+    Private Function ReadLines() As String()
+        Dim Lines(-1) As String
         If FileName = "" OrElse Not File.Exists(LocalPath()) Then Return Lines
         Try
-            Lines.AddRange(File.ReadAllLines(LocalPath()))
+            Lines = File.ReadAllLines(LocalPath())
         Catch ex As IOException
         Catch ex As UnauthorizedAccessException
         End Try
         Return Lines
     End Function
 
-    Private Shared Function FindSection(ByVal Lines As List(Of String), ByVal Section As String) As Integer
-        For i As Integer = 0 To Lines.Count - 1
+    Private Shared Function FindSection(ByVal Lines() As String, ByVal Section As String) As Integer
+        For i As Integer = 0 To UBound(Lines)
             Dim Line As String = Lines(i).Trim()
             If Line.StartsWith("[") AndAlso Line.EndsWith("]") AndAlso
                String.Equals(Line.Substring(1, Line.Length - 2).Trim(), Section, StringComparison.OrdinalIgnoreCase) Then
@@ -108,10 +116,10 @@ Public Class IniFile
         Return -1
     End Function
 
-    Private Shared Function FindKey(ByVal Lines As List(Of String), ByVal Section As String, ByVal Key As String) As Integer
+    Private Shared Function FindKey(ByVal Lines() As String, ByVal Section As String, ByVal Key As String) As Integer
         Dim SectionIndex As Integer = FindSection(Lines, Section)
         If SectionIndex < 0 Then Return -1
-        For i As Integer = SectionIndex + 1 To Lines.Count - 1
+        For i As Integer = SectionIndex + 1 To UBound(Lines)
             Dim Line As String = Lines(i).Trim()
             If Line.StartsWith("[") Then Exit For
             Dim EqualsAt As Integer = Line.IndexOf("="c)

@@ -11,12 +11,11 @@ Public Class MD5Calculator
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim Hash As Byte()
-        Using Md5 As System.Security.Cryptography.MD5 = System.Security.Cryptography.MD5.Create()
-            Using Stream As System.IO.FileStream = System.IO.File.OpenRead(TextBox1.Text)
-                Hash = Md5.ComputeHash(Stream)
-            End Using
-        End Using
+        Dim Md5 As System.Security.Cryptography.MD5 = System.Security.Cryptography.MD5.Create()
+        Dim Stream As System.IO.FileStream = System.IO.File.OpenRead(TextBox1.Text)
+        Dim Hash As Byte() = Md5.ComputeHash(Stream)
+        Stream.Close()
+        Md5.Clear()
 
         Dim Text As New System.Text.StringBuilder()
         For Each b As Byte In Hash

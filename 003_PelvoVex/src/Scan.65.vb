@@ -21,8 +21,8 @@ Partial Public Class Scan
         DeleteFileToolStripMenuItem.Enabled = IsFile Or Item.ImageIndex = 0
         If Not IsFile Then Exit Sub
 
-        Dim XData As New List(Of Double)
-        Dim YData As New List(Of Double)
+        Dim XData(-1) As Double
+        Dim YData(-1) As Double
         Label39.Text = Item.Text
         Label23.Text = ""
         Label13.Text = ""
@@ -33,15 +33,19 @@ Partial Public Class Scan
             If Line.StartsWith("# Material=") Then Label23.Text = Line.Substring(11)
             If Line.StartsWith("# Color=") Then Label13.Text = Line.Substring(8)
             If Line <> "" And Not Line.StartsWith("#") Then
-                Dim Parts() As String = Split(Line, If(InStr(Line, ",") <> 0, ",", vbTab))
+                Dim Separator As String = vbTab
+                If InStr(Line, ",") <> 0 Then Separator = ","
+                Dim Parts() As String = Split(Line, Separator)
                 If UBound(Parts) >= 1 Then
-                    XData.Add(Val(Trim(Parts(0))))
-                    YData.Add(Val(Trim(Parts(1))))
+                    ReDim Preserve XData(XData.Length)
+                    ReDim Preserve YData(YData.Length)
+                    XData(UBound(XData)) = Val(Trim(Parts(0)))
+                    YData(UBound(YData)) = Val(Trim(Parts(1)))
                 End If
             End If
         Next
         ScatterGraph1.Plots(1).ClearData()
-        ScatterGraph1.Plots(1).PlotXYAppend(XData.ToArray(), YData.ToArray())
+        ScatterGraph1.Plots(1).PlotXYAppend(XData, YData)
     End Sub
 
 End Class

@@ -5,7 +5,8 @@
 ''' </summary>
 Public Class Snapshots
 
-    Private SnapshotPlots As New List(Of Integer)
+    ' SnapshotPlots(i) is the plot of the list's entry i.
+    Private SnapshotPlots() As Integer
     Private Filling As Boolean = False
 
     Private Sub Snapshots_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -15,14 +16,14 @@ Public Class Snapshots
     Private Sub FillList()
         Filling = True
         CheckedListBox1.Items.Clear()
-        SnapshotPlots.Clear()
         For i As Integer = 9 To Math.Min(UBound(CustomSnapShots), Scan.ScatterGraph1.Plots.Count - 1)
             If CustomSnapShots(i, 0) = True Then
                 Dim Name As String = "Snapshot " & (i - 8)
                 If TypeOf CustomSnapShots(i, 2) Is String AndAlso CStr(CustomSnapShots(i, 2)) <> "" Then
                     Name = Name & ": " & CStr(CustomSnapShots(i, 2))
                 End If
-                SnapshotPlots.Add(i)
+                ReDim Preserve SnapshotPlots(CheckedListBox1.Items.Count)
+                SnapshotPlots(CheckedListBox1.Items.Count) = i
                 CheckedListBox1.Items.Add(Name, Scan.ScatterGraph1.Plots(i).Visible)
             End If
         Next
