@@ -7,12 +7,7 @@ Public Class NewFolder
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim FolderName As String = Trim(TextBox1.Text)
 
-        Try
-            System.IO.Directory.CreateDirectory(ReadDir & "\" & FolderName)
-        Catch ex As Exception
-            MsgBox("The folder could not be created: " & ex.Message, MsgBoxStyle.Critical, "Notice")
-            Exit Sub
-        End Try
+        System.IO.Directory.CreateDirectory(ReadDir & "\" & FolderName)
 
         RefreshMySpectraFolderList()
         Me.Close()

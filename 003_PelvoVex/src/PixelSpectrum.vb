@@ -29,12 +29,10 @@ Public Class PixelSpectrum
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        If ConnectedSpectrometer = "" Then Exit Sub
         OpenShutter(0)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        If ConnectedSpectrometer = "" Then Exit Sub
         CloseShutter()
     End Sub
 

@@ -23,11 +23,6 @@ Public Class Trimming
         MinX = CDbl(TextBox2.Text)
         MaxX = CDbl(TextBox3.Text)
         PlotNumber = CInt(TextBox1.Text)
-        If MinX > MaxX Then
-            Dim Swap As Double = MinX
-            MinX = MaxX
-            MaxX = Swap
-        End If
 
         Scan.Cursor = Cursors.WaitCursor
         StoreTmp()
