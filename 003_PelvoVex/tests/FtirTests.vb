@@ -267,7 +267,11 @@ Public Class FtirTests
                    End Sub)
     End Sub
 
-    ''' <summary>The analysis needs an absorbance: after a background scan (raw spectrum) the code says so.</summary>
+    ''' <summary>
+    ''' The analysis needs an absorbance: after a background scan (raw spectrum) the code says so. So does Go for an
+    ''' application whose required spectrum type the raw spectrum is not (the shipped turquoise application:
+    ''' specular reflectance, or absorbance), and it draws no reference.
+    ''' </summary>
     <Fact>
     Public Sub AnalysisOfARawSpectrumIsRefused()
         OnTheBench(Sub(main)
@@ -277,13 +281,20 @@ Public Class FtirTests
                        main.Button6.PerformClick()
                        Assert.Contains("Current spectrum type must be FTIR Absorption spectrum before executing this tool.", Ui.Messages)
                        Assert.Null(Ui.OpenForm(Of DiaN)())
+
+                       main.ComboBoxDRIFT.SelectedItem = "Turquoise"
+                       Assert.Equal("Natural turquoise, polymer-impregnated", main.ComboBoxFTIRApplication.Text)
+                       main.TabControl1.SelectTab(main.TabPage3)
+                       Dim plots = main.ScatterGraph1.Plots.Count
+                       main.ButtonFTIRApplication.PerformClick()
+                       Assert.Contains("Current spectrum must be FTIR Specular Reflectance Spectrum before executing this tool.", Ui.Messages)
+                       Assert.Equal(plots, main.ScatterGraph1.Plots.Count)
                    End Sub)
     End Sub
 
     ''' <summary>
     ''' Adds to the FTIR library (or takes out of it) a test sub-library of the given name (group 100, DBID 950)
-    ''' with one FTIR application (the diamond nitrogen centres on an absorbance), and a filler substance with its
-    ''' three C-H stretching peaks; taking out also removes the library spectra a
+    ''' and a filler substance with its three C-H stretching peaks; taking out also removes the library spectra a
     ''' test put in that sub-library. The SQL takes its values as parameters.
     ''' </summary>
     Private Shared Sub SetLibraryRows(add As String, remove As String)
@@ -291,7 +302,7 @@ Public Class FtirTests
         con.ConnectionString = "Data Source=" & App_Path() & "/SelladexFtir.accdb"
         con.Open()
         Dim cmd As New ADODB.Command With {.ActiveConnection = con}
-        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM DBID_Applications WHERE DB = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?",
+        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?",
                                "DELETE FROM RamanSearchDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
                                "DELETE FROM RamanDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
                                "DELETE FROM RamanSpectras WHERE DBID = ?"}
@@ -301,8 +312,6 @@ Public Class FtirTests
         If add IsNot Nothing Then
             cmd.CommandText = "INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (?, ?, 100, -1)"
             cmd.Execute(, New Object() {950, add})
-            cmd.CommandText = "INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (?, ?, 5, ?, 1, -1)"
-            cmd.Execute(, New Object() {950, "Test nitrogen centres", "FTIR_Dia_Nitrogen"})
             cmd.CommandText = "INSERT INTO Polymers (ID, Substance, Origin, Type) VALUES (?, ?, ?, ?)"
             cmd.Execute(, New Object() {950, "Test resin", "Synthetic", "Epoxy"})
             cmd.CommandText = "INSERT INTO PolymersPeakList (ID, Peak) VALUES (?, ?)"
@@ -418,20 +427,23 @@ Public Class FtirTests
     End Sub
 
     ''' <summary>
-    ''' J24's FTIR applications: choosing a sub-library lists its applications; on the Library tab Go runs the
-    ''' chosen one (here the diamond nitrogen centres) on the absorbance, which marks the A-centre band at 1282 cm-1.
+    ''' J24's FTIR applications, as the library ships them: choosing a sub-library lists its applications; on the
+    ''' Library tab Go runs the chosen one (here the diamond nitrogen centres) on the absorbance, which marks the
+    ''' A-centre band at 1282 cm-1 on its top.
     ''' </summary>
     <Fact>
     Public Sub ApplicationOfTheSubLibraryMarksTheSpectrum()
         OnTheBench(Sub(main)
-                       main.ComboBoxDRIFT.SelectedItem = "Test FTIR"
-                       Assert.Equal("Test nitrogen centres", main.ComboBoxFTIRApplication.Text)
+                       main.ComboBoxDRIFT.SelectedItem = "Diamond - Colorless to near colorless"
+                       Assert.True(main.ButtonFTIRApplication.Enabled)
+                       main.ComboBoxFTIRApplication.SelectedItem = "Nitrogen: IaA, IaB, Ib, N+, platelets"
                        ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 1282, 40, 1.0))
                        main.TabControl1.SelectTab(main.TabPage3)
                        main.ButtonFTIRApplication.PerformClick()
                        Dim marks = main.ScatterGraph1.Annotations.OfType(Of NationalInstruments.UI.XYPointAnnotation)().Where(Function(a) CStr(a.Tag) & "" = "FTIRApplication1").ToList()
-                       Assert.Contains(marks, Function(a) a.XPosition = 1282 And a.Caption = "IaA")
-                   End Sub, "Test FTIR")
+                       Dim centre = marks.Single(Function(a) a.XPosition = 1282 And a.Caption = "IaA")
+                       Assert.InRange(centre.YPosition, 1.0, 1.2)
+                   End Sub)
     End Sub
 
 End Class
