@@ -1,6 +1,7 @@
 ''' <summary>
-''' Adds the current spectrum (the primary plot of the graph) to the open library as a new
-''' RamanSpectras entry with its points in RamanData, then reloads the Raman list.
+''' Adds the current spectrum (the primary plot of the graph) to the open library as a new,
+''' published RamanSpectras entry, saved as a file in the spectra folder and imported as the
+''' library manager imports one, then reloads the Raman list.
 ''' </summary>
 Public Class AddNew
 
@@ -35,25 +36,29 @@ Public Class AddNew
         rs.Fields("SampleNo").Value = Trim(TextBoxSampleNo.Text)
         rs.Fields("DBID").Value = CInt(NumericUpDownDBID.Value)
         rs.Fields("Type").Value = CInt(NumericUpDownType.Value)
+        rs.Fields("Published").Value = True
         If IsNumeric(Scan.Label56.Text) Then rs.Fields("IntegrationTime").Value = CDbl(Scan.Label56.Text)
         If IsNumeric(Scan.Label52.Text) Then rs.Fields("Averages").Value = CDbl(Scan.Label52.Text)
         rs.Update()
         Dim NewID As Object = rs.Fields("id").Value
         rs.Close()
 
-        Dim rsData As New ADODB.Recordset
-        rsData.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-        rsData.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
-        rsData.LockType = ADODB.LockTypeEnum.adLockOptimistic
-        rsData.Open("SELECT * FROM RamanData WHERE 1=0", cn)
-        For i As Integer = 0 To UBound(YData)
-            rsData.AddNew()
-            rsData.Fields("SpectrumID").Value = NewID
-            rsData.Fields("WaveNumber").Value = CDbl(XData(i))
-            rsData.Fields("Count").Value = CDbl(YData(i))
-            rsData.Update()
-        Next
-        rsData.Close()
+        ' The spectrum is saved in the spectra folder as a file holding the entry's gem, colour and
+        ' sample number (as StoreTmp saves one), then imported into the entry as the library
+        ' manager's import does: its points, its file (Spectra2File) and its search points.
+        Dim FName As String = "Spectrum" & CStr(NewID)
+        SaveSpectrum.Opacity = 0
+        SaveSpectrum.Show()
+        SaveSpectrum.SaveSpectrumLoadData()
+        SaveSpectrum.TextBoxMaterial.Text = Trim(TextBoxGem.Text)
+        SaveSpectrum.TextBoxColor.Text = Trim(TextBoxColor.Text)
+        SaveSpectrum.TextBoxTag.Text = Trim(TextBoxSampleNo.Text)
+        SaveSpectrum.TextBoxAutoScanFileName.Text = FName
+        SaveSpectrum.TextBoxFolder.Text = MySpectraFolder
+        SaveSpectrum.Button1.PerformClick()
+        If ManagLibRaman.cn.State = ADODB.ObjectStateEnum.adStateClosed Then ManagLibRaman.cn.ConnectionString = cn.ConnectionString
+        ManagLibRaman.TextBoxID.Text = CStr(NewID)
+        ManagLibRamanImport.CompileRaman(MySpectraFolder & "\" & FName & ".txt")
         cn.Close()
 
         ReferenceListsLocked = True

@@ -48,6 +48,7 @@ Public Class LibraryUpdateAsync
                 End If
                 Counter = Counter + 1
             End While
+            myReader.Close()
         Catch ex As Exception
             ' A blacklist download failure also skips the version check.
             Exit Sub
@@ -118,6 +119,7 @@ Public Class LibraryUpdateAsync
                 End If
                 Counter2 = Counter2 + 1
             End While
+            myReader2.Close()
         Catch ex As Exception
             ' A failed download or a line that CInt cannot convert ends the check with the flag
             ' unchanged.

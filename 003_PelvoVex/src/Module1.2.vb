@@ -119,6 +119,7 @@ Partial Module Module1
             i = i + 1
 
         Loop
+        reader.Close()
 
         Dim destinationLibVer1string As String = "", destinationLibVer2string As String = ""
         Dim destinationLibVer As Integer, destinationLib1 As Integer, destinationLib2 As Integer

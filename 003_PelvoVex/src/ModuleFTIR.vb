@@ -22,7 +22,7 @@ Module ModuleFTIR
         ' The shortcut file name is fixed, so each call writes the same file on the desktop again.
         Dim shortcut As WshShortcut = CType(shell.CreateShortcut(deskDir & "\SelladexFtir.lnk"), WshShortcut)
         With shortcut
-            .TargetPath = App_Path() & "\QuavaLia.exe -FTIR"
+            .TargetPath = App_Path() & "\PelvoVex.exe -FTIR"
             .WindowStyle = 1 '1=normal;3=maximized;7=minimized
             .IconLocation = App_Path() & "\GFIco.ico"
             .Arguments = ""

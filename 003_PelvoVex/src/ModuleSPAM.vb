@@ -1369,7 +1369,53 @@ Module ModuleSPAM
 
     End Sub
 
+    ''' <summary>
+    ''' Replaces each y value of a plot with a sigmoid of it, scaled to the spectrum's range: the
+    ''' value's place between the lowest and the highest value, taken onto -6 to 6, goes through
+    ''' 1 / (1 + e^-x) and back onto that range. The result is written to the output plot.
+    ''' </summary>
     Public Sub SigmoidSquashing(ByVal PlotNumberIn As Integer, ByVal PlotNumberOut As Integer, ByVal PlotOutVisible As Boolean)
+
+        Scan.Cursor = Cursors.WaitCursor
+
+        'Plot Data Declaration
+        Dim Spectrum As Object = Scan.ScatterGraph1.Plots(PlotNumberIn).GetYData
+        Dim xData As Object = Scan.ScatterGraph1.Plots(PlotNumberIn).GetXData
+        Dim MinSignal As Double
+        Dim MaxSignal As Double
+
+        'Plot Min and Max
+        Dim NumericalMethodsObj = New SPAM.NETNumericalMethods
+        MinSignal = Spectrum(NumericalMethodsObj.findSmallestElement(Spectrum))
+        MaxSignal = Spectrum(NumericalMethodsObj.findLargestElement(Spectrum))
+
+        For i = 0 To UBound(xData)
+
+            ' A flat spectrum (equal lowest and highest value) gives NaN.
+            Spectrum(i) = MinSignal + (MaxSignal - MinSignal) / (1 + Math.Exp(6 - 12 * (Spectrum(i) - MinSignal) / (MaxSignal - MinSignal)))
+
+        Next
+
+        Scan.ScatterGraph1.Plots(PlotNumberOut).ClearData()
+        'Adds processed XY data to a scatter plot
+        Scan.ScatterGraph1.Plots(PlotNumberOut).PlotXY(xData, Spectrum)
+
+        If PlotOutVisible Then
+
+            Scan.ScatterGraph1.Plots(PlotNumberOut).Visible = True
+
+        Else
+
+            Scan.ScatterGraph1.Plots(PlotNumberOut).Visible = False
+
+        End If
+
+        PostProcessingLog = PostProcessingLog & "SigmoidSquash "
+
+        Scan.UndoSpectrumModificationsToolStripMenuItem.Enabled = True
+        Scan.RefreshNMAxis(CurrentNMAxisColor)
+        Scan.ScatterGraph1.Refresh()
+        Scan.Cursor = Cursors.Default
 
     End Sub
 
@@ -1413,7 +1459,7 @@ Module ModuleSPAM
 
         End If
 
-        PostProcessingLog = PostProcessingLog & "SigmoidSquash "
+        PostProcessingLog = PostProcessingLog & "SquareRootSquash "
 
         Scan.UndoSpectrumModificationsToolStripMenuItem.Enabled = True
         Scan.RefreshNMAxis(CurrentNMAxisColor)

@@ -7,10 +7,11 @@ Partial Public Class Scan
     ''' Emerald clarity enhancement analysis of the current FTIR absorption spectrum. The spectrum
     ''' on integer wavenumbers (as the diamond analysis uses) goes to the EmeOil graphs: the full
     ''' range as absorbance, 2000-4000 cm⁻¹ as transmittance. SPAMEmeraldOilPeaks2 finds its peaks,
-    ''' scores the filler substances of the database and lists them in EmeOil. When a filler
-    ''' scores, the degree follows the height of the C-H stretching band (2800-3100 cm⁻¹) over its
-    ''' local baseline (lowest absorbance in 2700-3200 cm⁻¹): below 0.1 minor, below 0.3 moderate,
-    ''' else significant. The results stay behind the disclaimer panel until it is accepted.
+    ''' scores the filler substances of the database and lists them in EmeOil. The verdict and its
+    ''' degree follow the height of the filler's C-H stretching band (2800-3100 cm⁻¹) over its
+    ''' local baseline (lowest absorbance in 2700-3200 cm⁻¹): below 0.01 not detected, below 0.1
+    ''' minor, below 0.3 moderate, else significant. The results stay behind the disclaimer panel
+    ''' until it is accepted.
     ''' </summary>
     Sub FTIR_EmeOil()
         If EmeOil.IsHandleCreated = True Then EmeOil.Close()
@@ -47,7 +48,7 @@ Partial Public Class Scan
         Dim BandHeight As Double = 0
         If BandTop > Double.MinValue And BandBaseline < Double.MaxValue Then BandHeight = BandTop - BandBaseline
 
-        If Score > 0 Then
+        If BandHeight >= 0.01 Then
             EmeOil.LabelR2.Text = "Detected"
             If BandHeight < 0.1 Then
                 EmeOil.LabelR3.Text = "Minor"

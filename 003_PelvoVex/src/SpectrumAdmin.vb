@@ -94,7 +94,7 @@ Public Class SpectrumAdmin
                 Dim Exname As String
                 ' Files are read from the folder in TextBox1, while images are saved under
                 ' MySpectraFolder, so the two locations can differ.
-                Dim loadFileName As String = TextBox1.Text & "\" & myADORecordset2.Fields("Spectra2File").Value
+                Dim loadFileName As String = TextBox1.Text & "\" & System.IO.Path.GetFileName(myADORecordset2.Fields("Spectra2File").Value)
                 ' A missing or unreadable file throws here and ends the run. RamanData was already
                 ' emptied, so only the spectra compiled before this one remain.
                 Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
@@ -492,7 +492,7 @@ Public Class SpectrumAdmin
                 Dim y As Double()
                 Dim MainTitle As String
                 Dim Exname As String
-                Dim loadFileName As String = TextBox1.Text & "\" & rs.Fields("Spectra1File").Value
+                Dim loadFileName As String = TextBox1.Text & "\" & System.IO.Path.GetFileName(rs.Fields("Spectra1File").Value)
 
                 Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
                 ImportFilePath = rs.Fields("Spectra1File").Value
@@ -838,7 +838,7 @@ Public Class SpectrumAdmin
             Dim y As Double()
             Dim MainTitle As String
             Dim Exname As String
-            Dim loadFileName As String = TextBox1.Text & "\" & rs.Fields("Spectra2File").Value
+            Dim loadFileName As String = TextBox1.Text & "\" & System.IO.Path.GetFileName(rs.Fields("Spectra2File").Value)
             Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
             ImportFilePath = rs.Fields("Spectra2File").Value
             Dim data As String = reader.ReadToEnd()
@@ -939,7 +939,9 @@ Public Class SpectrumAdmin
 
                 .Caption = MainTitle
                 .Refresh()
-                .ToImage.Save(MySpectraFolder & "/images/" & "532FP" & rs.Fields("id").Value & ".png")
+                ' This path saves to a fixed images folder, independent of the MySpectraFolder
+                ' used by the full compilation.
+                .ToImage.Save("C:/QuavaLiaSpectrumFiles/532/images/" & "532FP" & rs.Fields("id").Value & ".png")
 
 
             End With
@@ -1182,7 +1184,7 @@ Public Class SpectrumAdmin
             Dim y As Double()
             Dim MainTitle As String
             Dim Exname As String
-            Dim loadFileName As String = TextBox1.Text & "\" & rs5.Fields("Spectra1File").Value
+            Dim loadFileName As String = TextBox1.Text & "\" & System.IO.Path.GetFileName(rs5.Fields("Spectra1File").Value)
 
             Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
             ImportFilePath = rs5.Fields("Spectra1File").Value

@@ -316,7 +316,7 @@ Public Class FtirTests
     ''' <summary>
     ''' J59: with the Emerald sub-library chosen, the panel's Emerald Clarity Enhancement Analysis on the absorbance
     ''' of an emerald filled with a resin (C-H bands at 2870, 2930, 2965 cm-1): EmeOil lists the resin and reports
-    ''' a significant enhancement.
+    ''' a significant enhancement; on an untreated emerald (water and CO2 bands only) it reports none.
     ''' </summary>
     <Fact>
     Public Sub EmeraldOilAnalysisFindsTheResin()
@@ -330,6 +330,13 @@ Public Class FtirTests
                        Assert.Equal("Test resin", report.ListView1.Items(0).SubItems(2).Text)
                        Assert.Equal("Detected", report.LabelR2.Text)
                        Assert.Equal("Significant", report.LabelR3.Text)
+                       report.Close()
+
+                       ScanAbsorbance(main, Function(x) 0.3 + Band(x, 3597, 15, 0.8) + Band(x, 3694, 15, 0.6) + Band(x, 2358, 10, 0.2))
+                       main.Button6.PerformClick()
+                       report = Ui.OpenForm(Of EmeOil)()
+                       Assert.Equal("Not detected", report.LabelR2.Text)
+                       Assert.Equal("None", report.LabelR3.Text)
                        report.Close()
                    End Sub, "Test FTIR")
     End Sub

@@ -331,28 +331,23 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J31: Admin › Library Composition › Compose, "Compile selected F" with a reference selected in the Raman list:
-    ''' its points are rebuilt from its file in the spectra folder, its search points compiled and its picture saved.
+    ''' its points are rebuilt from its file in the chosen folder (the library names it by the full path the import
+    ''' stored), its search points compiled and its picture saved in the fixed images folder, which the test makes
+    ''' (on Linux a folder "C:" under the working directory).
     ''' </summary>
     <Fact>
     Public Sub CompileTheSearchTables()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim savedFolder = MySpectraFolder
+                   Dim picture As String = Nothing
                    Try
                        Dim dir = OpenReferenceLibrary()
                        Dim quartz = IdOf("Quartz")
-                       ' The file as the library names it, in the spectra folder, measured anew.
-                       Dim cn As New ADODB.Connection
-                       cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";"
-                       cn.Open()
-                       Dim cmd As New ADODB.Command
-                       cmd.ActiveConnection = cn
-                       cmd.CommandText = "UPDATE RamanSpectras SET Spectra2File=? WHERE id=?"
-                       cmd.Execute(, New Object() {"quartz.txt", quartz})
-                       cn.Close()
+                       ' The file the library names, in another folder, measured anew.
+                       Assert.NotEqual(dir, Path.GetDirectoryName(CStr(Column("SELECT * FROM RamanSpectras WHERE id=" & quartz, "Spectra2File"))))
                        WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 4, 464, 1000)
-                       Directory.CreateDirectory(Path.Combine(dir, "images"))
-                       MySpectraFolder = dir
+                       Directory.CreateDirectory("C:/QuavaLiaSpectrumFiles/532/images/")
+                       picture = "C:/QuavaLiaSpectrumFiles/532/images/532FP" & quartz & ".png"
                        main.TabControl1.SelectTab(main.TabPage2)
                        main.DataGridView1.CurrentCell = main.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = quartz).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
                        main.AddNewToolStripMenuItem.PerformClick()
@@ -361,10 +356,10 @@ Public Class LibraryTests
                        admin.Button7.PerformClick()
                        Assert.Equal(251, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & quartz, "n")))
                        Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & quartz, "n")) > 900)
-                       Assert.True(IO.File.Exists(Path.Combine(dir, "images", "532FP" & quartz & ".png")))
+                       Assert.True(IO.File.Exists(picture))
                        admin.Close()
                    Finally
-                       MySpectraFolder = savedFolder
+                       If picture IsNot Nothing Then IO.File.Delete(picture)
                        UseShippedLibrary()
                    End Try
                End Sub)
@@ -374,14 +369,18 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J32: Admin › Library Composition › Add New stores the spectrum in the graph as a new library entry with its
-    ''' points; without a gem name it asks for one.
+    ''' points; without a gem name it asks for one. The entry is made as the library manager's import makes one (a
+    ''' published entry with its file in the spectra folder and its search points), so the Raman list shows it and
+    ''' the search finds it.
     ''' </summary>
     <Fact>
     Public Sub AddTheSpectrumInTheGraph()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
+                   Dim savedFolder = MySpectraFolder
                    Try
                        Dim dir = OpenReferenceLibrary()
+                       MySpectraFolder = dir
                        WriteSpectrum(dir, "spinel.txt", "Spinel", 200, 1200, 2, 405, 1000, 766, 300)
                        main.OpenFile(dir, "spinel.txt")
                        main.AddNewToolStripMenuItem1.PerformClick()
@@ -393,7 +392,18 @@ Public Class LibraryTests
                        Dim id = IdOf("Spinel")
                        Assert.Equal(501, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & id, "n")))
                        Assert.Equal(0, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "DBID")))
+                       Assert.Equal(dir & "\Spectrum" & id & ".txt", Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Spectra2File"))
+                       Assert.True(IO.File.Exists(Path.Combine(dir, "Spectrum" & id & ".txt")))
+                       Assert.Equal(-1, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Published")))
+                       Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & id, "n")) > 900)
+                       Assert.Equal(4, main.DataGridView1.RowCount)
+                       Dim ready As New Closer(Of SearchRamReady)
+                       main.SearchAgainstFingerprintLibraryToolStripMenuItem.PerformClick()
+                       Ui.Wait(500)
+                       ready.Stop()
+                       Assert.Equal(id, CInt(main.DataGridView1.Rows(0).Cells(0).Value))
                    Finally
+                       MySpectraFolder = savedFolder
                        UseShippedLibrary()
                    End Try
                End Sub)

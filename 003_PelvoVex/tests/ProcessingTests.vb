@@ -165,6 +165,29 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Admin › Special Applications › SigmoidSquash draws in plot 5 the sigmoid of each value scaled to the spectrum's
+    ''' range (here a straight line from 200 to 1796): the ends stay near the ends, the middle stays, a value a quarter up
+    ''' the range is pressed towards the lowest. Square Root Squashing logs itself under its own name.
+    ''' </summary>
+    <Fact>
+    Public Sub SigmoidSquashAndSquareRootSquashing()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum(f:=Function(x) x)
+                   scan.SigmoidSquashToolStripMenuItem.PerformClick()
+                   Assert.Equal(400, Ys(scan, 5).Length)
+                   Assert.True(scan.ScatterGraph1.Plots(5).Visible)
+                   For Each x In {200.0, 600.0, 996.0, 1796.0}
+                       Assert.Equal(200 + 1596 / (1 + Math.Exp(6 - 12 * (x - 200) / 1596)), YAt(scan, x, 5), 6)
+                   Next
+                   Assert.Contains("SigmoidSquash", Module1.PostProcessingLog)
+
+                   OpenSpectrum()
+                   scan.SquareRootSquashingToolStripMenuItem.PerformClick()
+                   Assert.Equal("SquareRootSquash ", Module1.PostProcessingLog)
+               End Sub)
+    End Sub
+
     ''' <summary>J51: in UV-Vis-NIR mode Normalize (min-max) scales an absorbance spectrum to 0..2.</summary>
     <Fact>
     Public Sub NormaliseAbsorbance()

@@ -7,16 +7,23 @@ Imports PelvoVex
 ''' the licence form, library and software updates against a local updates server, About and Exit.
 ''' </summary>
 Public Class ServiceTests
+    Implements IClassFixture(Of ServiceTests.UpdatesServer)
+
+    Private ReadOnly Server As UpdatesServer
+
+    Public Sub New(server As UpdatesServer)
+        Me.Server = server
+    End Sub
 
     Private Shared Function Ini(Name As String) As String
         Return Path.Combine(App_Path(), Name)
     End Function
 
-    ''' <summary>Starts the program; the connection probe goes to the local updates server, never out.</summary>
+    ''' <summary>
+    ''' Starts the program; the connection probe and the start's update checks go to the class's local updates
+    ''' server (running from before the start), never out.
+    ''' </summary>
     Private Shared Function Start() As Scan
-        If String.IsNullOrEmpty(Environment.GetEnvironmentVariable("http_proxy")) Then
-            WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:8765", True)
-        End If
         Return Ui.StartProgram()
     End Function
 
@@ -46,9 +53,11 @@ Public Class ServiceTests
 
     ''' <summary>
     ''' The updates server stand-in's files served by python3's http.server on a free port of 127.0.0.1,
-    ''' with QuavaLia.ini UpdatesLocation and the web proxy (for the connection probe) pointing at it.
+    ''' with QuavaLia.ini UpdatesLocation and the web proxy (for the connection probe) pointing at it. One
+    ''' server for the class (an xunit class fixture), started before the program's start, so the start's
+    ''' checks and the jobs after it use the same server and address.
     ''' </summary>
-    Private Class UpdatesServer
+    Public Class UpdatesServer
         Implements IDisposable
 
         Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "pvx-updates-" & Guid.NewGuid().ToString("N"))
@@ -355,7 +364,8 @@ Public Class ServiceTests
                        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop)
                        main.CreateShortcutToolStripMenuItem.PerformClick()
                        Dim text = File.ReadAllText(Path.Combine(desktop, "SelladexFtir.lnk"))
-                       Assert.Contains("Exec=" & App_Path() & "/QuavaLia.exe -FTIR", text)
+                       Assert.Contains("Exec=" & App_Path() & "/PelvoVex.exe -FTIR" & vbLf, text)
+                       Assert.True(File.Exists(Path.Combine(App_Path(), "PelvoVex.exe")))
                    Finally
                        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", old)
                        Directory.Delete(desktop, True)
@@ -393,15 +403,13 @@ Public Class ServiceTests
     Public Sub LicenceLookupIsRefusedByTheServer()
         Ui.Run(Sub()
                    Dim main = Start()
-                   Using server As New UpdatesServer()
-                       If Ui.OpenForm(Of License)() Is Nothing Then main.InitializeSpectrometer(0)
-                       Dim f = Ui.OpenForm(Of License)()
-                       Ui.Messages.Clear()
-                       f.Button2.PerformClick()
-                       Ui.Wait(300)
-                       Assert.Contains("No license key found.", Ui.Messages)
-                       Assert.False(f.PanelSuccess.Visible)
-                   End Using
+                   If Ui.OpenForm(Of License)() Is Nothing Then main.InitializeSpectrometer(0)
+                   Dim f = Ui.OpenForm(Of License)()
+                   Ui.Messages.Clear()
+                   f.Button2.PerformClick()
+                   Ui.Wait(300)
+                   Assert.Contains("No license key found.", Ui.Messages)
+                   Assert.False(f.PanelSuccess.Visible)
                End Sub)
     End Sub
 
@@ -413,27 +421,25 @@ Public Class ServiceTests
                    Dim main = Start()
                    Dim OldMode = SoftwareMode
                    Dim target = Ini("TempQuavaLia.accdb")
-                   Using server As New UpdatesServer()
-                       Try
-                           SoftwareMode = "Ram"
-                           ' OpenLibraryUpdate compares the published minimum software version with
-                           ' Application.ProductVersion, which here is the test runner's; the window it opens is opened here.
-                           Dim f = Global.PelvoVex.My.MyProject.Forms.LibraryDownload
-                           f.Show()
-                           ' The download's end restarts the program; the test takes the file before that.
-                           Dim done As Boolean
-                           Dim client = CType(GetType(LibraryDownload).GetField("fileReader", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), WebClient)
-                           f.Button1.PerformClick()
-                           RemoveHandler client.DownloadFileCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.AsyncCompletedEventHandler), f, "filereader_DownloadCompleted"), ComponentModel.AsyncCompletedEventHandler)
-                           AddHandler client.DownloadFileCompleted, Sub(s, e) done = (e.Error Is Nothing)
-                           Assert.True(Ui.WaitFor(Function() done))
-                           Assert.Equal(File.ReadAllBytes(Path.Combine(server.Folder, "TempQuavaLia.accdb")), File.ReadAllBytes(target))
-                           f.Close()
-                       Finally
-                           SoftwareMode = OldMode
-                           File.Delete(target)
-                       End Try
-                   End Using
+                   Try
+                       SoftwareMode = "Ram"
+                       ' OpenLibraryUpdate compares the published minimum software version with
+                       ' Application.ProductVersion, which here is the test runner's; the window it opens is opened here.
+                       Dim f = Global.PelvoVex.My.MyProject.Forms.LibraryDownload
+                       f.Show()
+                       ' The download's end restarts the program; the test takes the file before that.
+                       Dim done As Boolean
+                       Dim client = CType(GetType(LibraryDownload).GetField("fileReader", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), WebClient)
+                       f.Button1.PerformClick()
+                       RemoveHandler client.DownloadFileCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.AsyncCompletedEventHandler), f, "filereader_DownloadCompleted"), ComponentModel.AsyncCompletedEventHandler)
+                       AddHandler client.DownloadFileCompleted, Sub(s, e) done = (e.Error Is Nothing)
+                       Assert.True(Ui.WaitFor(Function() done))
+                       Assert.Equal(File.ReadAllBytes(Path.Combine(Server.Folder, "TempQuavaLia.accdb")), File.ReadAllBytes(target))
+                       f.Close()
+                   Finally
+                       SoftwareMode = OldMode
+                       File.Delete(target)
+                   End Try
                End Sub)
     End Sub
 
@@ -442,22 +448,20 @@ Public Class ServiceTests
         Ui.Run(Sub()
                    Dim main = Start()
                    Dim OldMode = SoftwareMode
-                   Using server As New UpdatesServer()
-                       Try
-                           SoftwareMode = "Ram"
-                           NewLibraryVersionAvailableFlag = False
-                           main.LibraryUpdateAvailableToolStripMenuItem.Visible = False
-                           main.AsyncUpdateCheckToolStripMenuItem.PerformClick()
-                           Assert.True(Ui.WaitFor(Function() Ui.OpenForm(Of LibraryUpdateAsync)() Is Nothing))
-                           Assert.Equal("QEX99999", BlacklistedKey(0))
-                           Assert.Equal("XXXXXX", BlacklistedKey(2))
-                           Assert.True(NewLibraryVersionAvailableFlag)
-                           Assert.True(main.LibraryUpdateAvailableToolStripMenuItem.Visible)
-                       Finally
-                           SoftwareMode = OldMode
-                           main.LibraryUpdateAvailableToolStripMenuItem.Visible = False
-                       End Try
-                   End Using
+                   Try
+                       SoftwareMode = "Ram"
+                       NewLibraryVersionAvailableFlag = False
+                       main.LibraryUpdateAvailableToolStripMenuItem.Visible = False
+                       main.AsyncUpdateCheckToolStripMenuItem.PerformClick()
+                       Assert.True(Ui.WaitFor(Function() Ui.OpenForm(Of LibraryUpdateAsync)() Is Nothing))
+                       Assert.Equal("QEX99999", BlacklistedKey(0))
+                       Assert.Equal("XXXXXX", BlacklistedKey(2))
+                       Assert.True(NewLibraryVersionAvailableFlag)
+                       Assert.True(main.LibraryUpdateAvailableToolStripMenuItem.Visible)
+                   Finally
+                       SoftwareMode = OldMode
+                       main.LibraryUpdateAvailableToolStripMenuItem.Visible = False
+                   End Try
                End Sub)
     End Sub
 
