@@ -381,7 +381,9 @@ Public Class LibraryTests
                    Try
                        Dim dir = OpenReferenceLibrary()
                        MySpectraFolder = dir
-                       WriteSpectrum(dir, "spinel.txt", "Spinel", 200, 1200, 2, 405, 1000, 766, 300)
+                       ' A spectrum as the program saves a Raman measurement, with its laser and boxcar lines.
+                       Dim spinel = WriteSpectrum(dir, "spinel.txt", "Spinel", 200, 1200, 2, 405, 1000, 766, 300)
+                       File.WriteAllText(spinel, File.ReadAllText(spinel).Replace("# Averages=2", "# Averages=2" & vbCrLf & "# LaserWavelengthCalibration=532" & vbCrLf & "# BoxCar=1"))
                        main.OpenFile(dir, "spinel.txt")
                        main.AddNewToolStripMenuItem1.PerformClick()
                        Dim add = Ui.OpenForm(Of AddNew)()
