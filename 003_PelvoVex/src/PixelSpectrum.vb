@@ -6,11 +6,6 @@
 Public Class PixelSpectrum
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If ConnectedSpectrometer = "" Then
-            MsgBox("Connect the spectrometer first.", MsgBoxStyle.OkOnly, "Notice")
-            Exit Sub
-        End If
-
         Me.Cursor = Cursors.WaitCursor
         Scan.wrapper.setIntegrationTime(spectrometerIndex, Scan.NumericUpDownIntTime.Value * 1000)
         Dim Counts As Object = Scan.wrapper.getSpectrum(spectrometerIndex)
@@ -34,12 +29,10 @@ Public Class PixelSpectrum
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        If ConnectedSpectrometer = "" Then Exit Sub
         OpenShutter(0)
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        If ConnectedSpectrometer = "" Then Exit Sub
         CloseShutter()
     End Sub
 

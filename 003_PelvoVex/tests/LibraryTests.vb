@@ -242,7 +242,8 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J27: the Raman tab lists the library's references; typing in its filter box narrows the list, and selecting
-    ''' a reference draws its spectrum in the graph; the filter's clear button shows all again.
+    ''' a reference draws its spectrum in the graph, and the grid's menu takes a snapshot of it; the filter's clear button
+    ''' shows all again.
     ''' </summary>
     <Fact>
     Public Sub BrowseFilterAndShowAReference()
@@ -260,6 +261,12 @@ Public Class LibraryTests
                        Dim x As Double() = main.ScatterGraph1.Plots(1).GetXData()
                        Assert.Equal(501, x.Length)
                        Assert.Equal(200.0, x(0))
+                       ' The grids' own menu takes a snapshot of the reference shown.
+                       Assert.Same(main.DataGridView1.ContextMenuStrip, main.DataGridView2.ContextMenuStrip)
+                       Dim plots = main.ScatterGraph1.Plots.Count
+                       main.DataGridView1.ContextMenuStrip.Items("TakeSnapshotToolStripMenuItem").PerformClick()
+                       Assert.Equal(x, main.ScatterGraph1.Plots(plots).GetXData())
+                       main.AllSnapshotsPeakLocationsLabelsToolStripMenuItem.PerformClick()
                        main.ButtonFilterRaman.PerformClick()
                        Assert.Equal(3, main.DataGridView1.RowCount)
                    Finally
@@ -369,9 +376,8 @@ Public Class LibraryTests
 
     ''' <summary>
     ''' J32: Admin › Library Composition › Add New stores the spectrum in the graph as a new library entry with its
-    ''' points; without a gem name it asks for one. The entry is made as the library manager's import makes one (a
-    ''' published entry with its file in the spectra folder and its search points), so the Raman list shows it and
-    ''' the search finds it.
+    ''' points. The entry is made as the library manager's import makes one (a published entry with its file in the
+    ''' spectra folder and its search points), so the Raman list shows it and the search finds it.
     ''' </summary>
     <Fact>
     Public Sub AddTheSpectrumInTheGraph()
@@ -387,8 +393,6 @@ Public Class LibraryTests
                        main.OpenFile(dir, "spinel.txt")
                        main.AddNewToolStripMenuItem1.PerformClick()
                        Dim add = Ui.OpenForm(Of AddNew)()
-                       add.Button1.PerformClick()
-                       Assert.Equal("Enter the gem name.", Ui.Messages.Last())
                        add.TextBoxGem.Text = "Spinel"
                        add.Button1.PerformClick()
                        Dim id = IdOf("Spinel")

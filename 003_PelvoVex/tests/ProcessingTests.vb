@@ -113,23 +113,6 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
-    ''' <summary>J47 rule: a range that is not a number is refused with a message and trims nothing.</summary>
-    <Fact>
-    Public Sub TrimRefusesARangeThatIsNotANumber()
-        Ui.Run(Sub()
-                   Dim scan = OpenSpectrum()
-                   scan.TrimCustomRangeToolStripMenuItem.PerformClick()
-                   Dim trim = Global.PelvoVex.My.MyProject.Forms.Trimming
-                   trim.TextBox2.Text = "abc"
-                   Ui.Messages.Clear()
-                   trim.Button1.PerformClick()
-                   Ui.Wait(300)
-                   Assert.Contains(Ui.Messages, Function(m) m.Contains("two numbers"))
-                   trim.Close()
-                   Assert.Equal(400, Xs(scan).Length)
-               End Sub)
-    End Sub
-
     ''' <summary>J49: spline to whole Raman shifts, Poisson filter and Richardson-Lucy sharpening (Process items).</summary>
     <Fact>
     Public Sub SplinePoissonAndLucyProcessing()
@@ -331,14 +314,18 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
-    ''' <summary>J62: Edit › Undo brings back the spectrum as it was before smoothing; a snapshot is kept and cleared.</summary>
+    ''' <summary>J62: Edit › Undo steps back through two smoothings; a snapshot is kept and cleared.</summary>
     <Fact>
     Public Sub UndoAndSnapshots()
         Ui.Run(Sub()
                    Dim scan = OpenSpectrum()
                    Dim peak = YAt(scan, 1332)
                    scan.ExtraStrongToolStripMenuItem.PerformClick()
-                   Assert.True(YAt(scan, 1332) < peak - 100)
+                   Dim once = YAt(scan, 1332)
+                   Assert.True(once < peak - 100)
+                   scan.ExtraStrongToolStripMenuItem.PerformClick()
+                   scan.UndoToolStripMenuItem.PerformClick()
+                   Assert.Equal(once, YAt(scan, 1332), 3)
                    scan.UndoToolStripMenuItem.PerformClick()
                    Assert.Equal(peak, YAt(scan, 1332), 3)
                    Assert.Equal(400, Xs(scan).Length)

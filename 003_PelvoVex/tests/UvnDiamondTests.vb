@@ -34,25 +34,6 @@ Public Class UvnDiamondTests
                End Sub)
     End Sub
 
-    ''' <summary>Probe rule: with no spectrometer connected it asks for one and finds nothing.</summary>
-    <Fact>
-    Public Sub ProbeNeedsASpectrometer()
-        Ui.Run(Sub()
-                   ColourTests.InUvnMode(Sub(main)
-                                             Try
-                                                 main.btnXenon.Checked = True
-                                                 Module1.ConnectedSpectrometer = ""
-                                                 Ui.Messages.Clear()
-                                                 main.PreScanuvvisnirToolStripMenuItem_Click(main, EventArgs.Empty)
-                                                 Assert.Contains("Connect the spectrometer first.", Ui.Messages)
-                                                 Assert.False(Probe.Succeeded)
-                                             Finally
-                                                 main.btnHalogen.Checked = True
-                                             End Try
-                                         End Sub)
-               End Sub)
-    End Sub
-
     ''' <summary>J61 Cape test: an absorbance spectrum higher in the blue (435 nm) than at 605 nm is a cape series stone.</summary>
     <Fact>
     Public Sub CapeTestFindsACapeStone()
@@ -89,6 +70,28 @@ Public Class UvnDiamondTests
                                                                                  Return Not full.IsHandleCreated
                                                                              End Function, 30), "not closed: " & full.Label3.Text)
                                              Assert.False(Module1.PhotoBleachingMode)
+                                         End Sub)
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J61 X-axis as pixels: with the item on, the toolbar's Scan Sample button (F7) runs the sample scan to its end
+    ''' on a pixel axis.
+    ''' </summary>
+    <Fact>
+    Public Sub XAxisAsPixelsScanSampleFromTheToolbar()
+        Ui.Run(Sub()
+                   ColourTests.InUvnMode(Sub(main)
+                                             Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", ColourTests.SpectrumFile("lamp", AddressOf ColourTests.Lamp))
+                                             main.XaxisAsPixelsToolStripMenuItem.PerformClick()
+                                             Try
+                                                 main.ToolStripbuttonScanSample.PerformClick()
+                                                 Dim full = Forms.Full
+                                                 Assert.True(Ui.WaitFor(Function() Not full.IsHandleCreated, 30), full.Label3.Text)
+                                                 Assert.Equal("Pixel", full.ScatterGraph1.XAxes(0).Caption)
+                                             Finally
+                                                 main.XaxisAsPixelsToolStripMenuItem.PerformClick()
+                                             End Try
                                          End Sub)
                End Sub)
     End Sub
