@@ -43,7 +43,7 @@ Partial Public Class Scan
         If MaxY > 0 Then EmeOil.ScatterGraph1.YAxes(0).Range = New Range(0, MaxY * 1.1)
 
         EmeOil.Owner = Me
-        Dim Score As Integer = SPAMEmeraldOilPeaks2(0)
+        Call SPAMEmeraldOilPeaks2(0)
 
         Dim BandHeight As Double = 0
         If BandTop > Double.MinValue And BandBaseline < Double.MaxValue Then BandHeight = BandTop - BandBaseline

@@ -89,6 +89,14 @@ Public Class AcquisitionTests
         Ui.WaitFor(Function() Ui.OpenForm(Of T)() Is Nothing OrElse Not Ui.OpenForm(Of T)().Visible, seconds)
     End Sub
 
+    ''' <summary>The spectrum in the graph is a full one with its highest point on the diamond line (1332 cm-1).</summary>
+    Private Shared Sub AssertTheRamanLine(main As Scan)
+        Dim x = main.ScatterGraph1.Plots(0).GetXData()
+        Dim y = main.ScatterGraph1.Plots(0).GetYData()
+        Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
+        Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+    End Sub
+
     <Fact>
     Public Sub DarkThenFullShowsTheDarkCorrectedSpectrum()
         Ui.Run(Sub()
@@ -101,10 +109,7 @@ Public Class AcquisitionTests
                        Assert.Equal(100, LatestDarkSpectrumIntegrationtime)
                        main.FullScanToolStripMenuItem.PerformClick()
                        WaitClosed(Of Full)(20)
-                       Dim x = main.ScatterGraph1.Plots(0).GetXData()
-                       Dim y = main.ScatterGraph1.Plots(0).GetYData()
-                       Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
-                       Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                       AssertTheRamanLine(main)
                        ' away from the line, the counts are the file's background for 100 ms with the dark taken off
                        Dim nm = main.ScatterGraph1.Plots(3).GetXData()
                        Dim counts = main.ScatterGraph1.Plots(3).GetYData()
@@ -123,10 +128,7 @@ Public Class AcquisitionTests
                    WaitClosed(Of Dark)(20)
                    main.PreScanToolStripMenuItem.PerformClick()
                    WaitClosed(Of Full)(20)
-                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
-                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
-                   Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
-                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                   AssertTheRamanLine(main)
                End Sub)
     End Sub
 
@@ -348,10 +350,7 @@ Public Class AcquisitionTests
                    main.PhotoBleachingToolStripMenuItem.PerformClick()
                    WaitClosed(Of Full)(60)
                    Assert.False(PhotoBleachingMode)
-                   Dim x = main.ScatterGraph1.Plots(0).GetXData()
-                   Dim y = main.ScatterGraph1.Plots(0).GetYData()
-                   Assert.True(x.Length > 500, String.Join("|", Ui.Messages))
-                   Assert.InRange(x(Array.IndexOf(y, y.Max())), 1325, 1340)
+                   AssertTheRamanLine(main)
                End Sub)
     End Sub
 

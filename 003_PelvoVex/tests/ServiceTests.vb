@@ -19,14 +19,6 @@ Public Class ServiceTests
         Return Path.Combine(App_Path(), Name)
     End Function
 
-    ''' <summary>
-    ''' Starts the program; the connection probe and the start's update checks go to the class's local updates
-    ''' server (running from before the start), never out.
-    ''' </summary>
-    Private Shared Function Start() As Scan
-        Return Ui.StartProgram()
-    End Function
-
     ''' <summary>The program's spectrometer driver object (late bound: the tests do not reference the driver).</summary>
     Private Shared Function Device(main As Scan) As Object
         Return GetType(Scan).GetField("wrapper", Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).GetValue(Nothing)
@@ -114,7 +106,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub PreferencesSaveWritesTheSettings()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim kept = File.ReadAllBytes(Ini("QuavaLia.ini"))
                    Dim OldMode = SoftwareMode, OldWidth = LineWidth, OldSpeed = RamanSearchSpeed
                    Try
@@ -144,7 +136,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub UvVisNirPreferencesSaveWritesTheSettings()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim kept = File.ReadAllBytes(Ini("QuavaLia.ini"))
                    Dim OldMode = SoftwareMode, OldWidth = LineWidth, OldAuto = AutoSaveUvVisNir, OldTheme = CurrentColorTheme
                    Try
@@ -173,7 +165,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub FtirPreferencesSaveWritesTheFtirSettings()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim ftirIni = Ini("SelladexFtir.ini")
                    Dim kept As Byte() = If(File.Exists(ftirIni), File.ReadAllBytes(ftirIni), Nothing)
                    Dim keptMain = File.ReadAllBytes(Ini("QuavaLia.ini"))
@@ -203,7 +195,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub LaserPowerMeterShowsTheMeasuredPower()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Environment.SetEnvironmentVariable("PELVOVEX_LASER_POWER", "123.4")
                    Try
                        main.TempTool1ToolStripMenuItem.PerformClick()
@@ -225,7 +217,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub ShutterAnd12VMenuItemsDriveTheGpioLines()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        Dim gpio = Device(main).getFeatureControllerGPIO(0)
                                        main.OpenToolStripMenuItem2.PerformClick()
@@ -243,7 +235,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub EEPromWriteStoresTheSlot()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        Dim old = Device(main).getEEPromInfo(0, 15)
                                        main.Usb2k19ToolStripMenuItem.PerformClick()
@@ -260,7 +252,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub UsbProgrammerReadsSerialAndCoefficients()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        main.USBProgrammerToolStripMenuItem.PerformClick()
                                        Dim f = Ui.OpenForm(Of USBProgrammer)()
@@ -275,7 +267,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub ShutterCycleTestRunsTheCycles()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        main.ShutterCycleTestToolStripMenuItem.PerformClick()
                                        Dim f = Ui.OpenForm(Of ShutterTest)()
@@ -293,7 +285,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub PixelSpectrumPlotsCountsAgainstPixels()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        main.PixelSpectrumToolStripMenuItem.PerformClick()
                                        Dim f = Ui.OpenForm(Of PixelSpectrum)()
@@ -310,7 +302,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub Md5CalculatorHashesTheFile()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim input = Path.GetTempFileName()
                    Try
                        File.WriteAllText(input, "abc")
@@ -329,7 +321,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub MaintenanceModeShowsTheState()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    main.SystemEngineerMaintenanceModeToolStripMenuItem.PerformClick()
                    Dim f = Ui.OpenForm(Of Admin)()
                    Assert.Contains("Software mode: " & SoftwareMode, f.Label2.Text)
@@ -341,7 +333,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub FtirShortcutIsWrittenToTheDesktop()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim desktop = Path.Combine(Path.GetTempPath(), "pvx-desktop-" & Guid.NewGuid().ToString("N"))
                    Dim old = Environment.GetEnvironmentVariable("XDG_DESKTOP_DIR")
                    Directory.CreateDirectory(desktop)
@@ -363,7 +355,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub WrongLicenceKeyIsRefused()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim serial = Device(main).getSerialNumber(0)
                    Dim deviceIni = Ini("Tools/" & serial & ".ini")
                    Dim kept = File.ReadAllBytes(deviceIni)
@@ -387,7 +379,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub LicenceLookupIsRefusedByTheServer()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    If Ui.OpenForm(Of License)() Is Nothing Then main.InitializeSpectrometer(0)
                    Dim f = Ui.OpenForm(Of License)()
                    Ui.Messages.Clear()
@@ -403,7 +395,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub LibraryDownloadFetchesTheLibrary()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim OldMode = SoftwareMode
                    Dim target = Ini("TempQuavaLia.accdb")
                    Try
@@ -431,7 +423,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub BackgroundCheckFindsNewLibraryAndBlacklist()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim OldMode = SoftwareMode
                    Try
                        SoftwareMode = "Ram"
@@ -453,7 +445,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub SoftwareUpdateCheckWithoutConnectionSaysSo()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Dim OldProxy = WebRequest.DefaultWebProxy
                    Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
                    l.Start()
@@ -477,7 +469,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub AboutShowsVersionAndFolders()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    main.AboutPelvoVexToolStripMenuItem.PerformClick()
                    Dim f = Ui.OpenForm(Of About)()
                    Assert.Equal(App_Path(), f.ipath.Text)
@@ -490,7 +482,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub ExitClosesShutterAnd12VBeforeClosing()
         Ui.Run(Sub()
-                   Dim main = Start()
+                   Dim main = Ui.StartProgram()
                    Connected(main, Sub()
                                        Dim gpio = Device(main).getFeatureControllerGPIO(0)
                                        OpenShutter(0)
