@@ -1,0 +1,1 @@
+-- Library content of QuavaLia.accdb, read after schema.sql by database.targets.

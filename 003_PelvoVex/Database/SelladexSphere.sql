@@ -1,0 +1,1 @@
+-- Library content of SelladexSphere.accdb, read after schema.sql by database.targets.
