@@ -9,4 +9,7 @@ server=$!
 trap 'kill $server' EXIT
 export MONO_IOMAP=all http_proxy=http://127.0.0.1:8765 no_proxy=127.0.0.1,localhost
 cd $app
+# Library Composition saves its pictures in the fixed folder C:/QuavaLiaSpectrumFiles/532/images/ (SpectrumAdmin.vb);
+# under Mono that is a folder named "C:" below the working directory.
+mkdir -p "C:/QuavaLiaSpectrumFiles/532/images"
 if [ -n "$DISPLAY" ]; then mono PelvoVex.exe "$@"; else xvfb-run -a -s "-screen 0 1600x1000x24" mono PelvoVex.exe "$@"; fi

@@ -66,6 +66,8 @@ Public Class License
             End If
             ArrIndex = ArrIndex + 1
         Loop While Not (responseData Is Nothing)
+        sr.Close()
+        res.Close()
         ' Only the first response line is used; the server answers "0" there when it holds no key
         ' for this serial.
         Dim FoundKey As String = SaveData(0)

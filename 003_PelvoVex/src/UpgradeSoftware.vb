@@ -74,6 +74,7 @@ Public Class UpgradeSoftware
                 End If
                 i += 1
             Loop
+            sr.Close()
 
             TestVer = out(0)
             strVersion32 = out(1)

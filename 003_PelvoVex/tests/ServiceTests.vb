@@ -382,11 +382,26 @@ Public Class ServiceTests
                    Dim main = Ui.StartProgram()
                    If Ui.OpenForm(Of License)() Is Nothing Then main.InitializeSpectrometer(0)
                    Dim f = Ui.OpenForm(Of License)()
-                   Ui.Messages.Clear()
-                   f.Button2.PerformClick()
-                   Ui.Wait(300)
-                   Assert.Contains("No license key found.", Ui.Messages)
-                   Assert.False(f.PanelSuccess.Visible)
+                   For search = 1 To 2
+                       Ui.Messages.Clear()
+                       f.Button2.PerformClick()
+                       Ui.Wait(300)
+                       Assert.Contains("No license key found.", Ui.Messages)
+                       Assert.False(f.PanelSuccess.Visible)
+                   Next
+                   ' A response left open keeps one of the two connections to the server; the update check
+                   ' then waits out its timeout and ends in a WebException. (Under the test runner the check
+                   ' goes on to its CInt of Application.ProductVersion, the runner's "2.9.3+...", which fails.)
+                   Dim thrown As Exception = Nothing
+                   Dim handler As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown = e.Exception
+                   AddHandler Application.ThreadException, handler
+                   Try
+                       main.CheckForSoftwareUpdatesToolStripMenuItem.PerformClick()
+                   Finally
+                       RemoveHandler Application.ThreadException, handler
+                   End Try
+                   Assert.IsNotType(Of WebException)(thrown)
+                   Ui.OpenForm(Of UpgradeSoftware)()?.Close()
                End Sub)
     End Sub
 
