@@ -374,6 +374,7 @@ INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (1001, 'Diamond', 1
 INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (1002, 'Beryl', 1000, -1);
 INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (1003, 'Topaz', 1000, -1);
 INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (1004, 'Tourmaline', 1000, -1);
+INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (1005, 'Jadeite', 1000, -1);
 
 -- FTIR and UV-Vis-NIR applications: Go on the Library tab runs the Scan Sub named by SubRoutine.
 INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (101, 'Pure IaA and IaB nitrogen spectra', 5, 'FTIR_Dia_PureIaAandB', 1, -1);
@@ -418,6 +419,8 @@ INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine,
 INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (1001, 'Natural diamond, pink, natural color', 3, 'ABS_Diamond_PinkNat', 40, -1);
 INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (1002, 'Natural aquamarine, light blue', 3, 'ABS_Aqua', 41, -1);
 INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (1002, 'Natural emerald, Colombia', 3, 'ABS_ColombianEmerald', 42, -1);
+INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (1001, 'Natural diamond, cape series', 3, 'ABS_Diamond_N3', 43, -1);
+INSERT INTO DBID_Applications (DB, ApplicationName, ReqSpectrumType, SubRoutine, SortOrder, Published) VALUES (1005, 'Jadeite, green, natural color', 3, 'ABS_Jadeite', 44, -1);
 
 INSERT INTO RamanGemTypes (id, TypeClassification, Description, ShowOrder) VALUES (1, 'Natural', 'Natural', 1);
 INSERT INTO RamanGemTypes (id, TypeClassification, Description, ShowOrder) VALUES (2, 'Synthetic', 'Synthetic', 2);
