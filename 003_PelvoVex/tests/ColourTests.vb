@@ -71,8 +71,9 @@ Public Class ColourTests
     End Sub
 
     ''' <summary>
-    ''' J57: a new master set is made and saved in DiaColorMasterSets/DiaColorMasterSet, two master stones get
-    ''' their spectra imported from the graph, and DiaColor grades the spectrum in the graph between them.
+    ''' J57: a new master set is made and saved in DiaColorMasterSets/DiaColorMasterSet; two stones of the master set
+    ''' the library ships (E to K) get their spectra imported from the graph, and DiaColor grades the spectrum in the
+    ''' graph between them.
     ''' </summary>
     <Fact>
     Public Sub DiamondColourGradingAgainstAMasterSet()
@@ -80,7 +81,7 @@ Public Class ColourTests
                    Dim main = Ui.StartProgram()
                    Dim oldDb = Module1.DiaColorDatabase
                    Dim db = IO.Path.Combine(IO.Path.GetTempPath(), "pv-diacolor-" & Guid.NewGuid().ToString("N") & ".accdb")
-                   IO.File.Copy(IO.Path.Combine(Module1.App_Path(), "QuavaLia.accdb"), db)
+                   IO.File.Copy(IO.Path.Combine(Module1.App_Path(), "SelladexSphere.accdb"), db)
                    Module1.DiaColorDatabase = db
                    Try
                        main.DiamondColorGradingToolStripMenuItem2.PerformClick()
@@ -89,53 +90,37 @@ Public Class ColourTests
                        Ui.Wait(300)
                        Forms.DiaColorMasterSets.btnNew.PerformClick()
                        Ui.Wait(300)
-                       Dim editor = Forms.DiaColorMasterSet
-                       Dim setId = CInt(editor.txtMasterSetID.Text)
-                       editor.txtMasterSetName.Text = "Test masters"
-                       editor.NumericUpDownTrimMin.Value = 400
-                       editor.NumericUpDownTrimMax.Value = 450
-                       editor.NumericUpDownNormMin.Value = 700
-                       editor.NumericUpDownNormMax.Value = 750
-                       editor.CheckBoxVisible.Checked = True
-                       editor.Button1.PerformClick()
+                       Forms.DiaColorMasterSet.txtMasterSetName.Text = "Test masters"
+                       Forms.DiaColorMasterSet.Button1.PerformClick()
                        Ui.Wait(300)
+                       Dim sets = Forms.DiaColorMasterSets
+                       Dim names = sets.MasterSetListGrid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToList()
+                       Assert.Contains("Test masters", names)
 
-                       ' The program has no button that adds master stones; they are rows of MSStones.
-                       Dim cn As New ADODB.Connection
-                       cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & db & ";"
-                       cn.Open()
-                       Dim com As New ADODB.Command
-                       com.ActiveConnection = cn
-                       com.CommandText = "INSERT INTO MSStones (SetID, ShowOrder, Stone, Position, Weight) VALUES (?, ?, ?, ?, ?)"
-                       com.Execute(, New Object() {setId, 1, "E", "1", 0.5})
-                       com.Execute(, New Object() {setId, 2, "H", "2", 0.6})
-                       cn.Close()
-
-                       For row = 0 To 1
-                           Dim level = If(row = 0, 0.1, 0.5)
-                           Dim sets = Forms.DiaColorMasterSets
-                           sets.MasterSetListGrid.CurrentCell = sets.MasterSetListGrid.Rows(sets.MasterSetListGrid.Rows.Count - 1).Cells(1)
+                       ' Stones E (row 0) and H (row 3); the set's ranges are trim 380-725 and normalise 695-705 nm.
+                       For Each stone In {(0, 0.1), (3, 0.5)}
+                           sets.MasterSetListGrid.CurrentCell = sets.MasterSetListGrid.Rows(names.IndexOf("Master set E-K")).Cells(1)
                            sets.btnEdit.PerformClick()
                            Ui.Wait(300)
-                           editor = Forms.DiaColorMasterSet
-                           Assert.Equal("Test masters", editor.txtMasterSetName.Text)
-                           Assert.Equal(2, editor.MasterStoneList.Rows.Count)
-                           editor.MasterStoneList.CurrentCell = editor.MasterStoneList.Rows(row).Cells(1)
-                           ShowSpectrum(main, 3, 380, 800, 5, Function(x) If(x <= 460, level, 0.05))
+                           Dim editor = Forms.DiaColorMasterSet
+                           Assert.Equal(7, editor.MasterStoneList.Rows.Count)
+                           editor.MasterStoneList.CurrentCell = editor.MasterStoneList.Rows(stone.Item1).Cells(1)
+                           ShowSpectrum(main, 3, 380, 800, 5, Function(x) If(x <= 460, stone.Item2, 0.05))
                            editor.Button2.PerformClick()
                            editor.Button6.PerformClick()
                            Ui.Wait(200)
                        Next
-                       Forms.DiaColorMasterSets.Button6.PerformClick()
+                       sets.Button6.PerformClick()
                        Ui.Wait(300)
 
                        Dim grading = Forms.DiaColor
-                       Assert.Equal("Test masters", grading.ComboBoxMasterSet.Text)
-                       Assert.Equal(2, grading.ListView1.Items.Count)
-                       Assert.Equal("0.0500", grading.ListView1.Items(0).SubItems(3).Text)
+                       grading.ComboBoxMasterSet.SelectedItem = "Master set E-K"
+                       Assert.Equal(7, grading.ListView1.Items.Count)
+                       Assert.Equal("0.0121", grading.ListView1.Items(0).SubItems(3).Text)
+                       Assert.Equal("no spectrum", grading.ListView1.Items(1).SubItems(3).Text)
                        ShowSpectrum(main, 3, 380, 800, 5, Function(x) If(x <= 460, 0.2, 0.05))
                        grading.Button1.PerformClick()
-                       Assert.Contains("Color value 0.1500", grading.LabelResult.Text)
+                       Assert.Contains("Color value 0.0364", grading.LabelResult.Text)
                        Assert.Contains("Grade: E (between E and H)", grading.LabelResult.Text)
                        grading.Close()
                    Finally

@@ -293,16 +293,16 @@ Public Class FtirTests
     End Sub
 
     ''' <summary>
-    ''' Adds to the FTIR library (or takes out of it) a test sub-library of the given name (group 100, DBID 950)
-    ''' and a filler substance with its three C-H stretching peaks; taking out also removes the library spectra a
-    ''' test put in that sub-library. The SQL takes its values as parameters.
+    ''' Adds to the FTIR library (or takes out of it) a test sub-library of the given name (group 100, DBID 950);
+    ''' taking out also removes the library spectra a test put in that sub-library. The SQL takes its values as
+    ''' parameters.
     ''' </summary>
     Private Shared Sub SetLibraryRows(add As String, remove As String)
         Dim con As New ADODB.Connection
         con.ConnectionString = "Data Source=" & App_Path() & "/SelladexFtir.accdb"
         con.Open()
         Dim cmd As New ADODB.Command With {.ActiveConnection = con}
-        For Each statement In {"DELETE FROM DBID WHERE DBID = ?", "DELETE FROM Polymers WHERE ID = ?", "DELETE FROM PolymersPeakList WHERE ID = ?",
+        For Each statement In {"DELETE FROM DBID WHERE DBID = ?",
                                "DELETE FROM RamanSearchDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
                                "DELETE FROM RamanDataBS WHERE SpectrumID IN (SELECT id FROM RamanSpectras WHERE DBID = ?)",
                                "DELETE FROM RamanSpectras WHERE DBID = ?"}
@@ -312,19 +312,14 @@ Public Class FtirTests
         If add IsNot Nothing Then
             cmd.CommandText = "INSERT INTO DBID (DBID, DBIDName, [Group], Published) VALUES (?, ?, 100, -1)"
             cmd.Execute(, New Object() {950, add})
-            cmd.CommandText = "INSERT INTO Polymers (ID, Substance, Origin, Type) VALUES (?, ?, ?, ?)"
-            cmd.Execute(, New Object() {950, "Test resin", "Synthetic", "Epoxy"})
-            cmd.CommandText = "INSERT INTO PolymersPeakList (ID, Peak) VALUES (?, ?)"
-            For Each peak In {2870, 2930, 2965}
-                cmd.Execute(, New Object() {950, peak})
-            Next
         End If
         con.Close()
     End Sub
 
     ''' <summary>
     ''' J59: with the Emerald sub-library chosen, the panel's Emerald Clarity Enhancement Analysis on the absorbance
-    ''' of an emerald filled with a resin (C-H bands at 2870, 2930, 2965 cm-1): EmeOil lists the resin and reports
+    ''' of an emerald filled with a resin (C-H bands at 2870, 2930, 2965 cm-1): EmeOil lists the library's epoxy
+    ''' resin first and reports
     ''' a significant enhancement; on an untreated emerald (water and CO2 bands only) it reports none.
     ''' </summary>
     <Fact>
@@ -336,7 +331,7 @@ Public Class FtirTests
                        main.Button6.PerformClick()
                        Dim report = Ui.OpenForm(Of EmeOil)()
                        Assert.NotNull(report)
-                       Assert.Equal("Test resin", report.ListView1.Items(0).SubItems(2).Text)
+                       Assert.Equal("Epoxy resin", report.ListView1.Items(0).SubItems(2).Text)
                        Assert.Equal("Detected", report.LabelR2.Text)
                        Assert.Equal("Significant", report.LabelR3.Text)
                        report.Close()
@@ -347,7 +342,7 @@ Public Class FtirTests
                        Assert.Equal("Not detected", report.LabelR2.Text)
                        Assert.Equal("None", report.LabelR3.Text)
                        report.Close()
-                   End Sub, "Test FTIR")
+                   End Sub)
     End Sub
 
     ''' <summary>
@@ -388,25 +383,14 @@ Public Class FtirTests
 
     ''' <summary>
     ''' J60: in Raman mode, Special App › Emerald PL on an opened emerald photoluminescence spectrum (the chromium
-    ''' R lines at 4102 and 4166 cm-1 Raman shift from 532 nm): the reference spectrum of the application (put in
-    ''' the library by the test, with parameters) is drawn beside it as a coloured snapshot and the R lines are
-    ''' marked.
+    ''' R lines at 4102 and 4166 cm-1 Raman shift from 532 nm): the reference spectrum of the application (as the
+    ''' library ships it) is drawn beside it as a coloured snapshot and the R lines are marked.
     ''' </summary>
     <Fact>
     Public Sub EmeraldPhotoluminescenceOverlaysTheReference()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
                    Assert.Equal("Ram", Module1.SoftwareMode)
-                   Dim con As New ADODB.Connection
-                   con.ConnectionString = "Data Source=" & App_Path() & "/QuavaLia.accdb"
-                   con.Open()
-                   Dim cmd As New ADODB.Command With {.ActiveConnection = con}
-                   cmd.CommandText = "INSERT INTO ApplicationSpectra (ID, ApplicationID, Color, DisplayOrder, Offset, Annotation) VALUES (?, 1, '#00FF00', 1, 0, ?)"
-                   cmd.Execute(, New Object() {9160, "Natural emerald"})
-                   cmd.CommandText = "INSERT INTO ApplicationData (ApplicationSpectraID, WaveNumber, [Count]) VALUES (?, ?, ?)"
-                   For w = 4050 To 4300 Step 5
-                       cmd.Execute(, New Object() {9160, w, 50 + Band(w, 4102, 8, 500)})
-                   Next
                    Dim dir = IO.Path.GetTempPath()
                    File.WriteAllText(IO.Path.Combine(dir, "ftirtest-emerald-pl.txt"), "##NAMES=Test emerald" & vbCrLf & "# LaserWavelengthCalibration=532" & vbCrLf &
                        String.Join("", Enumerable.Range(3900, 501).Select(Function(w) w & "," & (100 + Band(w, 4102, 8, 1000) + Band(w, 4166, 8, 700)).ToString(Globalization.CultureInfo.InvariantCulture) & vbCrLf)) & "#EOF" & vbCrLf)
@@ -416,7 +400,7 @@ Public Class FtirTests
                        main.EmeraldPhotolumToolStripMenuItem.PerformClick()
                        Assert.Equal(plots + 1, main.ScatterGraph1.Plots.Count)
                        Dim reference = main.ScatterGraph1.Plots(plots)
-                       Assert.Equal(51, reference.HistoryCount)
+                       Assert.Equal(251, reference.HistoryCount)
                        Assert.Equal(System.Drawing.Color.FromArgb(0, 255, 0).ToArgb(), reference.LineColor.ToArgb())
                        Assert.Equal("Natural emerald", CStr(Module1.CustomSnapShots(plots, 2)))
                        Dim marks = main.ScatterGraph1.Annotations.OfType(Of NationalInstruments.UI.XYPointAnnotation)().Where(Function(a) (CStr(a.Tag) & "").StartsWith("PeakFind")).Select(Function(a) a.XPosition).ToList()
@@ -424,11 +408,6 @@ Public Class FtirTests
                        Assert.Contains(marks, Function(x) Math.Abs(x - 4166) < 3)
                    Finally
                        main.ClearAllSpectraToolStripMenuItem1.PerformClick()
-                       For Each statement In {"DELETE FROM ApplicationData WHERE ApplicationSpectraID = ?", "DELETE FROM ApplicationSpectra WHERE ID = ?"}
-                           cmd.CommandText = statement
-                           cmd.Execute(, New Object() {9160})
-                       Next
-                       con.Close()
                    End Try
                End Sub)
     End Sub
