@@ -453,4 +453,32 @@ Public Class FtirTests
                    End Sub)
     End Sub
 
+    ''' <summary>
+    ''' An application that draws its marks on a reference spectrum of the library (the CVD diamond's, spectrum 466,
+    ''' which the FTIR library ships): Go draws the reference over 400-7000 cm-1 and puts each mark on one of its points.
+    ''' </summary>
+    <Fact>
+    Public Sub ReferenceApplicationMarksTheReference()
+        OnTheBench(Sub(main)
+                       main.ComboBoxDRIFT.SelectedItem = "Diamond - Colorless to near colorless"
+                       main.ComboBoxFTIRApplication.SelectedItem = "Synthetic (CVD) diamond, Gemesis"
+                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0))
+                       main.TabControl1.SelectTab(main.TabPage3)
+                       main.ButtonFTIRApplication.PerformClick()
+                       Dim last = main.ScatterGraph1.Plots.Count - 1
+                       Assert.Equal("Ref: Synthetic (CVD) diamond, colorless, Gemesis", CStr(Module1.CustomSnapShots(last, 2)))
+                       Dim xs = CType(main.ScatterGraph1.Plots(last).GetXData(), Double())
+                       Dim ys = CType(main.ScatterGraph1.Plots(last).GetYData(), Double())
+                       Assert.Equal(6601, xs.Length)
+                       Dim marks = main.ScatterGraph1.Annotations.OfType(Of NationalInstruments.UI.XYPointAnnotation)().Where(Function(a) CStr(a.Tag) & "" = "FTIRApplication1").ToList()
+                       Assert.Equal(8, marks.Count)
+                       For Each mark In marks
+                           Dim i = Array.IndexOf(xs, mark.XPosition)
+                           Assert.True(i >= 0, "mark at " & mark.XPosition)
+                           Assert.Equal(ys(i), mark.YPosition)
+                       Next
+                       Assert.Empty(Ui.Messages)
+                   End Sub)
+    End Sub
+
 End Class
