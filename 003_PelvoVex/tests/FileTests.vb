@@ -304,28 +304,26 @@ Public Class FileTests
                End Sub)
     End Sub
 
-    ' J45: Admin > Make Image for website saves the graph in the images folder of My Spectra.
+    ' J45: Admin > Make Image for website saves the graph in the images folder of My Spectra, which is the
+    ' program folder's MySpectra as the start leaves it for a new user.
     <Fact>
     Public Sub WebsiteImageIsSavedInTheImagesFolder()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
                    Dim dir = Ui.NewFolder()
                    MagiFile(dir, "ruby01.txt")
-                   Directory.CreateDirectory(Path.Combine(dir, "images"))
                    main.OpenFile(dir, "ruby01.txt")
-                   Dim old = Module1.MySpectraFolder
                    Dim colour = main.ScatterGraph1.BackColor
+                   Dim png = Path.Combine(App_Path(), "MySpectra", "images", "BS" & main.LinkLabel1.Text & ".png")
                    Try
-                       ' Joined with a backslash, as the default settings join the program folder and MySpectra.
-                       Module1.MySpectraFolder = Path.GetDirectoryName(dir) & "\" & Path.GetFileName(dir)
                        main.MakeImageForWebsiteToolStripMenuItem.PerformClick()
+                       Using image = New Bitmap(png)
+                           Assert.Equal(main.ScatterGraph1.Size, image.Size)
+                           Assert.Equal(Color.WhiteSmoke.ToArgb(), image.GetPixel(2, 2).ToArgb())
+                       End Using
                    Finally
-                       Module1.MySpectraFolder = old
+                       If File.Exists(png) Then File.Delete(png)
                    End Try
-                   Using image = New Bitmap(Path.Combine(dir, "images", "BS" & main.LinkLabel1.Text & ".png"))
-                       Assert.Equal(main.ScatterGraph1.Size, image.Size)
-                       Assert.Equal(Color.WhiteSmoke.ToArgb(), image.GetPixel(2, 2).ToArgb())
-                   End Using
                    Assert.Equal(colour, main.ScatterGraph1.BackColor)
                End Sub)
     End Sub

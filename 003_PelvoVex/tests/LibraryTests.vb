@@ -377,16 +377,16 @@ Public Class LibraryTests
     ''' <summary>
     ''' J32: Admin › Library Composition › Add New stores the spectrum in the graph as a new library entry with its
     ''' points. The entry is made as the library manager's import makes one (a published entry with its file in the
-    ''' spectra folder and its search points), so the Raman list shows it and the search finds it.
+    ''' spectra folder and its search points), so the Raman list shows it and the search finds it. The spectra folder
+    ''' is the one the start leaves for a new user, the program folder's MySpectra.
     ''' </summary>
     <Fact>
     Public Sub AddTheSpectrumInTheGraph()
         Ui.Run(Sub()
                    Dim main = Ui.StartProgram()
-                   Dim savedFolder = MySpectraFolder
+                   Dim saved As String = Nothing
                    Try
                        Dim dir = OpenReferenceLibrary()
-                       MySpectraFolder = dir
                        ' A spectrum as the program saves a Raman measurement, with its laser and boxcar lines.
                        Dim spinel = WriteSpectrum(dir, "spinel.txt", "Spinel", 200, 1200, 2, 405, 1000, 766, 300)
                        File.WriteAllText(spinel, File.ReadAllText(spinel).Replace("# Averages=2", "# Averages=2" & vbCrLf & "# LaserWavelengthCalibration=532" & vbCrLf & "# BoxCar=1"))
@@ -396,10 +396,11 @@ Public Class LibraryTests
                        add.TextBoxGem.Text = "Spinel"
                        add.Button1.PerformClick()
                        Dim id = IdOf("Spinel")
+                       saved = Path.Combine(App_Path(), "MySpectra", "Spectrum" & id & ".txt")
                        Assert.Equal(501, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & id, "n")))
                        Assert.Equal(0, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "DBID")))
-                       Assert.Equal(dir & "\Spectrum" & id & ".txt", Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Spectra2File"))
-                       Assert.True(IO.File.Exists(Path.Combine(dir, "Spectrum" & id & ".txt")))
+                       Assert.Equal(App_Path() & "\MySpectra\Spectrum" & id & ".txt", Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Spectra2File"))
+                       Assert.True(IO.File.Exists(saved))
                        Assert.Equal(-1, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "Published")))
                        Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & id, "n")) > 900)
                        Assert.Equal(4, main.DataGridView1.RowCount)
@@ -409,7 +410,7 @@ Public Class LibraryTests
                        ready.Stop()
                        Assert.Equal(id, CInt(main.DataGridView1.Rows(0).Cells(0).Value))
                    Finally
-                       MySpectraFolder = savedFolder
+                       If saved IsNot Nothing AndAlso File.Exists(saved) Then File.Delete(saved)
                        UseShippedLibrary()
                    End Try
                End Sub)
