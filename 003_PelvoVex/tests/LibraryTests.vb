@@ -410,7 +410,7 @@ Public Class LibraryTests
                        ready.Stop()
                        Assert.Equal(id, CInt(main.DataGridView1.Rows(0).Cells(0).Value))
                    Finally
-                       If saved IsNot Nothing AndAlso File.Exists(saved) Then File.Delete(saved)
+                       If File.Exists(saved) Then File.Delete(saved)
                        UseShippedLibrary()
                    End Try
                End Sub)
