@@ -12,4 +12,4 @@ cd $app
 # Library Composition saves its pictures in the fixed folder C:/QuavaLiaSpectrumFiles/532/images/ (SpectrumAdmin.vb);
 # under Mono that is a folder named "C:" below the working directory.
 mkdir -p "C:/QuavaLiaSpectrumFiles/532/images"
-if [ -n "$DISPLAY" ]; then mono PelvoVex.exe "$@"; else xvfb-run -a -s "-screen 0 1600x1000x24" mono PelvoVex.exe "$@"; fi
+if [ -n "$DISPLAY" ]; then mono PelvoVex.exe "$@"; else xvfb-run -a -s "-screen 0 1600x1000x24 -noreset" mono PelvoVex.exe "$@"; fi

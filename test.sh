@@ -17,11 +17,13 @@ xvfb-run -a dotnet test PelvoVex.sln --no-build 2>&1 | tee "$log"
 # The program's tests run in xunit's console runner beside PelvoVex.exe, whose folder is the program's own;
 # each test class in a program of its own, as the program keeps its state in one process.
 # Mono may fail in finalizers as the runner exits, so each runner's summary decides.
+# Xvfb runs with -noreset: the program's process disconnects and connects again at once, and a connection
+# made while Xvfb resets after its last client left fails with "Could not open display".
 app=003_PelvoVex/src/bin/Debug
 classes=$(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' 003_PelvoVex/tests/*.vb)
 one=$(mktemp)
 for c in $classes; do
-  (cd $app && timeout 1200 xvfb-run -a mono xunit.console.exe PelvoVex.Tests.dll -noappdomain -parallel none -class PelvoVex.Tests.$c) > "$one" 2>&1 || true
+  (cd $app && timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono xunit.console.exe PelvoVex.Tests.dll -noappdomain -parallel none -class PelvoVex.Tests.$c) > "$one" 2>&1 || true
   cat "$one" | tee -a "$log"
   grep -q "PelvoVex.Tests  Total:" "$one" || echo "PelvoVex.Tests  Total: 1, Errors: 1, Failed: 0 ($c did not finish)" | tee -a "$log"
 done
