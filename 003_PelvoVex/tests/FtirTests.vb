@@ -319,8 +319,8 @@ Public Class FtirTests
     ''' <summary>
     ''' J59: with the Emerald sub-library chosen, the panel's Emerald Clarity Enhancement Analysis on the absorbance
     ''' of an emerald filled with a resin (C-H bands at 2870, 2930, 2965 cm-1): EmeOil lists the library's epoxy
-    ''' resin first and reports
-    ''' a significant enhancement; on an untreated emerald (water and CO2 bands only) it reports none.
+    ''' resin first and reports a significant enhancement; on an untreated emerald (water and CO2 bands only) it
+    ''' reports none.
     ''' </summary>
     <Fact>
     Public Sub EmeraldOilAnalysisFindsTheResin()
