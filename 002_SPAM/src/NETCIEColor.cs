@@ -148,7 +148,11 @@ namespace SPAM {
 			if (disposing)
 			{
 				// Runs only when disposing explicitly.
-				Delete_CIEColor(_pCIEColor);
+				if (_pCIEColor != null)
+				{
+					Delete_CIEColor(_pCIEColor);
+					_pCIEColor = null;
+				}
 			}
 		}
 	}

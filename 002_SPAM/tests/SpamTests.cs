@@ -110,6 +110,8 @@ public class ColourTests
         double F(string n) => (double)typeof(CIEColor).GetField(n, BindingFlags.NonPublic | BindingFlags.Instance).GetValue(c);
         Assert.Equal(95.047, F("Xn"), 0.05);
         Assert.Equal(108.883, F("Zn"), 0.05);
+        xyz.Dispose();
+        xyz.Dispose();                                   // a second Dispose frees nothing
     }
 
     [Fact]
