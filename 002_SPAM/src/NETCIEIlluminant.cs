@@ -90,6 +90,7 @@ namespace SPAM {
 			{
 				// Reached only from Dispose(). The finalizer path releases nothing.
 				Delete_CIEIlluminant(_pCIEIlluminant);
+				_pCIEIlluminant = null;
 			}
 		}
 	}
