@@ -100,10 +100,11 @@ namespace SPAM {
 		// other objects. Only unmanaged resources can be disposed.
 		unsafe protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
 		{
-			if (disposing)
+			if (disposing && _pCIEObserver != null)
 			{
 				// Native teardown happens only on explicit disposal.
 				Delete_CIEObserver(_pCIEObserver);
+				_pCIEObserver = null;
 			}
 		}
 	}
