@@ -100,7 +100,9 @@ namespace SPAM {
 			if (disposing)
 			{
 				// Only the disposing path frees the native sample.
-				Delete_CIETestColorSample(_pCIETestColorSample);
+				if (_pCIETestColorSample != null)
+					Delete_CIETestColorSample(_pCIETestColorSample);
+				_pCIETestColorSample = null;
 			}
 		}
 	}
