@@ -92,6 +92,7 @@ namespace SPAM {
 			{
 				// Called only for explicit disposal, not during finalization.
 				Delete_ColorSpaceValue(_pColorSpaceValue);
+				_pColorSpaceValue = null;
 			}
 		}
 	}
