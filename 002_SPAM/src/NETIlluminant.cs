@@ -101,7 +101,11 @@ namespace SPAM {
 			{
 				// Finalization does not reach this, so undisposed instances keep their native
 				// memory.
-				Delete_Illuminant(_pIlluminant);
+				if (_pIlluminant != null)
+				{
+					Delete_Illuminant(_pIlluminant);
+					_pIlluminant = null;
+				}
 			}
 		}
 	}
