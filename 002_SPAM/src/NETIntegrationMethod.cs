@@ -107,7 +107,9 @@ namespace SPAM {
 			if (disposing)
 			{
 				// Freed only on explicit Dispose; the finalizer path does nothing.
-				Delete_IntegrationMethod(_pIntegrationMethod);
+				if (_pIntegrationMethod != null)
+					Delete_IntegrationMethod(_pIntegrationMethod);
+				_pIntegrationMethod = null;
 			}
 		}
 	}
