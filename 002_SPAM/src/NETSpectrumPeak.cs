@@ -176,10 +176,11 @@ namespace SPAM {
 		// other objects. Only unmanaged resources can be disposed.
 		unsafe protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
 		{
-			if (disposing)
+			if (disposing && _pSpectrumPeak != null)
 			{
 				// Frees the native peak only when disposing explicitly.
 				Delete_SpectrumPeak(_pSpectrumPeak);
+				_pSpectrumPeak = null;
 			}
 		}
 	}
