@@ -135,7 +135,9 @@ namespace SPAM {
 			if (disposing)
 			{
 				// Only explicit disposal frees the native colour.
-				Delete_XYZColor(_pXYZColor);
+				if (_pXYZColor != null)
+					Delete_XYZColor(_pXYZColor);
+				_pXYZColor = null;
 			}
 		}
 	}
