@@ -10,6 +10,7 @@ namespace PrineRia
 			// A null string yields a zero pointer, which is passed on to aus unchanged.
 			IntPtr intPtr = Marshal.StringToHGlobalAnsi(managedString);
 			Module1.aus(jstring, (sbyte*)intPtr.ToPointer());
+			Marshal.FreeHGlobal(intPtr);
 		}
 	}
 }
