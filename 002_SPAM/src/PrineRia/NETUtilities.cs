@@ -16,6 +16,7 @@ namespace PrineRia
 			IntPtr ptr;
 			ptr = Marshal.StringToHGlobalAnsi(managedString);
 			convertMarshalToJstring(jstring, (SByte*)ptr.ToPointer());
+			Marshal.FreeHGlobal(ptr);
 		}
 	}
 }
