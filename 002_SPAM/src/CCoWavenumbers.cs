@@ -96,6 +96,7 @@ namespace SPAM {
 			{
 				// Frees the native object only on an explicit Dispose. Finalization frees nothing.
 				Delete_Wavenumbers(_pWavenumbers);
+				_pWavenumbers = null;
 			}
 		}
 	}
