@@ -2,7 +2,7 @@ Imports System.IO
 Imports PelvoVex
 
 ''' <summary>
-''' Processing and analysis jobs on the spectrum in the graph (issue 14): each test opens a generated
+''' Processing and analysis jobs on the spectrum in the graph: each test opens a generated
 ''' spectrum through the program's own File › Open routine and runs the job as the menu runs it.
 ''' </summary>
 Public Class ProcessingTests
