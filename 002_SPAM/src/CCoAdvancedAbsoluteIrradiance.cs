@@ -8,7 +8,7 @@ namespace SPAM
 
 		/// <summary>
 		/// The wrapper builds its own native object, freeing the memory if construction throws. The
-		/// caller's pointer only goes to aae.
+		/// caller's pointer only goes to AdvancedAbsoluteIrradiance_MakeReference.
 		/// </summary>
 		public unsafe CCoAdvancedAbsoluteIrradiance(AdvancedAbsoluteIrradiance* pUnmanagedAdvancedAbsoluteIrradiance)
 		{
@@ -18,7 +18,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.aaf(memory) : null;
+				ptr = (memory != null) ? Module1.Make_AdvancedAbsoluteIrradiance(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -29,7 +29,7 @@ namespace SPAM
 				}
 			}
 			this._pAdvancedAbsoluteIrradiance = ptr;
-			Module1.aae(ptr, pUnmanagedAdvancedAbsoluteIrradiance);
+			Module1.AdvancedAbsoluteIrradiance_MakeReference(ptr, pUnmanagedAdvancedAbsoluteIrradiance);
 		}
 
 		public unsafe CCoAdvancedAbsoluteIrradiance()
@@ -39,7 +39,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.aaf(memory) : null;
+				ptr = (memory != null) ? Module1.Make_AdvancedAbsoluteIrradiance(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -59,7 +59,7 @@ namespace SPAM
 
 		public unsafe void allocateBuffers(int numberOfPixels)
 		{
-			Module1.aad(this._pAdvancedAbsoluteIrradiance, numberOfPixels);
+			Module1.AdvancedAbsoluteIrradiance_AllocateBuffers(this._pAdvancedAbsoluteIrradiance, numberOfPixels);
 		}
 
 		/// <summary>
@@ -68,7 +68,7 @@ namespace SPAM
 		/// </summary>
 		public unsafe void setBufferElements(int index, double darkPixel, double samplePixel, double wavelengthPixel, double calibrationPixel)
 		{
-			Module1.aac(this._pAdvancedAbsoluteIrradiance, index, darkPixel, samplePixel, wavelengthPixel, calibrationPixel);
+			Module1.AdvancedAbsoluteIrradiance_SetBufferElements(this._pAdvancedAbsoluteIrradiance, index, darkPixel, samplePixel, wavelengthPixel, calibrationPixel);
 		}
 
 		public void Dispose()

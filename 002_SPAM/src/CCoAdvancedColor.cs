@@ -13,7 +13,7 @@ namespace SPAM {
             bool constructed = false;
             try {
                 // Leaves the pointer null if allocation returned null.
-                _pAdvancedColor = (memory != null) ? Module1.aan( memory ) : null;
+                _pAdvancedColor = (memory != null) ? Module1.Make_AdvancedColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies the caller's object into storage owned here; the source stays the caller's.
-            Module1.aam( _pAdvancedColor, pUnmanagedAdvancedColor ); 
+            Module1.AdvancedColor_MakeReference( _pAdvancedColor, pUnmanagedAdvancedColor ); 
         }
 
         public unsafe CCoAdvancedColor()
@@ -30,7 +30,7 @@ namespace SPAM {
             AdvancedColor* memory = (AdvancedColor*)Module1.@new( 0x458 );
             bool constructed = false;
             try {
-                _pAdvancedColor = (memory != null) ? Module1.aan( memory ) : null;
+                _pAdvancedColor = (memory != null) ? Module1.Make_AdvancedColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -50,7 +50,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void allocateBuffers( int numberOfPixels )
         {
-            Module1.aal( _pAdvancedColor, numberOfPixels );
+            Module1.AdvancedColor_AllocateBuffers( _pAdvancedColor, numberOfPixels );
             return;
         }
 
@@ -59,7 +59,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void setBufferElements( int index, double energyWavelengthPixel, double energySpectrumPixel)
         {
-            Module1.aak( _pAdvancedColor, index, energyWavelengthPixel, energySpectrumPixel );
+            Module1.AdvancedColor_SetBufferElements( _pAdvancedColor, index, energyWavelengthPixel, energySpectrumPixel );
             return;
         }
 

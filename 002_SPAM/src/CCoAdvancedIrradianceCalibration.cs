@@ -12,7 +12,7 @@ namespace SPAM {
             AdvancedIrradianceCalibration* memory = (AdvancedIrradianceCalibration*)Module1.@new( 0x458 );
             bool constructed = false;
             try {
-                _pAdvancedIrradianceCalibration = (memory != null) ? Module1.aat( memory ) : null;
+                _pAdvancedIrradianceCalibration = (memory != null) ? Module1.Make_AdvancedIrradianceCalibration( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies from the caller's object; this wrapper owns only its own copy.
-            Module1.aas( _pAdvancedIrradianceCalibration, pUnmanagedAdvancedIrradianceCalibration ); 
+            Module1.AdvancedIrradianceCalibration_MakeReference( _pAdvancedIrradianceCalibration, pUnmanagedAdvancedIrradianceCalibration ); 
         }
 
         public unsafe CCoAdvancedIrradianceCalibration()
@@ -30,7 +30,7 @@ namespace SPAM {
             AdvancedIrradianceCalibration* memory = (AdvancedIrradianceCalibration*)Module1.@new( 0x458 );
             bool constructed = false;
             try {
-                _pAdvancedIrradianceCalibration = (memory != null) ? Module1.aat( memory ) : null;
+                _pAdvancedIrradianceCalibration = (memory != null) ? Module1.Make_AdvancedIrradianceCalibration( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -50,7 +50,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void allocateBuffers( int numberOfPixels )
         {
-            Module1.aar( _pAdvancedIrradianceCalibration, numberOfPixels );
+            Module1.AdvancedIrradianceCalibration_AllocateBuffers( _pAdvancedIrradianceCalibration, numberOfPixels );
             return;
         }
 
@@ -60,7 +60,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void setBufferElements( int index, double darkPixel, double lightPixel, double wavelengthPixel, double interpolatedLampCalibrationPixel)
         {
-            Module1.aaq( _pAdvancedIrradianceCalibration, index, darkPixel, lightPixel, wavelengthPixel, interpolatedLampCalibrationPixel );
+            Module1.AdvancedIrradianceCalibration_SetBufferElements( _pAdvancedIrradianceCalibration, index, darkPixel, lightPixel, wavelengthPixel, interpolatedLampCalibrationPixel );
             return;
         }
 

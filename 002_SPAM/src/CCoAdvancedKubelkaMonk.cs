@@ -12,7 +12,7 @@ namespace SPAM {
             AdvancedKubelkaMonk* memory = (AdvancedKubelkaMonk*)Module1.@new( 0x438 );
             bool constructed = false;
             try {
-                _pAdvancedKubelkaMonk = (memory != null) ? Module1.aay( memory ) : null;
+                _pAdvancedKubelkaMonk = (memory != null) ? Module1.Make_AdvancedKubelkaMonk( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies from the caller's object into the block owned here.
-            Module1.aax( _pAdvancedKubelkaMonk, pUnmanagedAdvancedKubelkaMonk ); 
+            Module1.AdvancedKubelkaMonk_MakeReference( _pAdvancedKubelkaMonk, pUnmanagedAdvancedKubelkaMonk ); 
         }
 
         public unsafe CCoAdvancedKubelkaMonk()
@@ -30,7 +30,7 @@ namespace SPAM {
             AdvancedKubelkaMonk* memory = (AdvancedKubelkaMonk*)Module1.@new( 0x438 );
             bool constructed = false;
             try {
-                _pAdvancedKubelkaMonk = (memory != null) ? Module1.aay( memory ) : null;
+                _pAdvancedKubelkaMonk = (memory != null) ? Module1.Make_AdvancedKubelkaMonk( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -50,7 +50,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void allocateBuffers( int numberOfPixels )
         {
-            Module1.aaw( _pAdvancedKubelkaMonk, numberOfPixels );
+            Module1.AdvancedKubelkaMonk_AllocateBuffers( _pAdvancedKubelkaMonk, numberOfPixels );
             return;
         }
 
@@ -59,7 +59,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void setBufferElements( int index, double reflectionPixel)
         {
-            Module1.aav( _pAdvancedKubelkaMonk, index, reflectionPixel );
+            Module1.AdvancedKubelkaMonk_SetBufferElements( _pAdvancedKubelkaMonk, index, reflectionPixel );
             return;
         }
 
