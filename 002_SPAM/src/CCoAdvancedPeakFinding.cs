@@ -12,7 +12,7 @@ namespace SPAM {
             AdvancedPeakFinding* memory = (AdvancedPeakFinding*)Module1.@new( 0x4B8 );
             bool constructed = false;
             try {
-                _pAdvancedPeakFinding = (memory != null) ? Module1.abn( memory ) : null;
+                _pAdvancedPeakFinding = (memory != null) ? Module1.Make_AdvancedPeakFinding( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies the caller's peak-finding state into storage owned by this wrapper.
-            Module1.abm( _pAdvancedPeakFinding, pUnmanagedAdvancedPeakFinding ); 
+            Module1.AdvancedPeakFinding_MakeReference( _pAdvancedPeakFinding, pUnmanagedAdvancedPeakFinding ); 
         }
 
         public unsafe CCoAdvancedPeakFinding()
@@ -30,7 +30,7 @@ namespace SPAM {
             AdvancedPeakFinding* memory = (AdvancedPeakFinding*)Module1.@new( 0x4B8 );
             bool constructed = false;
             try {
-                _pAdvancedPeakFinding = (memory != null) ? Module1.abn( memory ) : null;
+                _pAdvancedPeakFinding = (memory != null) ? Module1.Make_AdvancedPeakFinding( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -50,7 +50,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void allocateBuffers( int numberOfPixels )
         {
-            Module1.abl( _pAdvancedPeakFinding, numberOfPixels );
+            Module1.AdvancedPeakFinding_AllocateBuffers( _pAdvancedPeakFinding, numberOfPixels );
             return;
         }
 
@@ -59,7 +59,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void setBufferElements( int index, double spectrumPixel, double wavelengthPixel)
         {
-            Module1.abk( _pAdvancedPeakFinding, index, spectrumPixel, wavelengthPixel );
+            Module1.AdvancedPeakFinding_SetBufferElements( _pAdvancedPeakFinding, index, spectrumPixel, wavelengthPixel );
             return;
         }
 
@@ -69,7 +69,7 @@ namespace SPAM {
         /// </summary>
         public unsafe int getPeakIndexClosestToWavelength( double targetWavelength, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.abg( _pAdvancedPeakFinding, targetWavelength, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getPeakIndexClosestToWavelength( _pAdvancedPeakFinding, targetWavelength, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -77,7 +77,7 @@ namespace SPAM {
         /// </summary>
         public unsafe int getPeakIndexClosestToIndex( int targetIndex, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.abf( _pAdvancedPeakFinding, targetIndex, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getPeakIndexClosestToIndex( _pAdvancedPeakFinding, targetIndex, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -85,7 +85,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double getPeakWavelengthClosestToWavelength( double targetWavelength, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.abd( _pAdvancedPeakFinding, targetWavelength, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getPeakWavelengthClosestToWavelength( _pAdvancedPeakFinding, targetWavelength, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -93,7 +93,7 @@ namespace SPAM {
         /// </summary>
         public unsafe int getNextPeakIndex( int startingIndex, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.abc( _pAdvancedPeakFinding, startingIndex, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getNextPeakIndex( _pAdvancedPeakFinding, startingIndex, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -101,7 +101,7 @@ namespace SPAM {
         /// </summary>
         public unsafe int getPreviousPeakIndex( int startingIndex, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.abb( _pAdvancedPeakFinding, startingIndex, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getPreviousPeakIndex( _pAdvancedPeakFinding, startingIndex, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -109,7 +109,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double getNextPeakWavelength( double startingWavelength, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.aba( _pAdvancedPeakFinding, startingWavelength, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getNextPeakWavelength( _pAdvancedPeakFinding, startingWavelength, minIndicesBetweenPeaks, baseline );
         }
 
         /// <summary>
@@ -117,7 +117,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double getPreviousPeakWavelength( double startingWavelength, int minIndicesBetweenPeaks, double baseline )
         {
-            return Module1.aaz( _pAdvancedPeakFinding, startingWavelength, minIndicesBetweenPeaks, baseline );
+            return Module1.AdvancedPeakFinding_getPreviousPeakWavelength( _pAdvancedPeakFinding, startingWavelength, minIndicesBetweenPeaks, baseline );
         }
 
         public void Dispose( )
