@@ -13,7 +13,7 @@ namespace SPAM {
             bool constructed = false;
             try {
                 // A null allocation leaves every later compute call working on a null pointer.
-                _pAdvancedPhotometrics = (memory != null) ? Module1.aee( memory ) : null;
+                _pAdvancedPhotometrics = (memory != null) ? Module1.Make_AdvancedPhotometrics( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -23,7 +23,7 @@ namespace SPAM {
                 }
             }
             // Copies from the caller's object; the caller keeps ownership of the source.
-            Module1.aed( _pAdvancedPhotometrics, pUnmanagedAdvancedPhotometrics ); 
+            Module1.AdvancedPhotometrics_MakeReference( _pAdvancedPhotometrics, pUnmanagedAdvancedPhotometrics ); 
         }
 
         public unsafe CCoAdvancedPhotometrics()
@@ -31,7 +31,7 @@ namespace SPAM {
             AdvancedPhotometrics* memory = (AdvancedPhotometrics*)Module1.@new( 0x6A8 );
             bool constructed = false;
             try {
-                _pAdvancedPhotometrics = (memory != null) ? Module1.aee( memory ) : null;
+                _pAdvancedPhotometrics = (memory != null) ? Module1.Make_AdvancedPhotometrics( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -51,7 +51,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void allocateBuffers( int numberOfPixels )
         {
-            Module1.aec( _pAdvancedPhotometrics, numberOfPixels );
+            Module1.AdvancedPhotometrics_AllocateBuffers( _pAdvancedPhotometrics, numberOfPixels );
             return;
         }
 
@@ -61,7 +61,7 @@ namespace SPAM {
         /// </summary>
         public unsafe void setBufferElements( int index, double wavelengthPixel, double uWPerCmSquaredPerNmPixel, double energyWattsPerNanometerPixel, double V_wavelengthsPixel, double VPixel)
         {
-            Module1.aeb( _pAdvancedPhotometrics, index, wavelengthPixel, uWPerCmSquaredPerNmPixel, energyWattsPerNanometerPixel, V_wavelengthsPixel, VPixel );
+            Module1.AdvancedPhotometrics_SetBufferElements( _pAdvancedPhotometrics, index, wavelengthPixel, uWPerCmSquaredPerNmPixel, energyWattsPerNanometerPixel, V_wavelengthsPixel, VPixel );
             return;
         }
 
@@ -70,7 +70,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeLuminousFluxLumen_VB6(double K_m)
         {
-            return Module1.ady( _pAdvancedPhotometrics, K_m );
+            return Module1.AdvancedPhotometrics_computeLuminousFluxLumen_VB6( _pAdvancedPhotometrics, K_m );
         }
 
         /// <summary>
@@ -78,7 +78,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeLuminousIntensityCandela( double lumens, double steradians)
         {
-            return Module1.adw( _pAdvancedPhotometrics, lumens, steradians );
+            return Module1.AdvancedPhotometrics_computeLuminousIntensityCandela( _pAdvancedPhotometrics, lumens, steradians );
         }
 
         /// <summary>
@@ -86,7 +86,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeLuminousIntensityCandela_VB6( double K_m, double steradians)
         {
-            return Module1.adx( _pAdvancedPhotometrics, K_m, steradians );
+            return Module1.AdvancedPhotometrics_computeLuminousIntensityCandela_VB6( _pAdvancedPhotometrics, K_m, steradians );
         }
 
         /// <summary>
@@ -94,7 +94,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeIlluminanceLux( double lumens, double areaSquareMeters)
         {
-            return Module1.adu( _pAdvancedPhotometrics, lumens, areaSquareMeters );
+            return Module1.AdvancedPhotometrics_computeIlluminanceLux( _pAdvancedPhotometrics, lumens, areaSquareMeters );
         }
 
         /// <summary>
@@ -102,12 +102,12 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeIlluminanceLux_VB6( double K_m, double areaSquareMeters)
         {
-            return Module1.adv( _pAdvancedPhotometrics, K_m, areaSquareMeters );
+            return Module1.AdvancedPhotometrics_computeIlluminanceLux_VB6( _pAdvancedPhotometrics, K_m, areaSquareMeters );
         }
 
         public unsafe double computeLuminanceCandelaPerSquareMeter( double candela, double areaSquareMeters)
         {
-            return Module1.ads( _pAdvancedPhotometrics, candela, areaSquareMeters );
+            return Module1.AdvancedPhotometrics_computeLuminanceCandelaPerSquareMeter( _pAdvancedPhotometrics, candela, areaSquareMeters );
         }
 
         /// <summary>
@@ -115,7 +115,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeLuminanceCandelaPerSquareMeter_VB6( double K_m, double steradians, double areaSquareMeters)
         {
-            return Module1.adt( _pAdvancedPhotometrics, K_m, steradians, areaSquareMeters );
+            return Module1.AdvancedPhotometrics_computeLuminanceCandelaPerSquareMeter_VB6( _pAdvancedPhotometrics, K_m, steradians, areaSquareMeters );
         }
 
         /// <summary>
@@ -124,7 +124,7 @@ namespace SPAM {
         public unsafe double compute_uWattPerCmSquared_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.adq( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod );
+            return Module1.AdvancedPhotometrics_compute_uWattPerCmSquared_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod );
         }
 
         /// <summary>
@@ -133,7 +133,7 @@ namespace SPAM {
         public unsafe double compute_WattPerMSquared_VB6( double startingWavelengh, double endingWavelength, CCoIntegrationMethod method)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.ado( _pAdvancedPhotometrics, startingWavelengh, endingWavelength, pMethod );
+            return Module1.AdvancedPhotometrics_compute_WattPerMSquared_VB6( _pAdvancedPhotometrics, startingWavelengh, endingWavelength, pMethod );
         }
 
         /// <summary>
@@ -141,7 +141,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double compute_uJoulesPerCmSquared( double uWattPerCmSquared, double integrationTimeSeconds)
         {
-            return Module1.adi( _pAdvancedPhotometrics, uWattPerCmSquared, integrationTimeSeconds );
+            return Module1.AdvancedPhotometrics_compute_uJoulesPerCmSquared( _pAdvancedPhotometrics, uWattPerCmSquared, integrationTimeSeconds );
         }
 
         /// <summary>
@@ -150,7 +150,7 @@ namespace SPAM {
         public unsafe double compute_uJoulesPerCmSquared_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double integrationTimeSeconds)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.adj( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds );
+            return Module1.AdvancedPhotometrics_compute_uJoulesPerCmSquared_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds );
         }
 
         /// <summary>
@@ -158,7 +158,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double compute_JoulesPerMSquared( double uWattPerCmSquared, double integrationTimeSeconds)
         {
-            return Module1.adh( _pAdvancedPhotometrics, uWattPerCmSquared, integrationTimeSeconds );
+            return Module1.AdvancedPhotometrics_compute_JoulesPerMSquared( _pAdvancedPhotometrics, uWattPerCmSquared, integrationTimeSeconds );
         }
 
         /// <summary>
@@ -166,7 +166,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double compute_uWatt( double uWattPerCmSquared, double surfaceAreaCmSquared)
         {
-            return Module1.acu( _pAdvancedPhotometrics, uWattPerCmSquared, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_uWatt( _pAdvancedPhotometrics, uWattPerCmSquared, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -175,12 +175,12 @@ namespace SPAM {
         public unsafe double compute_uWatt_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.acv( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_uWatt_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, surfaceAreaCmSquared );
         }
 
         public unsafe double compute_Watt( double uWattPerCmSquared, double surfaceAreaCmSquared)
         {
-            return Module1.act( _pAdvancedPhotometrics, uWattPerCmSquared, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_Watt( _pAdvancedPhotometrics, uWattPerCmSquared, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -188,7 +188,7 @@ namespace SPAM {
         /// </summary>
         public unsafe double compute_uJoules( double uWatt, double integrationTimeSeconds)
         {
-            return Module1.acn( _pAdvancedPhotometrics, uWatt, integrationTimeSeconds );
+            return Module1.AdvancedPhotometrics_compute_uJoules( _pAdvancedPhotometrics, uWatt, integrationTimeSeconds );
         }
 
         /// <summary>
@@ -197,12 +197,12 @@ namespace SPAM {
         public unsafe double compute_uJoules_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.aco( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_uJoules_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         public unsafe double compute_Joules( double uWatt, double integrationTimeSeconds)
         {
-            return Module1.acm( _pAdvancedPhotometrics, uWatt, integrationTimeSeconds );
+            return Module1.AdvancedPhotometrics_compute_Joules( _pAdvancedPhotometrics, uWatt, integrationTimeSeconds );
         }
 
         /// <summary>
@@ -210,13 +210,13 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeElectronVolts_eV( double joules)
         {
-            return Module1.aci( _pAdvancedPhotometrics, joules );
+            return Module1.AdvancedPhotometrics_computeElectronVolts_eV( _pAdvancedPhotometrics, joules );
         }
 
         public unsafe double computeElectronVolts_eV_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.acl( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computeElectronVolts_eV_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -224,13 +224,13 @@ namespace SPAM {
         /// </summary>
         public unsafe double compute_dBm( double uWatt, double surfaceAreaCmSquared)
         {
-            return Module1.ace( _pAdvancedPhotometrics, uWatt, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_dBm( _pAdvancedPhotometrics, uWatt, surfaceAreaCmSquared );
         }
 
         public unsafe double compute_dBm_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.ach( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_compute_dBm_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -239,7 +239,7 @@ namespace SPAM {
         public unsafe double computePhotonsPerCmSquaredPerSecond_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.acc( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod );
+            return Module1.AdvancedPhotometrics_computePhotonsPerCmSquaredPerSecond_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod );
         }
 
         /// <summary>
@@ -247,13 +247,13 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeTotalPhotons( double photonsPerCmSquaredPerSecond, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
-            return Module1.aby( _pAdvancedPhotometrics, photonsPerCmSquaredPerSecond, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computeTotalPhotons( _pAdvancedPhotometrics, photonsPerCmSquaredPerSecond, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         public unsafe double computeTotalPhotons_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.acb( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computeTotalPhotons_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -261,13 +261,13 @@ namespace SPAM {
         /// </summary>
         public unsafe double computeMolesOfPhotons( double totalPhotons)
         {
-            return Module1.abs( _pAdvancedPhotometrics, totalPhotons );
+            return Module1.AdvancedPhotometrics_computeMolesOfPhotons( _pAdvancedPhotometrics, totalPhotons );
         }
 
         public unsafe double computeMolesOfPhotons_VB6( double startingWavelength, double endingWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.abx( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computeMolesOfPhotons_VB6( _pAdvancedPhotometrics, startingWavelength, endingWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -276,7 +276,7 @@ namespace SPAM {
         public unsafe double computePARmicromoles_VB6( CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.abq( _pAdvancedPhotometrics, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computePARmicromoles_VB6( _pAdvancedPhotometrics, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -285,7 +285,7 @@ namespace SPAM {
         public unsafe double computePARmicromoles_VB6( double startWavelength, double endWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.abq( _pAdvancedPhotometrics, startWavelength, endWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computePARmicromoles_VB6( _pAdvancedPhotometrics, startWavelength, endWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         /// <summary>
@@ -294,13 +294,13 @@ namespace SPAM {
         public unsafe double computePARmicromolesPerMeterSquaredPerSeconds_VB6( CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.abo( _pAdvancedPhotometrics, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computePARmicromolesPerMeterSquaredPerSeconds_VB6( _pAdvancedPhotometrics, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         public unsafe double computePARmicromolesPerMeterSquaredPerSeconds_VB6( double startWavelength, double endWavelength, CCoIntegrationMethod method, double integrationTimeSeconds, double surfaceAreaCmSquared)
         {
             IntegrationMethod* pMethod = method.getPointerToUnmanagedObject();
-            return Module1.abo( _pAdvancedPhotometrics, startWavelength, endWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
+            return Module1.AdvancedPhotometrics_computePARmicromolesPerMeterSquaredPerSeconds_VB6( _pAdvancedPhotometrics, startWavelength, endWavelength, pMethod, integrationTimeSeconds, surfaceAreaCmSquared );
         }
 
         public void Dispose( )
