@@ -12,7 +12,7 @@ namespace SPAM {
             ArrayMath* memory = (ArrayMath*)Module1.@new( 0x468 );
             bool constructed = false;
             try {
-                _pArrayMath = (memory != null) ? Module1.aeq( memory ) : null;
+                _pArrayMath = (memory != null) ? Module1.Make_ArrayMath( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies from the caller's object into storage owned here.
-            Module1.aep( _pArrayMath, pUnmanagedArrayMath ); 
+            Module1.ArrayMath_MakeReference( _pArrayMath, pUnmanagedArrayMath ); 
         }
 
         public unsafe CCoArrayMath()
@@ -30,7 +30,7 @@ namespace SPAM {
             ArrayMath* memory = (ArrayMath*)Module1.@new( 0x468 );
             bool constructed = false;
             try {
-                _pArrayMath = (memory != null) ? Module1.aeq( memory ) : null;
+                _pArrayMath = (memory != null) ? Module1.Make_ArrayMath( memory ) : null;
                 constructed = true;
             }
             finally {

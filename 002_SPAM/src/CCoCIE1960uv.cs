@@ -12,7 +12,7 @@ namespace SPAM {
             CIE1960uv* memory = (CIE1960uv*)Module1.@new( 0x440 );
             bool constructed = false;
             try {
-                _pCIE1960uv = (memory != null) ? Module1.aew( memory ) : null;
+                _pCIE1960uv = (memory != null) ? Module1.Make_CIE1960uv( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -22,7 +22,7 @@ namespace SPAM {
                 }
             }
             // Copies the caller's uv object into storage owned by this wrapper.
-            Module1.aex( _pCIE1960uv, pUnmanagedCIE1960uv ); 
+            Module1.CIE1960uv_MakeReference( _pCIE1960uv, pUnmanagedCIE1960uv ); 
         }
 
         public unsafe CCoCIE1960uv()
@@ -30,7 +30,7 @@ namespace SPAM {
             CIE1960uv* memory = (CIE1960uv*)Module1.@new( 0x440 );
             bool constructed = false;
             try {
-                _pCIE1960uv = (memory != null) ? Module1.aew( memory ) : null;
+                _pCIE1960uv = (memory != null) ? Module1.Make_CIE1960uv( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -53,12 +53,12 @@ namespace SPAM {
         /// </summary>
         public unsafe double get_u()
         {
-            return Module1.aev( _pCIE1960uv );
+            return Module1.CIE1960uv_get_u( _pCIE1960uv );
         }
 
         public unsafe double get_v()
         {
-            return Module1.aeu( _pCIE1960uv );
+            return Module1.CIE1960uv_get_v( _pCIE1960uv );
         }
 
         public void Dispose( )
