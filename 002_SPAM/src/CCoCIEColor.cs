@@ -14,7 +14,7 @@ namespace SPAM {
             bool constructed = false;
             try {
                 // A null allocation yields a null _pCIEColor that later getters pass on unchecked.
-                _pCIEColor = (memory != null) ? Module1.afm( memory ) : null;
+                _pCIEColor = (memory != null) ? Module1.Make_CIEColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -26,7 +26,7 @@ namespace SPAM {
             }
             // Copies from the caller's object into this wrapper's own storage, so the source may
             // be freed afterwards.
-            Module1.afn( _pCIEColor, pUnmanagedCIEColor ); 
+            Module1.CIEColor_MakeReference( _pCIEColor, pUnmanagedCIEColor ); 
         }
 
         public unsafe CCoCIEColor()
@@ -34,7 +34,7 @@ namespace SPAM {
             CIEColor* memory = (CIEColor*)Module1.@new( 0x568 );
             bool constructed = false;
             try {
-                _pCIEColor = (memory != null) ? Module1.afm( memory ) : null;
+                _pCIEColor = (memory != null) ? Module1.Make_CIEColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -54,51 +54,51 @@ namespace SPAM {
         /// </summary>
         public unsafe double getXReference()
         {
-            return Module1.afj( _pCIEColor );
+            return Module1.getCIEColorXReference( _pCIEColor );
         }
 
         public unsafe double getYReference()
         {
-            return Module1.afi( _pCIEColor );
+            return Module1.getCIEColorYReference( _pCIEColor );
         }
 
         public unsafe double getZReference()
         {
-            return Module1.afh( _pCIEColor );
+            return Module1.getCIEColorZReference( _pCIEColor );
         }
 
         public unsafe double getX()
         {
-            return Module1.afe( _pCIEColor );
+            return Module1.getCIEColorX( _pCIEColor );
         }
 
         public unsafe double getY()
         {
-            return Module1.afd( _pCIEColor );
+            return Module1.getCIEColorY( _pCIEColor );
         }
 
         public unsafe double getZ()
         {
-            return Module1.afc( _pCIEColor );
+            return Module1.getCIEColorZ( _pCIEColor );
         }
 
         public unsafe double getColorDifference(CCoXYZColor that)
         {
             // The argument must be undisposed, because its native pointer is used in this call.
             XYZColor* pThat = that.getPointerToUnmanagedObject();
-            return Module1.afb( _pCIEColor, pThat );
+            return Module1.getCIEColorColorDifference( _pCIEColor, pThat );
         }
 
         public unsafe double getLittleX() {
-            return Module1.afa(_pCIEColor);
+            return Module1.getCIEColorLittleX(_pCIEColor);
         }
 
         public unsafe double getLittleY() {
-            return Module1.aez(_pCIEColor);
+            return Module1.getCIEColorLittleY(_pCIEColor);
         }
 
         public unsafe double getLittleZ() {
-            return Module1.aey(_pCIEColor);
+            return Module1.getCIEColorLittleZ(_pCIEColor);
         }
 
         protected virtual void Dispose( [MarshalAs( UnmanagedType.U1 )] bool disposing )

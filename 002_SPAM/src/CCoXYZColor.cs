@@ -14,7 +14,7 @@ namespace SPAM {
             bool constructed = false;
             try {
                 // A null allocation leaves _pXYZColor null instead of throwing here.
-                _pXYZColor = (memory != null) ? Module1.awb( memory ) : null;
+                _pXYZColor = (memory != null) ? Module1.Make_XYZColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -24,7 +24,7 @@ namespace SPAM {
             }
             // Fills this wrapper's own block from the caller's object; the caller still frees its
             // own.
-            Module1.awc( _pXYZColor, pUnmanagedXYZColor ); 
+            Module1.XYZColor_MakeReference( _pXYZColor, pUnmanagedXYZColor ); 
         }
 
         public unsafe CCoXYZColor()
@@ -32,7 +32,7 @@ namespace SPAM {
             XYZColor* memory = (XYZColor*)Module1.@new( 0x4B8 );
             bool constructed = false;
             try {
-                _pXYZColor = (memory != null) ? Module1.awb( memory ) : null;
+                _pXYZColor = (memory != null) ? Module1.Make_XYZColor( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -49,17 +49,17 @@ namespace SPAM {
 
         public unsafe double getX()
         {
-            return Module1.awa( _pXYZColor );
+            return Module1.XYZColor_GetX( _pXYZColor );
         }
 
         public unsafe double getY()
         {
-            return Module1.avz( _pXYZColor );
+            return Module1.XYZColor_GetY( _pXYZColor );
         }
 
         public unsafe double getZ()
         {
-            return Module1.avy( _pXYZColor );
+            return Module1.XYZColor_GetZ( _pXYZColor );
         }
 
         public unsafe double getColorDifference(CCoXYZColor that)
@@ -67,26 +67,26 @@ namespace SPAM {
             // Reads the other wrapper's private pointer directly; that must not be null and must
             // not be disposed.
             XYZColor* pThat = that._pXYZColor;
-            return Module1.avx( _pXYZColor, pThat );
+            return Module1.XYZColor_GetColorDifference( _pXYZColor, pThat );
         }
 
         public unsafe double getLittleX() {
-            return Module1.avw(_pXYZColor);
+            return Module1.XYZColor_GetLittleX(_pXYZColor);
         }
 
         public unsafe double getLittleY() {
-            return Module1.avv(_pXYZColor);
+            return Module1.XYZColor_GetLittleY(_pXYZColor);
         }
 
         public unsafe double getLittleZ() {
-            return Module1.avu(_pXYZColor);
+            return Module1.XYZColor_GetLittleZ(_pXYZColor);
         }
 
         public unsafe void makeReference(CCoCIEColor that)
         {
             // Takes the pointer from a CIE colour wrapper that must stay undisposed for the length
             // of the call.
-            Module1.avt( _pXYZColor, that.getPointerToUnmanagedObject() );
+            Module1.XYZColor_MakeReference( _pXYZColor, that.getPointerToUnmanagedObject() );
         }
 
         protected virtual void Dispose( [MarshalAs( UnmanagedType.U1 )] bool disposing )
