@@ -10,7 +10,8 @@ namespace SPAM
 
 		/// <summary>
 		/// Allocates native storage and constructs the object in place. If construction throws, the
-		/// raw memory is freed. The source pointer is passed to aho and is never stored.
+		/// raw memory is freed. The source pointer is passed to CIEIlluminant_MakeReference and is
+		/// never stored.
 		/// </summary>
 		public unsafe CCoCIEIlluminant(CIEIlluminant* pUnmanagedCIEIlluminant)
 		{
@@ -20,7 +21,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ahn(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIEIlluminant(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -31,7 +32,7 @@ namespace SPAM
 				}
 			}
 			this._pCIEIlluminant = ptr;
-			Module1.aho(ptr, pUnmanagedCIEIlluminant);
+			Module1.CIEIlluminant_MakeReference(ptr, pUnmanagedCIEIlluminant);
 		}
 
 		public unsafe CCoCIEIlluminant()
@@ -41,7 +42,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ahn(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIEIlluminant(memory) : null;
 				constructed = true;
 			}
 			finally

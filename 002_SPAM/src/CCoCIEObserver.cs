@@ -9,8 +9,8 @@ namespace SPAM
 		private unsafe CIEObserver* _pCIEObserver;
 
 		/// <summary>
-		/// This builds its own native object and passes the caller's pointer to ail. The wrapper
-		/// never stores or frees that pointer.
+		/// This builds its own native object and passes the caller's pointer to
+		/// CIEObserver_MakeReference. The wrapper never stores or frees that pointer.
 		/// </summary>
 		public unsafe CCoCIEObserver(CIEObserver* pUnmanagedCIEObserver)
 		{
@@ -21,7 +21,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.aik(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIEObserver(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -32,7 +32,7 @@ namespace SPAM
 				}
 			}
 			this._pCIEObserver = ptr;
-			Module1.ail(ptr, pUnmanagedCIEObserver);
+			Module1.CIEObserver_MakeReference(ptr, pUnmanagedCIEObserver);
 		}
 
 		public unsafe CCoCIEObserver()
@@ -42,7 +42,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.aik(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIEObserver(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -62,12 +62,12 @@ namespace SPAM
 
 		public unsafe double getKm()
 		{
-			return Module1.aie(this._pCIEObserver);
+			return Module1.getCIEObserverKm(this._pCIEObserver);
 		}
 
 		public unsafe short isFromRALTARA()
 		{
-			return Module1.ahz(this._pCIEObserver);
+			return Module1.isCIEObserverFromRALTARA(this._pCIEObserver);
 		}
 
 		/// <summary>

@@ -10,7 +10,7 @@ namespace SPAM
 
 		/// <summary>
 		/// The new object is constructed in place, with the memory freed if construction throws.
-		/// The caller's pointer only goes to air.
+		/// The caller's pointer only goes to CIETestColorSample_MakeReference.
 		/// </summary>
 		public unsafe CCoCIETestColorSample(CIETestColorSample* pUnmanagedCIETestColorSample)
 		{
@@ -20,7 +20,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ais(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIETestColorSample(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -31,7 +31,7 @@ namespace SPAM
 				}
 			}
 			this._pCIETestColorSample = ptr;
-			Module1.air(ptr, pUnmanagedCIETestColorSample);
+			Module1.CIETestColorSample_MakeReference(ptr, pUnmanagedCIETestColorSample);
 		}
 
 		public unsafe CCoCIETestColorSample()
@@ -41,7 +41,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ais(memory) : null;
+				ptr = (memory != null) ? Module1.Make_CIETestColorSample(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -61,7 +61,7 @@ namespace SPAM
 
 		public unsafe int getSampleNumber()
 		{
-			return Module1.aiq(this._pCIETestColorSample);
+			return Module1.getCIETestColorSampleSampleNumber(this._pCIETestColorSample);
 		}
 
 		/// <summary>

@@ -9,7 +9,7 @@ namespace SPAM
 
 		/// <summary>
 		/// The wrapper owns a separate native object that it builds itself. The caller's pointer is
-		/// only passed to ajk and is never kept.
+		/// only passed to ColorSpaceValue_MakeReference and is never kept.
 		/// </summary>
 		public unsafe CCoColorSpaceValue(ColorSpaceValue* pUnmanagedColorSpaceValue)
 		{
@@ -19,7 +19,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ajl(memory) : null;
+				ptr = (memory != null) ? Module1.Make_ColorSpaceValue(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -30,7 +30,7 @@ namespace SPAM
 				}
 			}
 			this._pColorSpaceValue = ptr;
-			Module1.ajk(ptr, pUnmanagedColorSpaceValue);
+			Module1.ColorSpaceValue_MakeReference(ptr, pUnmanagedColorSpaceValue);
 		}
 
 		public unsafe CCoColorSpaceValue()
@@ -40,7 +40,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ajl(memory) : null;
+				ptr = (memory != null) ? Module1.Make_ColorSpaceValue(memory) : null;
 				constructed = true;
 			}
 			finally

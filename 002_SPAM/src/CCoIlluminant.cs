@@ -16,7 +16,7 @@ namespace SPAM {
             try {
                 // On allocation failure the wrapper keeps a null pointer and every later call
                 // passes null to the native side.
-                _pIlluminant = (memory != null) ? Module1.amy( memory ) : null;
+                _pIlluminant = (memory != null) ? Module1.Make_Illuminant( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -28,7 +28,7 @@ namespace SPAM {
             }
             // Runs after construction, so it copies from the given object into a block this
             // wrapper owns; the caller keeps ownership of pUnmanagedIlluminant.
-            Module1.amz( _pIlluminant, pUnmanagedIlluminant ); 
+            Module1.Illuminant_MakeReference( _pIlluminant, pUnmanagedIlluminant ); 
         }
 
         public unsafe CCoIlluminant()
@@ -36,7 +36,7 @@ namespace SPAM {
             Illuminant* memory = (Illuminant*)Module1.@new( 1120 );
             bool constructed = false;
             try {
-                _pIlluminant = (memory != null) ? Module1.amy( memory ) : null;
+                _pIlluminant = (memory != null) ? Module1.Make_Illuminant( memory ) : null;
                 constructed = true;
             }
             finally {
@@ -56,7 +56,7 @@ namespace SPAM {
 
         public unsafe short isFromRALTARA()
         {
-            return Module1.amr( _pIlluminant );
+            return Module1.Illuminant_IsFromRALTARA( _pIlluminant );
         }
 
         protected virtual void Dispose( [MarshalAs( UnmanagedType.U1 )] bool disposing )

@@ -10,7 +10,7 @@ namespace SPAM
 
 		/// <summary>
 		/// The memory is freed only if the in-place construction throws. The source pointer only
-		/// goes to anh, and the caller keeps ownership of it.
+		/// goes to IntegrationMethod_MakeReference, and the caller keeps ownership of it.
 		/// </summary>
 		public unsafe CCoIntegrationMethod(IntegrationMethod* pUnmanagedIntegrationMethod)
 		{
@@ -20,7 +20,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ang(memory) : null;
+				ptr = (memory != null) ? Module1.Make_IntegrationMethod(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -31,7 +31,7 @@ namespace SPAM
 				}
 			}
 			this._pIntegrationMethod = ptr;
-			Module1.anh(ptr, pUnmanagedIntegrationMethod);
+			Module1.IntegrationMethod_MakeReference(ptr, pUnmanagedIntegrationMethod);
 		}
 
 		public unsafe CCoIntegrationMethod()
@@ -41,7 +41,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ang(memory) : null;
+				ptr = (memory != null) ? Module1.Make_IntegrationMethod(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -61,7 +61,7 @@ namespace SPAM
 
 		public unsafe int getIntegrationMode()
 		{
-			return Module1.anf(this._pIntegrationMethod);
+			return Module1.IntegrationMethodGetIntegrationMode(this._pIntegrationMethod);
 		}
 
 		public unsafe short equals(CCoIntegrationMethod that)
@@ -69,7 +69,7 @@ namespace SPAM
 			// A null that throws NullReferenceException before any native call.
 			IntegrationMethod* other = that._pIntegrationMethod;
 			// The result is a native short flag, not a bool.
-			return Module1.ane(this._pIntegrationMethod, other);
+			return Module1.IntegrationMethod_Equals(this._pIntegrationMethod, other);
 		}
 
 		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)

@@ -9,8 +9,8 @@ namespace SPAM
 		private unsafe SpectrumPeak* _pSpectrumPeak;
 
 		/// <summary>
-		/// The wrapper builds its own native peak. The caller's pointer only goes to atx and is
-		/// never stored.
+		/// The wrapper builds its own native peak. The caller's pointer only goes to
+		/// SpectrumPeak_MakeReference and is never stored.
 		/// </summary>
 		public unsafe CCoSpectrumPeak(SpectrumPeak* pUnmanagedSpectrumPeak)
 		{
@@ -20,7 +20,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ats(memory) : null;
+				ptr = (memory != null) ? Module1.Make_SpectrumPeak(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -31,7 +31,7 @@ namespace SPAM
 				}
 			}
 			this._pSpectrumPeak = ptr;
-			Module1.atx(ptr, pUnmanagedSpectrumPeak);
+			Module1.SpectrumPeak_MakeReference(ptr, pUnmanagedSpectrumPeak);
 		}
 
 		public unsafe CCoSpectrumPeak()
@@ -41,7 +41,7 @@ namespace SPAM
 			bool constructed = false;
 			try
 			{
-				ptr = (memory != null) ? Module1.ats(memory) : null;
+				ptr = (memory != null) ? Module1.Make_SpectrumPeak(memory) : null;
 				constructed = true;
 			}
 			finally
@@ -62,77 +62,77 @@ namespace SPAM
 		public unsafe void allocateBuffers(int numberOfPixels)
 		{
 			// Sizes the native buffers that setBufferElements writes into.
-			Module1.atw(this._pSpectrumPeak, numberOfPixels);
+			Module1.SpectrumPeak_AllocateBuffers(this._pSpectrumPeak, numberOfPixels);
 		}
 
 		public unsafe void setBufferElements(int index, double xValue, double yValue)
 		{
 			// Each call writes one x/y pair at the given index into the buffers set up by
 			// allocateBuffers.
-			Module1.atv(this._pSpectrumPeak, index, xValue, yValue);
+			Module1.SpectrumPeak_SetBufferElements(this._pSpectrumPeak, index, xValue, yValue);
 		}
 
 		public unsafe void initialize_VB6(int newPeakIndex)
 		{
-			Module1.atu(this._pSpectrumPeak, newPeakIndex);
+			Module1.SpectrumPeak_Initialize_VB6(this._pSpectrumPeak, newPeakIndex);
 		}
 
 		public unsafe void initialize2_VB6(int peakIndex, CCoIntegrationMethod method)
 		{
 			// A null method throws NullReferenceException before reaching native code.
-			Module1.att(this._pSpectrumPeak, peakIndex, method.getPointerToUnmanagedObject());
+			Module1.SpectrumPeak_Initialize2_VB6(this._pSpectrumPeak, peakIndex, method.getPointerToUnmanagedObject());
 		}
 
 		public unsafe double getWavelengthFullWidthAtHalfMaximum()
 		{
 			// The width and position getters below read straight from the native peak and do no
 			// checks on the managed side.
-			return Module1.atr(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetWavelengthFullWidthAtHalfMaximum(this._pSpectrumPeak);
 		}
 
 		public unsafe double getWavelengthFullWidthAtQuarterMaximum()
 		{
-			return Module1.atq(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetWavelengthFullWidthAtQuarterMaximum(this._pSpectrumPeak);
 		}
 
 		public unsafe double getPixelFullWidthAtHalfMaximum()
 		{
-			return Module1.atp(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetPixelFullWidthAtHalfMaximum(this._pSpectrumPeak);
 		}
 
 		public unsafe double getPixelFullWidthAtQuarterMaximum()
 		{
-			return Module1.ato(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetPixelFullWidthAtQuarterMaximum(this._pSpectrumPeak);
 		}
 
 		public unsafe double getCenterWavelength()
 		{
-			return Module1.atn(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetCenterWavelength(this._pSpectrumPeak);
 		}
 
 		public unsafe double getCentroid()
 		{
-			return Module1.atm(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetCentroid(this._pSpectrumPeak);
 		}
 
 		public unsafe double getIntegral()
 		{
-			return Module1.atl(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetIntegral(this._pSpectrumPeak);
 		}
 
 		public unsafe int getPixelNumber()
 		{
-			return Module1.atk(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetPixelNumber(this._pSpectrumPeak);
 		}
 
 		public unsafe double getPeakXValue()
 		{
-			return Module1.atj(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetPeakXValue(this._pSpectrumPeak);
 		}
 
 		public unsafe double getEnclosingWidth()
 		{
-			return Module1.ati(this._pSpectrumPeak);
+			return Module1.SpectrumPeakGetEnclosingWidth(this._pSpectrumPeak);
 		}
 
 		/// <summary>
