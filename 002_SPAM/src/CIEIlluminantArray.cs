@@ -17,12 +17,12 @@ public struct CIEIlluminantArray
 	[SpecialName]
 	public unsafe static void op_Assign(CIEIlluminantArray* target, CIEIlluminantArray* source)
 	{
-		Module1.agn(target, source);
+		Module1.CIEIlluminantArray_Assign(target, source);
 	}
 
 	[SpecialName]
 	public unsafe static void ___dtor(CIEIlluminantArray* target)
 	{
-		Module1.ago(target);
+		Module1.CIEIlluminantArray_Destruct(target);
 	}
 }

@@ -16,12 +16,12 @@ public struct CIEObserverArray
 	[SpecialName]
 	public unsafe static void op_Assign(CIEObserverArray* target, CIEObserverArray* source)
 	{
-		Module1.agg(target, source);
+		Module1.CIEObserverArray_Assign(target, source);
 	}
 
 	[SpecialName]
 	public unsafe static void ___dtor(CIEObserverArray* target)
 	{
-		Module1.agh(target);
+		Module1.CIEObserverArray_Destruct(target);
 	}
 }

@@ -15,12 +15,12 @@ public struct DoubleArray
 	[SpecialName]
 	public unsafe static void op_Assign(DoubleArray* target, DoubleArray* source)
 	{
-		Module1.aaa(target, source);
+		Module1.DoubleArray_Assign(target, source);
 	}
 
 	[SpecialName]
 	public unsafe static void ___dtor(DoubleArray* target)
 	{
-		Module1.aab(target);
+		Module1.DoubleArray_Destruct(target);
 	}
 }

@@ -19,12 +19,12 @@ public struct IntArray
 	[SpecialName]
 	public unsafe static void op_Assign(IntArray* target, IntArray* source)
 	{
-		Module1.abi(target, source);
+		Module1.IntArray_Assign(target, source);
 	}
 
 	[SpecialName]
 	public unsafe static void ___dtor(IntArray* target)
 	{
-		Module1.abj(target);
+		Module1.IntArray_Destruct(target);
 	}
 }

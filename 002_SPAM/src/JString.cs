@@ -16,12 +16,12 @@ public struct JString
 	[SpecialName]
 	public unsafe static void op_Assign(JString* target, JString* source)
 	{
-		Module1.afu(target, source);
+		Module1.JString_Assign(target, source);
 	}
 
 	[SpecialName]
 	public unsafe static void ___dtor(JString* target)
 	{
-		Module1.afv(target);
+		Module1.JString_Destruct(target);
 	}
 }

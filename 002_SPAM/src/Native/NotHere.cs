@@ -370,8 +370,8 @@ internal unsafe partial class Module1
 
 internal unsafe partial class Module1
 {
-    internal static unsafe void aaa(global::DoubleArray* p0, global::DoubleArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void aab(global::DoubleArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void DoubleArray_Assign(global::DoubleArray* p0, global::DoubleArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void DoubleArray_Destruct(global::DoubleArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedAbsoluteIrradiance_SetBufferElements(global::AdvancedAbsoluteIrradiance* p0, int p1, double p2, double p3, double p4, double p5) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedAbsoluteIrradiance_AllocateBuffers(global::AdvancedAbsoluteIrradiance* p0, int p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedAbsoluteIrradiance_MakeReference(global::AdvancedAbsoluteIrradiance* p0, global::AdvancedAbsoluteIrradiance* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
@@ -395,8 +395,8 @@ internal unsafe partial class Module1
     internal static unsafe double AdvancedPeakFinding_getPeakWavelengthClosestToWavelength(global::AdvancedPeakFinding* p0, double p1, int p2, double p3) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe int AdvancedPeakFinding_getPeakIndexClosestToIndex(global::AdvancedPeakFinding* p0, int p1, int p2, double p3) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe int AdvancedPeakFinding_getPeakIndexClosestToWavelength(global::AdvancedPeakFinding* p0, double p1, int p2, double p3) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void abi(global::IntArray* p0, global::IntArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void abj(global::IntArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void IntArray_Assign(global::IntArray* p0, global::IntArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void IntArray_Destruct(global::IntArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedPeakFinding_SetBufferElements(global::AdvancedPeakFinding* p0, int p1, double p2, double p3) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedPeakFinding_AllocateBuffers(global::AdvancedPeakFinding* p0, int p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void AdvancedPeakFinding_MakeReference(global::AdvancedPeakFinding* p0, global::AdvancedPeakFinding* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
@@ -438,8 +438,8 @@ internal unsafe partial class Module1
     internal static unsafe global::AdvancedPhotometrics* Make_AdvancedPhotometrics(global::AdvancedPhotometrics* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void ArrayMath_MakeReference(global::ArrayMath* p0, global::ArrayMath* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe global::ArrayMath* Make_ArrayMath(global::ArrayMath* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void aer(global::ColorSpaceValueArray* p0, global::ColorSpaceValueArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void aes(global::ColorSpaceValueArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void ColorSpaceValueArray_Copy(global::ColorSpaceValueArray* p0, global::ColorSpaceValueArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void ColorSpaceValueArray_FreeMemory(global::ColorSpaceValueArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double CIE1960uv_get_v(global::CIE1960uv* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double CIE1960uv_get_u(global::CIE1960uv* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe global::CIE1960uv* Make_CIE1960uv(global::CIE1960uv* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
@@ -456,14 +456,14 @@ internal unsafe partial class Module1
     internal static unsafe double getCIEColorXReference(global::CIEColor* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe global::CIEColor* Make_CIEColor(global::CIEColor* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void CIEColor_MakeReference(global::CIEColor* p0, global::CIEColor* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void afu(global::JString* p0, global::JString* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void afv(global::JString* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void agg(global::CIEObserverArray* p0, global::CIEObserverArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void agh(global::CIEObserverArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void agn(global::CIEIlluminantArray* p0, global::CIEIlluminantArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void ago(global::CIEIlluminantArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void ags(global::CIETestColorSampleArray* p0, global::CIETestColorSampleArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void agt(global::CIETestColorSampleArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void JString_Assign(global::JString* p0, global::JString* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void JString_Destruct(global::JString* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIEObserverArray_Assign(global::CIEObserverArray* p0, global::CIEObserverArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIEObserverArray_Destruct(global::CIEObserverArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIEIlluminantArray_Assign(global::CIEIlluminantArray* p0, global::CIEIlluminantArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIEIlluminantArray_Destruct(global::CIEIlluminantArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIETestColorSampleArray_Copy(global::CIETestColorSampleArray* p0, global::CIETestColorSampleArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void CIETestColorSampleArray_FreeMemory(global::CIETestColorSampleArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe global::CIEIlluminant* Make_CIEIlluminant(global::CIEIlluminant* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void CIEIlluminant_MakeReference(global::CIEIlluminant* p0, global::CIEIlluminant* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe short isCIEObserverFromRALTARA(global::CIEObserver* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
@@ -482,8 +482,8 @@ internal unsafe partial class Module1
     internal static unsafe int IntegrationMethodGetIntegrationMode(global::IntegrationMethod* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe global::IntegrationMethod* Make_IntegrationMethod(global::IntegrationMethod* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void IntegrationMethod_MakeReference(global::IntegrationMethod* p0, global::IntegrationMethod* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void atf(global::SpectrumPeakArray* p0, global::SpectrumPeakArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void atg(global::SpectrumPeakArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void SpectrumPeakArray_Copy(global::SpectrumPeakArray* p0, global::SpectrumPeakArray* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void SpectrumPeakArray_FreeMemory(global::SpectrumPeakArray* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double SpectrumPeakGetEnclosingWidth(global::SpectrumPeak* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double SpectrumPeakGetPeakXValue(global::SpectrumPeak* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe int SpectrumPeakGetPixelNumber(global::SpectrumPeak* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
@@ -500,7 +500,7 @@ internal unsafe partial class Module1
     internal static unsafe void SpectrumPeak_SetBufferElements(global::SpectrumPeak* p0, int p1, double p2, double p3) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void SpectrumPeak_AllocateBuffers(global::SpectrumPeak* p0, int p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void SpectrumPeak_MakeReference(global::SpectrumPeak* p0, global::SpectrumPeak* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void aus(global::JString* p0, sbyte* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void convertMarshalToJstring(global::JString* p0, sbyte* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe void XYZColor_MakeReference(global::XYZColor* p0, global::CIEColor* p1) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double XYZColor_GetLittleZ(global::XYZColor* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe double XYZColor_GetLittleY(global::XYZColor* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);

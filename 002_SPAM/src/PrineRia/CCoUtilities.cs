@@ -7,9 +7,9 @@ namespace PrineRia
 	{
 		public unsafe static void convertFromManagedString(string managedString, JString* jstring)
 		{
-			// A null string yields a zero pointer, which is passed on to aus unchanged.
+			// A null string yields a zero pointer, which is passed on to convertMarshalToJstring unchanged.
 			IntPtr intPtr = Marshal.StringToHGlobalAnsi(managedString);
-			Module1.aus(jstring, (sbyte*)intPtr.ToPointer());
+			Module1.convertMarshalToJstring(jstring, (sbyte*)intPtr.ToPointer());
 			Marshal.FreeHGlobal(intPtr);
 		}
 	}
