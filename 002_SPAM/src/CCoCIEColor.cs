@@ -105,7 +105,7 @@ namespace SPAM {
         {
             if (disposing) {
                 // Native release runs only when disposing is true.
-                aze();
+                CIEColor_destroyUnmanagedObject();
             }
             return;
         }

@@ -61,13 +61,14 @@ namespace SPAM
 		}
 
 		/// <summary>
-		/// Dispose(false) releases nothing. Native cleanup happens only through awl.
+		/// Dispose(false) releases nothing. Native cleanup happens only through
+		/// CIEIlluminant_destroyUnmanagedObject.
 		/// </summary>
 		protected virtual void Dispose([MarshalAs(UnmanagedType.U1)] bool disposing)
 		{
 			if (disposing)
 			{
-				awl();
+				CIEIlluminant_destroyUnmanagedObject();
 			}
 		}
 

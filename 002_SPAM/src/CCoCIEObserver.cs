@@ -77,7 +77,7 @@ namespace SPAM
 		{
 			if (disposing)
 			{
-				awm();
+				CIEObserver_destroyUnmanagedObject();
 			}
 		}
 

@@ -71,7 +71,7 @@ namespace SPAM
 		{
 			if (disposing)
 			{
-				awn();
+				CIETestColorSample_destroyUnmanagedObject();
 			}
 		}
 

@@ -63,7 +63,7 @@ namespace SPAM
 			// Native cleanup runs only when disposing is true.
 			if (disposing)
 			{
-				awo();
+				ColorSpaceValue_destroyUnmanagedObject();
 			}
 		}
 

@@ -64,7 +64,7 @@ namespace SPAM {
             if (disposing) {
                 // Native cleanup runs only on explicit Dispose; a finalizer path passes false and
                 // skips it.
-                azc();
+                Illuminant_destroyUnmanagedObject();
             }
             return;
         }

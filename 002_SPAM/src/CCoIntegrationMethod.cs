@@ -76,7 +76,7 @@ namespace SPAM
 		{
 			if (disposing)
 			{
-				awp();
+				IntegrationMethod_destroyUnmanagedObject();
 			}
 		}
 

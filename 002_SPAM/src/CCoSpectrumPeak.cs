@@ -142,7 +142,7 @@ namespace SPAM
 		{
 			if (disposing)
 			{
-				awq();
+				SpectrumPeak_destroyUnmanagedObject();
 			}
 		}
 

@@ -93,7 +93,7 @@ namespace SPAM {
         {
             if (disposing) {
                 // Runs only for explicit disposal, never from a finalizer.
-                azd();
+                XYZColor_destroyUnmanagedObject();
             }
             return;
         }
