@@ -188,9 +188,9 @@ internal partial class Module1
 	internal unsafe static bool ShouldInitialize()
 	{
 		int num;
-		// Initialization runs when ye() holds and ub is still false, or when yf() holds, ue is
-		// false and native startup has not begun.
-		if (!((ye() && !ub) || (yf() && !ue && __native_startup_state == __enative_startup_state.__uninitialized)))
+		// Initialization runs when ye() holds and firstInitializationDone is still false, or when
+		// yf() holds, secondInitializationDone is false and native startup has not begun.
+		if (!((ye() && !firstInitializationDone) || (yf() && !secondInitializationDone && __native_startup_state == __enative_startup_state.__uninitialized)))
 		{
 			num = 0;
 		}
@@ -204,7 +204,7 @@ internal partial class Module1
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal unsafe static bool GetShutdownFlag()
 	{
-		return ud;
+		return shutdownFlag;
 	}
 
 	internal unsafe static void ResetModuleInitialized()
@@ -246,7 +246,7 @@ internal partial class Module1
 	internal unsafe static void InitializeDefaultAppDomain(LanguageSupport* a)
 	{
 		SetHandleTarget((rs*)a, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
-		yi();
+		InitializeDefaultAppDomainCore();
 	}
 
 	[DebuggerStepThrough]
@@ -269,16 +269,16 @@ internal partial class Module1
 		// The exit callbacks run before the CRT teardown. The state goes back to uninitialized so
 		// a later load initializes again.
 		_exit_callback();
-		ub = false;
-		// _cexit runs only when un is set, and un is cleared with it, so the CRT is never torn
-		// down twice through this path.
-		if (un)
+		firstInitializationDone = false;
+		// _cexit runs only when cexitPending is set, and cexitPending is cleared with it, so the CRT
+		// is never torn down twice through this path.
+		if (cexitPending)
 		{
 			_cexit();
 			__native_startup_state = __enative_startup_state.__uninitialized;
-			un = false;
+			cexitPending = false;
 		}
-		ue = false;
+		secondInitializationDone = false;
 		return 0;
 	}
 
@@ -291,13 +291,13 @@ internal partial class Module1
 		// events do nothing until ResetDomainUnloadEntered sets the flag back to 0.
 		if (moduleInitialized != 0 && Interlocked.Exchange(ref domainUnloadEntered, 1) == 0)
 		{
-			// The decrement is captured before the callback runs, so only the caller that takes uf
-			// to zero runs yz.
-			bool num2 = Interlocked.Decrement(ref uf) == 0;
+			// The decrement is captured before the callback runs, so only the caller that takes
+			// moduleLoadCount to zero runs OnModuleLoadCountZero.
+			bool num2 = Interlocked.Decrement(ref moduleLoadCount) == 0;
 			_app_exit_callback();
 			if (num2)
 			{
-				yz();
+				OnModuleLoadCountZero();
 			}
 		}
 	}
@@ -311,11 +311,11 @@ internal partial class Module1
 		{
 			// This undoes the increment made in Initialize. A failure here is rethrown with both
 			// the original and the nested exception attached.
-			bool num = Interlocked.Decrement(ref uf) == 0;
+			bool num = Interlocked.Decrement(ref moduleLoadCount) == 0;
 			RunAppExitCallback();
 			if (num)
 			{
-				yz();
+				OnModuleLoadCountZero();
 			}
 		}
 		catch (Exception nestedException)
@@ -346,8 +346,8 @@ internal partial class Module1
 	[DebuggerStepThrough]
 	internal unsafe static void Initialize(LanguageSupport* a)
 	{
-		// The flag records whether uf was incremented, so Cleanup undoes only a load that was
-		// actually counted.
+		// The flag records whether moduleLoadCount was incremented, so Cleanup undoes only a load
+		// that was actually counted.
 		bool flag = false;
 		RuntimeHelpers.PrepareConstrainedRegions();
 		try
@@ -361,10 +361,10 @@ internal partial class Module1
 			}
 			finally
 			{
-				Interlocked.Increment(ref uf);
+				Interlocked.Increment(ref moduleLoadCount);
 				flag = true;
 			}
-			yw(a);
+			InitializeCore(a);
 		}
 		catch (Exception innerException)
 		{
@@ -445,7 +445,7 @@ internal partial class Module1
 	internal unsafe static void SetLockHandle(object value)
 	{
 		lockHandle = null;
-		zl(value);
+		SetLockObject(value);
 	}
 
 	[DebuggerStepThrough]
@@ -454,7 +454,7 @@ internal partial class Module1
 	internal unsafe static bool IsLockInitialized()
 	{
 		int num;
-		if (zm() == null)
+		if (GetLockObject() == null)
 		{
 			num = 0;
 		}
@@ -474,7 +474,7 @@ internal partial class Module1
 		if (!IsLockInitialized())
 		{
 			lockHandle = null;
-			zl(new object());
+			SetLockObject(new object());
 			lockReferenceCount = 0;
 		}
 		lockReferenceCount++;
@@ -484,12 +484,12 @@ internal partial class Module1
 	[SecurityCritical]
 	internal static void ReleaseLockReference()
 	{
-		// zn runs only when the count reaches exactly zero. Releasing more times than the lock was
-		// added leaves the count negative.
+		// FreeLockObject runs only when the count reaches exactly zero. Releasing more times than the
+		// lock was added leaves the count negative.
 		lockReferenceCount--;
 		if (lockReferenceCount == 0)
 		{
-			zn();
+			FreeLockObject();
 		}
 	}
 
@@ -497,14 +497,14 @@ internal partial class Module1
 	[SecurityCritical]
 	internal static void EnterLock()
 	{
-		Monitor.Enter(zm());
+		Monitor.Enter(GetLockObject());
 	}
 
 	[DebuggerStepThrough]
 	[SecurityCritical]
 	internal static void ExitLock()
 	{
-		Monitor.Exit(zm());
+		Monitor.Exit(GetLockObject());
 	}
 
 	[SecurityCritical]
@@ -517,7 +517,7 @@ internal partial class Module1
 		bool result = false;
 		if (IsLockInitialized())
 		{
-			Monitor.Enter(zm());
+			Monitor.Enter(GetLockObject());
 			result = true;
 		}
 		return result;
@@ -531,7 +531,7 @@ internal partial class Module1
 		bool result = false;
 		if (IsLockInitialized())
 		{
-			Monitor.Exit(zm());
+			Monitor.Exit(GetLockObject());
 			result = true;
 		}
 		return result;
@@ -553,7 +553,7 @@ internal partial class Module1
 		lockReferenceCount--;
 		if (lockReferenceCount == 0)
 		{
-			zn();
+			FreeLockObject();
 		}
 	}
 
@@ -569,10 +569,10 @@ internal partial class Module1
 			// The block is 256 bytes. At 8 bytes per entry it holds 32 entries, which is why the
 			// size is set to 32.
 			IntPtr intPtr = Marshal.AllocHGlobal(256);
-			wk = (delegate*<void>*)EncodePointer(intPtr.ToPointer());
+			__onexitbegin_m = (delegate*<void>*)EncodePointer(intPtr.ToPointer());
 			// Setting begin and end to the same pointer marks the list as empty.
-			wm = wk;
-			wj = 32ul;
+			__onexitend_m = __onexitbegin_m;
+			__exit_list_size_m = 32ul;
 			result = 1;
 		}
 		return result;

@@ -90,11 +90,11 @@ internal partial class Module1
     internal static uint __native_dllmain_reason = uint.MaxValue;
     internal static uint __native_vcclrit_reason = uint.MaxValue;
     internal static __enative_startup_state __native_startup_state;
-    internal static bool ub, ud, ue, un;
-    internal static int uf;
-    internal static ulong wj;
-    internal static unsafe delegate*<void>* wk;
-    internal static unsafe delegate*<void>* wm;
+    internal static bool firstInitializationDone, shutdownFlag, secondInitializationDone, cexitPending;
+    internal static int moduleLoadCount;
+    internal static ulong __exit_list_size_m;
+    internal static unsafe delegate*<void>* __onexitbegin_m;
+    internal static unsafe delegate*<void>* __onexitend_m;
 }
 
 // ---- Native entry points (generated declarations; every body throws) ----
@@ -360,12 +360,12 @@ internal unsafe partial class Module1
     internal static unsafe void _exit_callback() => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe bool ye() => throw new NotSupportedException(global::SPAM.NotHere.Message);
     internal static unsafe bool yf() => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void yi() => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void yw(global::LanguageSupport* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void yz() => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void zl(object p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe object zm() => throw new NotSupportedException(global::SPAM.NotHere.Message);
-    internal static unsafe void zn() => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void InitializeDefaultAppDomainCore() => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void InitializeCore(global::LanguageSupport* p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void OnModuleLoadCountZero() => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void SetLockObject(object p0) => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe object GetLockObject() => throw new NotSupportedException(global::SPAM.NotHere.Message);
+    internal static unsafe void FreeLockObject() => throw new NotSupportedException(global::SPAM.NotHere.Message);
 }
 
 internal unsafe partial class Module1
