@@ -25,7 +25,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pAdvancedAbsoluteIrradiance = ptr;
@@ -46,7 +46,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pAdvancedAbsoluteIrradiance = ptr;
@@ -75,7 +75,7 @@ namespace SPAM
 		{
 			// Calls the Dispose(bool) overload declared in another part of this partial class.
 			this.Dispose(true);
-			GC.SuppressFinalize((object)this);
+			GC.SuppressFinalize(this);
 		}
 	}
 }

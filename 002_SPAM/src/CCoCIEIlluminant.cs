@@ -28,7 +28,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pCIEIlluminant = ptr;
@@ -49,7 +49,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pCIEIlluminant = ptr;
@@ -75,7 +75,7 @@ namespace SPAM
 		public void Dispose()
 		{
 			this.Dispose(disposing: true);
-			GC.SuppressFinalize((object)this);
+			GC.SuppressFinalize(this);
 		}
 	}
 }

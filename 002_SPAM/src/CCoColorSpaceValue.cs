@@ -26,7 +26,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pColorSpaceValue = ptr;
@@ -47,7 +47,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pColorSpaceValue = ptr;
@@ -70,7 +70,7 @@ namespace SPAM
 		public void Dispose()
 		{
 			this.Dispose(disposing: true);
-			GC.SuppressFinalize((object)this);
+			GC.SuppressFinalize(this);
 		}
 	}
 }

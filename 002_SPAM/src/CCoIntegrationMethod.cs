@@ -27,7 +27,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pIntegrationMethod = ptr;
@@ -48,7 +48,7 @@ namespace SPAM
 			{
 				if (!constructed)
 				{
-					Module1.delete((void*)memory);
+					Module1.delete(memory);
 				}
 			}
 			this._pIntegrationMethod = ptr;
@@ -83,7 +83,7 @@ namespace SPAM
 		public void Dispose()
 		{
 			this.Dispose(disposing: true);
-			GC.SuppressFinalize((object)this);
+			GC.SuppressFinalize(this);
 		}
 	}
 }
