@@ -74,7 +74,7 @@ internal partial class Module1
 		{
 			num = 0;
 		}
-		return (byte)num != 0;
+		return num != 0;
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -82,13 +82,13 @@ internal partial class Module1
 	{
 		// Reason 1 is process attach and reason 0 is process detach, as tested here and in
 		// IsProcessDetach.
-		return (byte)((__native_dllmain_reason == 1) ? 1u : 0u) != 0;
+		return ((__native_dllmain_reason == 1) ? 1u : 0u) != 0;
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
 	internal unsafe static bool IsProcessDetach()
 	{
-		return (byte)((__native_dllmain_reason == 0) ? 1u : 0u) != 0;
+		return ((__native_dllmain_reason == 0) ? 1u : 0u) != 0;
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -103,7 +103,7 @@ internal partial class Module1
 		{
 			num = 0;
 		}
-		return (byte)num != 0;
+		return num != 0;
 	}
 
 	/// <summary>
@@ -123,7 +123,7 @@ internal partial class Module1
 		{
 			num = 0;
 		}
-		if ((byte)num == 0)
+		if (num == 0)
 		{
 			return true;
 		}
@@ -136,7 +136,7 @@ internal partial class Module1
 		{
 			num2 = 0;
 		}
-		if ((byte)num2 != 0)
+		if (num2 != 0)
 		{
 			return true;
 		}
@@ -149,7 +149,7 @@ internal partial class Module1
 		{
 			num3 = 0;
 		}
-		return (byte)num3 != 0;
+		return num3 != 0;
 	}
 
 	internal static void ThrowNestedModuleLoadException(Exception innerException, Exception nestedException)
@@ -198,7 +198,7 @@ internal partial class Module1
 		{
 			num = 1;
 		}
-		return (byte)num != 0;
+		return num != 0;
 	}
 
 	[return: MarshalAs(UnmanagedType.U1)]
@@ -382,7 +382,7 @@ internal partial class Module1
 			{
 				Cleanup(a, null);
 			}
-			throw new ModuleLoadException(GetHandleTarget((rs*)a), (Exception)null);
+			throw new ModuleLoadException(GetHandleTarget((rs*)a), null);
 		}
 	}
 
@@ -435,7 +435,7 @@ internal partial class Module1
 		if (lockHandle != null)
 		{
 			IntPtr intPtr = new IntPtr(lockHandle);
-			return (ValueType)GCHandle.FromIntPtr(intPtr);
+			return GCHandle.FromIntPtr(intPtr);
 		}
 		return null;
 	}
@@ -462,7 +462,7 @@ internal partial class Module1
 		{
 			num = 1;
 		}
-		return (byte)num != 0;
+		return num != 0;
 	}
 
 	[DebuggerStepThrough]
@@ -561,10 +561,9 @@ internal partial class Module1
 	[DebuggerStepThrough]
 	internal unsafe static int _initatexit_m()
 	{
-		bool flag = true;
 		int result = 0;
 		// Returns 0 and allocates nothing when the lock could not be initialized.
-		if (InitializeLock() == flag)
+		if (InitializeLock())
 		{
 			// The block is 256 bytes. At 8 bytes per entry it holds 32 entries, which is why the
 			// size is set to 32.
