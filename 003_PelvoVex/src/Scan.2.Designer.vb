@@ -258,8 +258,8 @@ Partial Class Scan
         Me.FTIRPointAnnotation4 = New NationalInstruments.UI.XYPointAnnotation
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.HghjghjgToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.KkghgToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.PanToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ZoomXToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.ZoomYToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Zoom2xAroundPointToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ZoomHomeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem

@@ -810,7 +810,7 @@ Partial Class Scan
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.HghjghjgToolStripMenuItem, Me.KkghgToolStripMenuItem, Me.ZoomYToolStripMenuItem, Me.Zoom2xAroundPointToolStripMenuItem, Me.ZoomHomeToolStripMenuItem, Me.ToolStripSeparator11, Me.MoveSpectraToolStripMenuItem1, Me.ToolStripSeparator13, Me.ShowCursorToolStripMenuItem, Me.XYCursorFloatingToolStripMenuItem1, Me.ToolStripSeparator7, Me.ClearToolStripMenuItem1, Me.AddLabelToolStripMenuItem, Me.TrimToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.PanToolStripMenuItem1, Me.ZoomXToolStripMenuItem1, Me.ZoomYToolStripMenuItem, Me.Zoom2xAroundPointToolStripMenuItem, Me.ZoomHomeToolStripMenuItem, Me.ToolStripSeparator11, Me.MoveSpectraToolStripMenuItem1, Me.ToolStripSeparator13, Me.ShowCursorToolStripMenuItem, Me.XYCursorFloatingToolStripMenuItem1, Me.ToolStripSeparator7, Me.ClearToolStripMenuItem1, Me.AddLabelToolStripMenuItem, Me.TrimToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(250, 286)
         '
@@ -821,19 +821,19 @@ Partial Class Scan
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(249, 22)
         Me.ToolStripMenuItem1.Text = "Zoom X and Y"
         '
-        'HghjghjgToolStripMenuItem
+        'PanToolStripMenuItem1
         '
-        Me.HghjghjgToolStripMenuItem.Image = CType(resources.GetObject("HghjghjgToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.HghjghjgToolStripMenuItem.Name = "HghjghjgToolStripMenuItem"
-        Me.HghjghjgToolStripMenuItem.Size = New System.Drawing.Size(249, 22)
-        Me.HghjghjgToolStripMenuItem.Text = "Pan"
+        Me.PanToolStripMenuItem1.Image = CType(resources.GetObject("PanToolStripMenuItem1.Image"), System.Drawing.Image)
+        Me.PanToolStripMenuItem1.Name = "PanToolStripMenuItem1"
+        Me.PanToolStripMenuItem1.Size = New System.Drawing.Size(249, 22)
+        Me.PanToolStripMenuItem1.Text = "Pan"
         '
-        'KkghgToolStripMenuItem
+        'ZoomXToolStripMenuItem1
         '
-        Me.KkghgToolStripMenuItem.Image = CType(resources.GetObject("KkghgToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.KkghgToolStripMenuItem.Name = "KkghgToolStripMenuItem"
-        Me.KkghgToolStripMenuItem.Size = New System.Drawing.Size(249, 22)
-        Me.KkghgToolStripMenuItem.Text = "Zoom X"
+        Me.ZoomXToolStripMenuItem1.Image = CType(resources.GetObject("ZoomXToolStripMenuItem1.Image"), System.Drawing.Image)
+        Me.ZoomXToolStripMenuItem1.Name = "ZoomXToolStripMenuItem1"
+        Me.ZoomXToolStripMenuItem1.Size = New System.Drawing.Size(249, 22)
+        Me.ZoomXToolStripMenuItem1.Text = "Zoom X"
         '
         'ZoomYToolStripMenuItem
         '

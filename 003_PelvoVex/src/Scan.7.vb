@@ -49,10 +49,10 @@ Partial Public Class Scan
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         ToolStripButton11.PerformClick()
     End Sub
-    Private Sub HghjghjgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HghjghjgToolStripMenuItem.Click
+    Private Sub PanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PanToolStripMenuItem1.Click
         ToolStripButton13.PerformClick()
     End Sub
-    Private Sub KkghgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KkghgToolStripMenuItem.Click
+    Private Sub ZoomXToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomXToolStripMenuItem1.Click
         ToolStripButton14.PerformClick()
     End Sub
     Private Sub ZoomYToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomYToolStripMenuItem.Click

@@ -67,8 +67,8 @@ Partial Class Scan
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents StatusDark As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents HghjghjgToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents KkghgToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomXToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZoomYToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Zoom2xAroundPointToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ZoomHomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
