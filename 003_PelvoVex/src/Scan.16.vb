@@ -1006,10 +1006,10 @@ Partial Public Class Scan
                 Button3.Visible = True
                 Button3.Text = "Export to CrystalSleuth"
 
-                ' btnNormalize and Button1 are hidden in R but shown in both U and F, with
+                ' btnFindPeaks and Button1 are hidden in R but shown in both U and F, with
                 ' different captions per mode.
-                btnNormalize.Visible = False 'FTIR only
-                btnNormalize.Text = ""
+                btnFindPeaks.Visible = False 'FTIR only
+                btnFindPeaks.Text = ""
                 Button1.Visible = False 'FTIR Only
                 Button1.Text = ""
                 ' The caption is blanked whenever the button is hidden.
@@ -1027,8 +1027,8 @@ Partial Public Class Scan
                 Button6.Text = "Normalize"
                 Button3.Visible = True
                 Button3.Text = "Strong Smooth"
-                btnNormalize.Visible = True 'FTIR only
-                btnNormalize.Text = "Find Peaks"
+                btnFindPeaks.Visible = True 'FTIR only
+                btnFindPeaks.Text = "Find Peaks"
                 Button1.Visible = True 'FTIR Only
                 Button1.Text = "Clear Peaks"
                 Button14.Visible = False 'Magnet Button
@@ -1045,8 +1045,8 @@ Partial Public Class Scan
                 Button6.Text = "Diamond Type Analysis"
                 Button3.Visible = True
                 Button3.Text = "Strong Smooth"
-                btnNormalize.Visible = True 'FTIR only
-                btnNormalize.Text = "Find Peaks"
+                btnFindPeaks.Visible = True 'FTIR only
+                btnFindPeaks.Text = "Find Peaks"
                 Button1.Visible = True 'FTIR Only
                 Button1.Text = "Normalize"
                 Button14.Visible = False 'Magnet Button

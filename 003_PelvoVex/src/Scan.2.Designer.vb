@@ -153,7 +153,7 @@ Partial Class Scan
         Me.SquareRootSquashingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DiamondFTIRAnalysisToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NormalizedFirstDerivativeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.GridColToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.PhosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SampleXReferenceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EEPromToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Usb2k19ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -169,7 +169,7 @@ Partial Class Scan
         Me.JadepeaksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FTIRToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.InitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.RunRawToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.WaterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RunAveragedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CutYaxisToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.KillNoiseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -340,7 +340,7 @@ Partial Class Scan
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Button1 = New System.Windows.Forms.Button
-        Me.btnNormalize = New System.Windows.Forms.Button
+        Me.btnFindPeaks = New System.Windows.Forms.Button
         Me.Button14 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
         Me.Button3 = New System.Windows.Forms.Button

@@ -226,7 +226,7 @@ Partial Public Class Scan
         End If
     End Sub
 
-    Private Sub btnNormalize_Click(sender As Object, e As EventArgs) Handles btnNormalize.Click
+    Private Sub btnFindPeaks_Click(sender As Object, e As EventArgs) Handles btnFindPeaks.Click
         ' UVN calculates peak positions in nanometres; FTIR finds peaks.
         If SoftwareMode = "UVN" Then
             CalculatePeakLocationsInNanometersToolStripMenuItem.PerformClick()

@@ -551,7 +551,7 @@ Partial Class Scan
         '
         'AdministratorToolsToolStripMenuItem
         '
-        Me.AdministratorToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SoftwareModeToolStripMenuItem, Me.SpectraDatabaseToolStripMenuItem, Me.GPIOToolStripMenuItem, Me.ChangeDBIDToolStripMenuItem, Me.UVVISNIRToolStripMenuItem, Me.MakeImageForWebsiteToolStripMenuItem, Me.SpecialApplicationsToolStripMenuItem, Me.DiamondFTIRAnalysisToolStripMenuItem, Me.NormalizedFirstDerivativeToolStripMenuItem, Me.GridColToolStripMenuItem, Me.SampleXReferenceToolStripMenuItem, Me.EEPromToolStripMenuItem, Me.SpamColorToolStripMenuItem, Me.SpamPeakToolStripMenuItem, Me.PixelSpectrumToolStripMenuItem, Me.USBProgrammerToolStripMenuItem, Me.ShutterCycleTestToolStripMenuItem, Me.MD5CalculatorToolStripMenuItem, Me.SearchTimesToolStripMenuItem, Me.JadepeaksToolStripMenuItem, Me.FTIRToolStripMenuItem, Me.TempTool1ToolStripMenuItem})
+        Me.AdministratorToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SoftwareModeToolStripMenuItem, Me.SpectraDatabaseToolStripMenuItem, Me.GPIOToolStripMenuItem, Me.ChangeDBIDToolStripMenuItem, Me.UVVISNIRToolStripMenuItem, Me.MakeImageForWebsiteToolStripMenuItem, Me.SpecialApplicationsToolStripMenuItem, Me.DiamondFTIRAnalysisToolStripMenuItem, Me.NormalizedFirstDerivativeToolStripMenuItem, Me.PhosToolStripMenuItem, Me.SampleXReferenceToolStripMenuItem, Me.EEPromToolStripMenuItem, Me.SpamColorToolStripMenuItem, Me.SpamPeakToolStripMenuItem, Me.PixelSpectrumToolStripMenuItem, Me.USBProgrammerToolStripMenuItem, Me.ShutterCycleTestToolStripMenuItem, Me.MD5CalculatorToolStripMenuItem, Me.SearchTimesToolStripMenuItem, Me.JadepeaksToolStripMenuItem, Me.FTIRToolStripMenuItem, Me.TempTool1ToolStripMenuItem})
         Me.AdministratorToolsToolStripMenuItem.Enabled = False
         Me.AdministratorToolsToolStripMenuItem.Name = "AdministratorToolsToolStripMenuItem"
         Me.AdministratorToolsToolStripMenuItem.Size = New System.Drawing.Size(124, 20)
@@ -808,11 +808,11 @@ Partial Class Scan
         Me.NormalizedFirstDerivativeToolStripMenuItem.Size = New System.Drawing.Size(215, 22)
         Me.NormalizedFirstDerivativeToolStripMenuItem.Text = "Normalized First Derivative"
         '
-        'GridColToolStripMenuItem
+        'PhosToolStripMenuItem
         '
-        Me.GridColToolStripMenuItem.Name = "GridColToolStripMenuItem"
-        Me.GridColToolStripMenuItem.Size = New System.Drawing.Size(215, 22)
-        Me.GridColToolStripMenuItem.Text = "Phos"
+        Me.PhosToolStripMenuItem.Name = "PhosToolStripMenuItem"
+        Me.PhosToolStripMenuItem.Size = New System.Drawing.Size(215, 22)
+        Me.PhosToolStripMenuItem.Text = "Phos"
         '
         'SampleXReferenceToolStripMenuItem
         '
@@ -897,7 +897,7 @@ Partial Class Scan
         '
         'FTIRToolStripMenuItem
         '
-        Me.FTIRToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InitToolStripMenuItem, Me.RunRawToolStripMenuItem, Me.RunAveragedToolStripMenuItem, Me.CutYaxisToolStripMenuItem, Me.KillNoiseToolStripMenuItem, Me.AlexToolStripMenuItem, Me.AdjustSignalToolStripMenuItem, Me.SearchDiaToolStripMenuItem, Me.PeakLocationsToolStripMenuItem, Me.FTIRWizardToolStripMenuItem, Me.KubelkaMunkToolStripMenuItem, Me.CreateShortcutToolStripMenuItem})
+        Me.FTIRToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InitToolStripMenuItem, Me.WaterToolStripMenuItem, Me.RunAveragedToolStripMenuItem, Me.CutYaxisToolStripMenuItem, Me.KillNoiseToolStripMenuItem, Me.AlexToolStripMenuItem, Me.AdjustSignalToolStripMenuItem, Me.SearchDiaToolStripMenuItem, Me.PeakLocationsToolStripMenuItem, Me.FTIRWizardToolStripMenuItem, Me.KubelkaMunkToolStripMenuItem, Me.CreateShortcutToolStripMenuItem})
         Me.FTIRToolStripMenuItem.Name = "FTIRToolStripMenuItem"
         Me.FTIRToolStripMenuItem.Size = New System.Drawing.Size(215, 22)
         Me.FTIRToolStripMenuItem.Text = "FTIR"
@@ -908,11 +908,11 @@ Partial Class Scan
         Me.InitToolStripMenuItem.Size = New System.Drawing.Size(155, 22)
         Me.InitToolStripMenuItem.Text = "Search device"
         '
-        'RunRawToolStripMenuItem
+        'WaterToolStripMenuItem
         '
-        Me.RunRawToolStripMenuItem.Name = "RunRawToolStripMenuItem"
-        Me.RunRawToolStripMenuItem.Size = New System.Drawing.Size(155, 22)
-        Me.RunRawToolStripMenuItem.Text = "Water"
+        Me.WaterToolStripMenuItem.Name = "WaterToolStripMenuItem"
+        Me.WaterToolStripMenuItem.Size = New System.Drawing.Size(155, 22)
+        Me.WaterToolStripMenuItem.Text = "Water"
         '
         'RunAveragedToolStripMenuItem
         '

@@ -109,7 +109,7 @@ Partial Public Class Scan
         NormalizedFirstDerivative(0)
     End Sub
 
-    Private Sub GridColToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GridColToolStripMenuItem.Click
+    Private Sub PhosToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PhosToolStripMenuItem.Click
         Full.Show()
         Full.AcquireSpectrum(NumericUpDownAverages.Value, "Phos")
     End Sub

@@ -276,7 +276,7 @@ Partial Public Class Scan
     End Sub
 
 
-    Private Sub RunRawToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RunRawToolStripMenuItem.Click
+    Private Sub WaterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles WaterToolStripMenuItem.Click
         Dim y As Double
         Dim SampleYValues, SampleXValues, StandardXValues, StandardYValues As Object
         Dim StandardWavelength() As Double

@@ -736,7 +736,7 @@ Partial Class Scan
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.Button1)
-        Me.GroupBox1.Controls.Add(Me.btnNormalize)
+        Me.GroupBox1.Controls.Add(Me.btnFindPeaks)
         Me.GroupBox1.Controls.Add(Me.Button14)
         Me.GroupBox1.Controls.Add(Me.Button2)
         Me.GroupBox1.Controls.Add(Me.Button3)
@@ -761,16 +761,16 @@ Partial Class Scan
         Me.Button1.UseVisualStyleBackColor = True
         Me.Button1.Visible = False
         '
-        'btnNormalize
+        'btnFindPeaks
         '
-        Me.btnNormalize.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnNormalize.Location = New System.Drawing.Point(7, 150)
-        Me.btnNormalize.Name = "btnNormalize"
-        Me.btnNormalize.Size = New System.Drawing.Size(110, 63)
-        Me.btnNormalize.TabIndex = 7
-        Me.btnNormalize.Text = "Find Peaks"
-        Me.btnNormalize.UseVisualStyleBackColor = True
-        Me.btnNormalize.Visible = False
+        Me.btnFindPeaks.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFindPeaks.Location = New System.Drawing.Point(7, 150)
+        Me.btnFindPeaks.Name = "btnFindPeaks"
+        Me.btnFindPeaks.Size = New System.Drawing.Size(110, 63)
+        Me.btnFindPeaks.TabIndex = 7
+        Me.btnFindPeaks.Text = "Find Peaks"
+        Me.btnFindPeaks.UseVisualStyleBackColor = True
+        Me.btnFindPeaks.Visible = False
         '
         'Button14
         '

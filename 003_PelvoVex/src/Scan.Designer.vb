@@ -367,7 +367,7 @@ Partial Class Scan
     Friend WithEvents btnXenon As System.Windows.Forms.RadioButton
     Friend WithEvents btnHalogen As System.Windows.Forms.RadioButton
     Friend WithEvents Label76 As System.Windows.Forms.Label
-    Friend WithEvents btnNormalize As System.Windows.Forms.Button
+    Friend WithEvents btnFindPeaks As System.Windows.Forms.Button
     Friend WithEvents ToolStripButton20 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripbuttonScanSample As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
@@ -388,7 +388,7 @@ Partial Class Scan
     Friend WithEvents LineThicknessToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SuperimposeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NormalizedFirstDerivativeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GridColToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PhosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SampleXReferenceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LabelHW As System.Windows.Forms.Label
     Friend WithEvents Label77 As System.Windows.Forms.Label
@@ -450,7 +450,7 @@ Partial Class Scan
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents NumericUpDownFTIRAverages As System.Windows.Forms.NumericUpDown
-    Friend WithEvents RunRawToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WaterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RunAveragedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ComboBoxFTIRResolution As System.Windows.Forms.ComboBox
     Friend WithEvents PictureBoxFTIR As System.Windows.Forms.PictureBox

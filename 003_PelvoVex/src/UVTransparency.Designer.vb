@@ -40,7 +40,7 @@ Partial Class UVTransparency
         Me.LabelPass = New System.Windows.Forms.Label()
         Me.Gauge1 = New NationalInstruments.UI.WindowsForms.Gauge()
         Me.LabelInitial = New System.Windows.Forms.Label()
-        Me.CheckBoxSearchPL = New System.Windows.Forms.CheckBox()
+        Me.CheckBoxAudioSignal = New System.Windows.Forms.CheckBox()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.PanelRaman = New System.Windows.Forms.Panel()
         Me.PanelRamanFail = New System.Windows.Forms.Panel()
@@ -273,18 +273,18 @@ Partial Class UVTransparency
         Me.LabelInitial.Text = "Please wait for self calibration..."
         Me.LabelInitial.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'CheckBoxSearchPL
+        'CheckBoxAudioSignal
         '
-        Me.CheckBoxSearchPL.AutoSize = True
-        Me.CheckBoxSearchPL.Checked = True
-        Me.CheckBoxSearchPL.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBoxSearchPL.Location = New System.Drawing.Point(599, 492)
-        Me.CheckBoxSearchPL.Name = "CheckBoxSearchPL"
-        Me.CheckBoxSearchPL.Size = New System.Drawing.Size(83, 17)
-        Me.CheckBoxSearchPL.TabIndex = 26
-        Me.CheckBoxSearchPL.Text = "Audio signal"
-        Me.CheckBoxSearchPL.UseVisualStyleBackColor = True
-        Me.CheckBoxSearchPL.Visible = False
+        Me.CheckBoxAudioSignal.AutoSize = True
+        Me.CheckBoxAudioSignal.Checked = True
+        Me.CheckBoxAudioSignal.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CheckBoxAudioSignal.Location = New System.Drawing.Point(599, 492)
+        Me.CheckBoxAudioSignal.Name = "CheckBoxAudioSignal"
+        Me.CheckBoxAudioSignal.Size = New System.Drawing.Size(83, 17)
+        Me.CheckBoxAudioSignal.TabIndex = 26
+        Me.CheckBoxAudioSignal.Text = "Audio signal"
+        Me.CheckBoxAudioSignal.UseVisualStyleBackColor = True
+        Me.CheckBoxAudioSignal.Visible = False
         '
         'Button2
         '
@@ -838,7 +838,7 @@ Partial Class UVTransparency
         Me.Controls.Add(Me.PanelRaman)
         Me.Controls.Add(Me.LabelPass)
         Me.Controls.Add(Me.LabelInitial)
-        Me.Controls.Add(Me.CheckBoxSearchPL)
+        Me.Controls.Add(Me.CheckBoxAudioSignal)
         Me.Controls.Add(Me.LabelResult)
         Me.Controls.Add(Me.ScatterGraph1)
         Me.Controls.Add(Me.PictureBox1)
@@ -890,7 +890,7 @@ Partial Class UVTransparency
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents LabelPass As System.Windows.Forms.Label
     Friend WithEvents Gauge1 As NationalInstruments.UI.WindowsForms.Gauge
-    Friend WithEvents CheckBoxSearchPL As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAudioSignal As System.Windows.Forms.CheckBox
     Friend WithEvents LabelInitial As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents PanelRaman As System.Windows.Forms.Panel
