@@ -66,12 +66,12 @@ Public Class LibraryUpdateAsync
         End If
         FileExists = My.Computer.FileSystem.FileExists(DBLocationOfOpenInstance)
         If FileExists = True Then
-            Dim YYY As Type = System.Type.GetTypeFromCLSID(New Guid("00000514-0000-0010-8000-00AA006D2EA4"))
+            Dim ADOConType As Type = System.Type.GetTypeFromCLSID(New Guid("00000514-0000-0010-8000-00AA006D2EA4"))
             Dim ADOCon As ADODB.Connection = CType(CreateObject("ADODB.Connection"), ADODB.Connection)
             ADOCon.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & DBLocationOfOpenInstance & ";OLE DB Services=-1;Persist Security Info=False;"
 
             ADOCon.Open()
-            Dim ZZZ As Type = System.Type.GetTypeFromCLSID(New Guid("00000535-0000-0010-8000-00AA006D2EA4"))
+            Dim rsRecordsetType As Type = System.Type.GetTypeFromCLSID(New Guid("00000535-0000-0010-8000-00AA006D2EA4"))
             Dim rsRecordset As ADODB.Recordset = CType(CreateObject("ADODB.Recordset"), ADODB.Recordset)
 
             rsRecordset.CursorLocation = ADODB.CursorLocationEnum.adUseClient

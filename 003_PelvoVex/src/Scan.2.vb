@@ -311,10 +311,10 @@ Partial Public Class Scan
         inputWriter.WriteLine("tempB.txt")
         inputWriter.WriteLine(vbCr)
 
-        Dim asdf As String
+        Dim firstOutputLine As String
         ' ReadLine blocks until the tool prints a line or closes its output, so the sleep below
         ' starts only after that first line appears.
-        asdf = outputReader.ReadLine
+        firstOutputLine = outputReader.ReadLine
 
         Thread.Sleep(BackgroundCorrectionDelay)
         p.Kill()
@@ -358,10 +358,10 @@ Partial Public Class Scan
         inputWriter.WriteLine("tempB.txt")
         inputWriter.WriteLine(vbCr)
 
-        Dim asdf As String
+        Dim firstOutputLine As String
 
         ' As in GETASH, this blocks on the first output line before the timed wait begins.
-        asdf = outputReader.ReadLine
+        firstOutputLine = outputReader.ReadLine
 
         Thread.Sleep(BackgroundCorrectionDelay)
         p.Kill()
@@ -401,9 +401,9 @@ Partial Public Class Scan
         inputWriter.WriteLine("tempB.txt")
         inputWriter.WriteLine(vbCr)
 
-        Dim asdf As String
+        Dim firstOutputLine As String
 
-        asdf = outputReader.ReadLine
+        firstOutputLine = outputReader.ReadLine
 
         Thread.Sleep(BackgroundCorrectionDelay)
         p.Kill()

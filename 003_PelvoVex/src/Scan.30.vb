@@ -567,7 +567,7 @@ Partial Public Class Scan
         ' peak so the same peak is not returned again.
         While ch_nm > 0
             ch_nm = pFinder.getNextPeakWavelength(dMovingAverage, intPeakWidth, dmc)
-            Dim fata As Double = 0
+            Dim peakHeight As Double = 0
             cle(k) = DirectCast(DiaN.XyPointAnnotation1.Clone, XYPointAnnotation)
             cle(k).Visible = True
             cle(k).CaptionForeColor = Color.White
@@ -575,14 +575,14 @@ Partial Public Class Scan
 
             For j3 As Integer = 0 To UBound(Xdata)
                 If Xdata(j3) = ch_nm Then
-                    fata = Ydata(j3)
+                    peakHeight = Ydata(j3)
                 End If
             Next
 
             If B1stData = 1 And axis = 1 Then
                 cle(k).Caption = GetRamanScale(WaveLengthValue, ch_nm)
-                cle(k).SetPosition(GetRamanScale(WaveLengthValue, ch_nm), fata)
-                cle(k).ToolTip = GetRamanScale(WaveLengthValue, ch_nm) & "," & fata
+                cle(k).SetPosition(GetRamanScale(WaveLengthValue, ch_nm), peakHeight)
+                cle(k).ToolTip = GetRamanScale(WaveLengthValue, ch_nm) & "," & peakHeight
             End If
 
             ' Peaks at 200–462, 490–990 and 1380–1401 are never annotated, 1006–1014 always is,
@@ -595,7 +595,7 @@ Partial Public Class Scan
                 ElseIf pc >= 1380 And pc <= 1401 Then
                 ElseIf pc >= 1006 And pc <= 1014 Then
                     DiaN.ScatterGraph1.Annotations.Add(cle(k))
-                ElseIf fata < satLevel Then
+                ElseIf peakHeight < satLevel Then
                     DiaN.ScatterGraph1.Annotations.Add(cle(k))
                 End If
 
@@ -665,7 +665,7 @@ Partial Public Class Scan
             End Try
             k += 1
             dMovingAverage = ch_nm + 0.1
-            fata = 0
+            peakHeight = 0
         End While
 
         DiaN.ScatterGraph1.Refresh()
