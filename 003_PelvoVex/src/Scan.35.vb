@@ -27,11 +27,11 @@ Partial Public Class Scan
         Dim SearchAlgorithm532ADV2 As Double
         Dim RecordSetSQL As ADODB.Recordset
         Dim ii As Integer
-        Dim yHeadingArray As Object
+        Dim xHeadingArray As Object
         Dim OldUpperRestrictions() As Integer
         Dim UpperRestrictions() As Double
         Dim UpperRestrictionsResults() As Double
-        Dim xDataPLSearchWavenumberAxis As Object
+        Dim yDataPLSearchWavenumberAxis As Object
         Dim u As Integer
         Dim Counterqq As Integer
         Dim yyyyy As Integer
@@ -77,28 +77,26 @@ Partial Public Class Scan
         ' from an earlier search would otherwise keep stale values.
         ConnectionCommand.CommandText = "UPDATE RamanSearchDataTemp SET AU=Null, AUPrev=Null"
         ConnectionCommand.Execute()
-        ' Despite the names, this array holds the plot's intensities and yHeadingArray holds its
-        ' wavenumbers.
-        xDataPLSearchWavenumberAxis = ScatterGraph1.Plots.Item(0).GetYData()
-        yHeadingArray = ScatterGraph1.Plots.Item(0).GetXData()
+        yDataPLSearchWavenumberAxis = ScatterGraph1.Plots.Item(0).GetYData()
+        xHeadingArray = ScatterGraph1.Plots.Item(0).GetXData()
 
         ' - get the max
         SearchID = 0
-        For u = 0 To UBound(xDataPLSearchWavenumberAxis)
-            If xDataPLSearchWavenumberAxis(u) > SearchID Then
-                SearchID = xDataPLSearchWavenumberAxis(u)
+        For u = 0 To UBound(yDataPLSearchWavenumberAxis)
+            If yDataPLSearchWavenumberAxis(u) > SearchID Then
+                SearchID = yDataPLSearchWavenumberAxis(u)
             End If
         Next
 
-        For u = 0 To UBound(xDataPLSearchWavenumberAxis)
-            xDataPLSearchWavenumberAxis(u) = xDataPLSearchWavenumberAxis(u) / SearchID
+        For u = 0 To UBound(yDataPLSearchWavenumberAxis)
+            yDataPLSearchWavenumberAxis(u) = yDataPLSearchWavenumberAxis(u) / SearchID
         Next
 
         ' The first target is the first whole wavenumber above the first sample. The last is the
         ' second-to-last sample, so every target has a following sample to interpolate with. E.g.
         ' samples 400.3 … 3999.7, 4000.2 give i = 401, yy = 4000 and arrays of 3601 slots.
-        i = Math.Round(yHeadingArray(0)) + 1
-        yy = Math.Round(yHeadingArray(UBound(yHeadingArray) - 1))
+        i = Math.Round(xHeadingArray(0)) + 1
+        yy = Math.Round(xHeadingArray(UBound(xHeadingArray) - 1))
         ReDim OldUpperRestrictions(1 + yy - i)
         ReDim UpperRestrictions(1 + yy - i)
         ReDim UpperRestrictionsResults(1 + yy - i)
@@ -110,13 +108,13 @@ Partial Public Class Scan
             ' Keeps the last pair of samples whose left point lies below the target, and the first
             ' sample at or above the target ends the scan. The next scan restarts 10 samples back,
             ' so it does not begin again from the start.
-            For yyyyy = ii To UBound(yHeadingArray) - 1
+            For yyyyy = ii To UBound(xHeadingArray) - 1
 
-                If yHeadingArray(yyyyy) < OldUpperRestrictions(Counterqq) Then
-                    xHeadingArray1 = yHeadingArray(yyyyy)
-                    yDataPLSearchWavenumberAxis1 = xDataPLSearchWavenumberAxis(yyyyy)
-                    xHeadingArray2 = yHeadingArray(yyyyy + 1)
-                    yDataPLSearchWavenumberAxis2 = xDataPLSearchWavenumberAxis(yyyyy + 1)
+                If xHeadingArray(yyyyy) < OldUpperRestrictions(Counterqq) Then
+                    xHeadingArray1 = xHeadingArray(yyyyy)
+                    yDataPLSearchWavenumberAxis1 = yDataPLSearchWavenumberAxis(yyyyy)
+                    xHeadingArray2 = xHeadingArray(yyyyy + 1)
+                    yDataPLSearchWavenumberAxis2 = yDataPLSearchWavenumberAxis(yyyyy + 1)
 
                     ii = yyyyy - 10
                     If ii < 0 Then

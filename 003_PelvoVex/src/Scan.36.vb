@@ -12,12 +12,12 @@ Partial Public Class Scan
         Dim dataX
         dataY = DirectCast(ScatterGraph1.Plots.Item(5), NationalInstruments.UI.XYPlot).GetYData 'Retrieves data smoothed by Spam
         dataX = DirectCast(ScatterGraph1.Plots.Item(5), NationalInstruments.UI.XYPlot).GetXData
-        ' Despite the names, yMin ends up holding the largest y in the x window and yMax the
-        ' smallest. If no point falls in the window, both keep their starting values.
-        Dim yMin, yMax As Double 'use this instead of .GetYAxisAutoRange because this will provide a smaller range
+        ' yMax ends up holding the largest y in the x window and yMin the smallest. If no point
+        ' falls in the window, both keep their starting values.
+        Dim yMax, yMin As Double 'use this instead of .GetYAxisAutoRange because this will provide a smaller range
         Dim xMin, xMax As Integer
-        yMin = 0
-        yMax = 1000000000
+        yMax = 0
+        yMin = 1000000000
 
         xMin = 1900
         xMax = 4200
@@ -27,20 +27,20 @@ Partial Public Class Scan
         'find the lowest and highest value
         For i = 0 To UBound(dataX)
             If dataX(i) <= xMax And dataX(i) >= xMin Then
-                If yMin < dataY(i) Then
-                    yMin = dataY(i)
-                End If
-                If dataY(i) < yMax Then
+                If yMax < dataY(i) Then
                     yMax = dataY(i)
+                End If
+                If dataY(i) < yMin Then
+                    yMin = dataY(i)
                 End If
             End If
         Next
 
         ' The synthetic reference is opened before the natural one, as the note on the next line
         ' requires.
-        Dim AlexSyntID As Integer = FTIR_OpenRef(716, "Ref: Alexandrite, synthetic", "#ffa500", 0, yMin, 0, 15000)
+        Dim AlexSyntID As Integer = FTIR_OpenRef(716, "Ref: Alexandrite, synthetic", "#ffa500", 0, yMax, 0, 15000)
 
-        Dim AlexNatID As Integer = FTIR_OpenRef(572, "Ref: Alexandrite, natural", "#008000", 0, yMin, 0, 15000) 'DO NOT open green first because algorithm for locating the peaks, 'require lowest point for synthetic
+        Dim AlexNatID As Integer = FTIR_OpenRef(572, "Ref: Alexandrite, natural", "#008000", 0, yMax, 0, 15000) 'DO NOT open green first because algorithm for locating the peaks, 'require lowest point for synthetic
 
         'Find the lowest and highest value for the plot
         dataY = DirectCast(ScatterGraph1.Plots.Item(AlexNatID), NationalInstruments.UI.XYPlot).GetYData 'Retrieves data smoothed by Spam
@@ -50,11 +50,11 @@ Partial Public Class Scan
         dataX = DirectCast(ScatterGraph1.Plots.Item(AlexNatID), NationalInstruments.UI.XYPlot).GetXData
         For i = 0 To UBound(dataX)
             If dataX(i) <= xMax And dataX(i) >= xMin Then
-                If yMin < dataY(i) Then
-                    yMin = dataY(i)
-                End If
-                If dataY(i) < yMax Then
+                If yMax < dataY(i) Then
                     yMax = dataY(i)
+                End If
+                If dataY(i) < yMin Then
+                    yMin = dataY(i)
                 End If
             End If
         Next
@@ -62,7 +62,7 @@ Partial Public Class Scan
         ScatterGraph1.ZoomAnimation = True
         ' The zoom starts at the lowest y and adds 20% headroom. For example, with a low of 0.2
         ' and a high of 1.2, the height is 1.2 and the top is 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots.Item(0), xMin, yMax, xMax - xMin, (yMin - yMax) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots.Item(0), xMin, yMin, xMax - xMin, (yMax - yMin) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         For i = 0 To UBound(dataX)
@@ -112,10 +112,10 @@ Partial Public Class Scan
         Dim dataX
         dataY = DirectCast(ScatterGraph1.Plots.Item(5), NationalInstruments.UI.XYPlot).GetYData 'Retrieves data smoothed by Spam
         dataX = DirectCast(ScatterGraph1.Plots.Item(5), NationalInstruments.UI.XYPlot).GetXData
-        Dim yMin, yMax As Double 'use this instead of .GetYAxisAutoRange because this will provide a smaller range
+        Dim yMax, yMin As Double 'use this instead of .GetYAxisAutoRange because this will provide a smaller range
         Dim xMin, xMax As Integer
-        yMin = 0
-        yMax = 1000000000
+        yMax = 0
+        yMin = 1000000000
 
         ' This window starts at 2000, while the natural check starts at 1900.
         xMin = 2000
@@ -125,17 +125,17 @@ Partial Public Class Scan
         'find the lowest and highest value for the current Y plot
         For init = 0 To UBound(dataX)
             If dataX(init) <= xMax And dataX(init) >= xMin Then
-                If yMin < dataY(init) Then
-                    yMin = dataY(init)
-                End If
-                If dataY(init) < yMax Then
+                If yMax < dataY(init) Then
                     yMax = dataY(init)
+                End If
+                If dataY(init) < yMin Then
+                    yMin = dataY(init)
                 End If
             End If
         Next
 
         ScatterGraph1.ZoomAnimation = True
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots.Item(0), xMin, yMax, xMax - xMin, (yMin - yMax) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots.Item(0), xMin, yMin, xMax - xMin, (yMax - yMin) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         ' These labels are placed on the sample's own curve.

@@ -28,20 +28,18 @@ Partial Public Class Scan
         xArray = ScatterGraph1.Plots(5).GetXData
 
         'first find the highest peak ----------------------------------------
-        Dim minvalue As Double = 0
-        ' Despite the names, minvalue ends as the band's highest intensity and Maxvalue as its
-        ' lowest.
-        Dim Maxvalue As Double = 100000000000
+        Dim maxvalue As Double = 0
+        Dim minvalue As Double = 100000000000
         Dim smallerLimit = 3800
         Dim GreaterLimit = 4600
 
         For i = 0 To UBound(xArray)
             If xArray(i) <= GreaterLimit And xArray(i) >= smallerLimit Then
-                If minvalue < MyYArray(i) Then
-                    minvalue = MyYArray(i)
+                If maxvalue < MyYArray(i) Then
+                    maxvalue = MyYArray(i)
                 End If
-                If MyYArray(i) < Maxvalue Then
-                    Maxvalue = MyYArray(i)
+                If MyYArray(i) < minvalue Then
+                    minvalue = MyYArray(i)
                 End If
             End If
         Next i
@@ -50,7 +48,7 @@ Partial Public Class Scan
 
         ' Y origin is the band's lowest intensity and height is 1.2 times the range, so the top
         ' gets 20% headroom; for a low of 0.2 and a high of 1.2 the view spans 0.2 to 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), smallerLimit, Maxvalue, GreaterLimit - smallerLimit, (minvalue - Maxvalue) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), smallerLimit, minvalue, GreaterLimit - smallerLimit, (maxvalue - minvalue) * 1.2)
         ' Only this zoom is animated.
         ScatterGraph1.ZoomAnimation = False
 

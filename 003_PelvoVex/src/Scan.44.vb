@@ -15,13 +15,13 @@ Partial Public Class Scan
         SPAMSPline_to_FTIRInteger(0, 5, False)
 
         Dim SearchTextFTIR As String
-        Dim MinYFTIR As Double
+        Dim MaxYFTIR As Double
         Dim MinY2FTIR As Double
         Dim YData As Object
         Dim FTIRXData As Object
-        ' Despite its name, MinYFTIR keeps the highest Y in the band; starting at 0 means that top
-        ' never goes below zero.
-        MinYFTIR = 0
+        ' MaxYFTIR keeps the highest Y in the band; starting at 0 means that top never goes below
+        ' zero.
+        MaxYFTIR = 0
         ' MinY2FTIR keeps the lowest Y in the band, so it starts far above any expected value; if
         ' no point falls in 1800–4500 it stays at 10^11.
         MinY2FTIR = 10 ^ 11
@@ -36,8 +36,8 @@ Partial Public Class Scan
         For i = 0 To UBound(FTIRXData)
             ' Both ends of the band are inclusive.
             If FTIRXData(i) <= MaxFTIR And FTIRXData(i) >= MinFTIR Then
-                If MinYFTIR < YData(i) Then
-                    MinYFTIR = YData(i)
+                If MaxYFTIR < YData(i) Then
+                    MaxYFTIR = YData(i)
                 End If
                 If YData(i) < MinY2FTIR Then
                     MinY2FTIR = YData(i)
@@ -47,7 +47,7 @@ Partial Public Class Scan
         ScatterGraph1.ZoomAnimation = True
         ' The height adds 20% headroom over the band's Y span: a low of 0.2 and a high of 1.2 give
         ' a height of 1.2, so the view reaches 1.4. The width is 4500 − 1800 = 2700.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), MinFTIR, MinY2FTIR, MaxFTIR - MinFTIR, (MinYFTIR - MinY2FTIR) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), MinFTIR, MinY2FTIR, MaxFTIR - MinFTIR, (MaxYFTIR - MinY2FTIR) * 1.2)
         ' Animation is switched back off so only this zoom is animated.
         ScatterGraph1.ZoomAnimation = False
 

@@ -64,19 +64,17 @@ Partial Public Class Scan
 
         Dim OutputYArray = ScatterGraph1.Plots(5).GetYData()
         Dim OutputXArray = ScatterGraph1.Plots(5).GetXData()
-        ' Despite the names, IntensityMin collects the largest Y in range and IntensityMax the
-        ' smallest.
-        Dim IntensityMin As Double = 0
-        Dim IntensityMax As Double = 100000000000.0
+        Dim IntensityMax As Double = 0
+        Dim IntensityMin As Double = 100000000000.0
         ' Taken over every point, not only Xmin..XMax, and passed to FTIR_OpenRef.
         Dim Inten2 As Double = 0
         For j = 0 To UBound(OutputXArray)
             If OutputXArray(j) <= XMax And OutputXArray(j) >= Xmin Then
-                If IntensityMin < OutputYArray(j) Then
-                    IntensityMin = OutputYArray(j)
-                End If
-                If OutputYArray(j) < IntensityMax Then
+                If IntensityMax < OutputYArray(j) Then
                     IntensityMax = OutputYArray(j)
+                End If
+                If OutputYArray(j) < IntensityMin Then
+                    IntensityMin = OutputYArray(j)
                 End If
             End If
             If Inten2 < OutputYArray(j) Then
@@ -90,11 +88,11 @@ Partial Public Class Scan
         ' together.
         For j = 0 To UBound(OutputXArray)
             If OutputXArray(j) <= XMax And OutputXArray(j) >= Xmin Then
-                If IntensityMin < OutputYArray(j) Then
-                    IntensityMin = OutputYArray(j)
-                End If
-                If OutputYArray(j) < IntensityMax Then
+                If IntensityMax < OutputYArray(j) Then
                     IntensityMax = OutputYArray(j)
+                End If
+                If OutputYArray(j) < IntensityMin Then
+                    IntensityMin = OutputYArray(j)
                 End If
             End If
             If Inten2 < OutputYArray(j) Then
@@ -104,7 +102,7 @@ Partial Public Class Scan
         ScatterGraph1.ZoomAnimation = False
         ' Y starts at the smallest value, with height 1.2 times the range, e.g. 0.2 to 1.0 gives
         ' 0.2 to 1.16.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), Xmin, IntensityMax, XMax - Xmin, (IntensityMin - IntensityMax) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), Xmin, IntensityMin, XMax - Xmin, (IntensityMax - IntensityMin) * 1.2)
 
     End Sub
 
@@ -117,19 +115,19 @@ Partial Public Class Scan
         SPAMSPline_to_FTIRInteger(0, 5, False)
         Dim OutputYArray = ScatterGraph1.Plots(5).GetYData()
         Dim OutputXArray = ScatterGraph1.Plots(5).GetXData()
-        Dim IntensityMin As Double = 0
-        Dim IntensityMax As Double = 100000000000.0
+        Dim IntensityMax As Double = 0
+        Dim IntensityMin As Double = 100000000000.0
         Dim Inten2 As Double = 0
         Dim Xmin As Integer = 2100
         Dim XMax As Integer = 7000
 
         For j = 0 To UBound(OutputXArray)
             If OutputXArray(j) <= XMax And OutputXArray(j) >= Xmin Then
-                If IntensityMin < OutputYArray(j) Then
-                    IntensityMin = OutputYArray(j)
-                End If
-                If OutputYArray(j) < IntensityMax Then
+                If IntensityMax < OutputYArray(j) Then
                     IntensityMax = OutputYArray(j)
+                End If
+                If OutputYArray(j) < IntensityMin Then
+                    IntensityMin = OutputYArray(j)
                 End If
             End If
             If Inten2 < OutputYArray(j) Then
@@ -145,11 +143,11 @@ Partial Public Class Scan
 
         For j = 0 To UBound(OutputXArray)
             If OutputXArray(j) <= XMax And OutputXArray(j) >= Xmin Then
-                If IntensityMin < OutputYArray(j) Then
-                    IntensityMin = OutputYArray(j)
-                End If
-                If OutputYArray(j) < IntensityMax Then
+                If IntensityMax < OutputYArray(j) Then
                     IntensityMax = OutputYArray(j)
+                End If
+                If OutputYArray(j) < IntensityMin Then
+                    IntensityMin = OutputYArray(j)
                 End If
             End If
             If Inten2 < OutputYArray(j) Then
@@ -158,7 +156,7 @@ Partial Public Class Scan
         Next
 
         ScatterGraph1.ZoomAnimation = True
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), Xmin, IntensityMax, XMax - Xmin, (IntensityMin - IntensityMax) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), Xmin, IntensityMin, XMax - Xmin, (IntensityMax - IntensityMin) * 1.2)
 
 
         ScatterGraph1.ZoomAnimation = False
@@ -195,7 +193,7 @@ Partial Public Class Scan
             End If
             If OutputXArray(j) = 3835 Then
                 ' Placed at the smallest Y in range instead of the point's own Y.
-                FTIR_DrawAnnotation(OutputXArray(j), IntensityMax, "Flux emeralds (Chatham, Gilson, Lennix) does not contain water." + vbCrLf + "Their spectrum is featureless above 3850 cmˉ¹", FTIRAnnotationColor, 1, -200, -68, False)
+                FTIR_DrawAnnotation(OutputXArray(j), IntensityMin, "Flux emeralds (Chatham, Gilson, Lennix) does not contain water." + vbCrLf + "Their spectrum is featureless above 3850 cmˉ¹", FTIRAnnotationColor, 1, -200, -68, False)
             End If
         Next
     End Sub

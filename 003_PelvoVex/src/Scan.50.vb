@@ -16,9 +16,9 @@ Partial Public Class Scan
         ' This starts far above any expected count, so the first in-range point replaces it.
         ' MaxInt starts at 0, so an all-negative range leaves it at 0.
         Dim MinInt As Double = 10 ^ 11
-        ' Despite the name, this ends as the largest intensity anywhere in the spectrum, because
-        ' its test sits outside the range check.
-        Dim CountsAt4000 As Double = 0
+        ' This ends as the largest intensity anywhere in the spectrum, because its test sits
+        ' outside the range check.
+        Dim OverallMaxInt As Double = 0
         Dim LowestRangeBound As Integer = 2200
         Dim UpperRangeBound As Integer = 5000
         For i = 0 To UBound(Pos) Step 1
@@ -26,10 +26,10 @@ Partial Public Class Scan
                 If MaxInt < Int(i) Then MaxInt = Int(i)
                 If Int(i) < MinInt Then MinInt = Int(i)
             End If
-            If CountsAt4000 < Int(i) Then CountsAt4000 = Int(i)
+            If OverallMaxInt < Int(i) Then OverallMaxInt = Int(i)
         Next
         ' This local Ref hides the Ref column field for the rest of the method.
-        Dim Ref As Integer = FTIR_OpenRef(737, "Ref: Synthetic aquamarine, hydrothermal process, Tairus", "#ffa500", 0, CountsAt4000, 0, 15000)
+        Dim Ref As Integer = FTIR_OpenRef(737, "Ref: Synthetic aquamarine, hydrothermal process, Tairus", "#ffa500", 0, OverallMaxInt, 0, 15000)
 
         Int = CType(ScatterGraph1.Plots(Ref), NationalInstruments.UI.XYPlot).GetYData
         Pos = CType(ScatterGraph1.Plots(Ref), NationalInstruments.UI.XYPlot).GetXData
@@ -41,7 +41,7 @@ Partial Public Class Scan
                 If MaxInt < Int(i) Then MaxInt = Int(i)
                 If Int(i) < MinInt Then MinInt = Int(i)
             End If
-            If CountsAt4000 < Int(i) Then CountsAt4000 = Int(i)
+            If OverallMaxInt < Int(i) Then OverallMaxInt = Int(i)
         Next
 
         ' Animation is on only for this one zoom.
@@ -75,7 +75,7 @@ Partial Public Class Scan
         Dim Pos As Object = CType(ScatterGraph1.Plots(5), NationalInstruments.UI.XYPlot).GetXData
         Dim MaxInt As Double = 0
         Dim MinInt As Double = 10 ^ 11
-        Dim CountsAt4000 As Double = 0
+        Dim OverallMaxInt As Double = 0
         Dim LowestRangeBound As Integer = 2200
         ' Every labelled position (2290 to 4297) lies inside 2200 to 4700.
         Dim UpperRangeBound As Integer = 4700
@@ -84,10 +84,10 @@ Partial Public Class Scan
                 If MaxInt < Int(i) Then MaxInt = Int(i)
                 If Int(i) < MinInt Then MinInt = Int(i)
             End If
-            If CountsAt4000 < Int(i) Then CountsAt4000 = Int(i)
+            If OverallMaxInt < Int(i) Then OverallMaxInt = Int(i)
         Next
 
-        Dim Ref As Integer = FTIR_OpenRef(513, "Ref: Synthetic emerald, hydrothermal process, Tairus", "#ffa500", 0, CountsAt4000, 0, 15000)
+        Dim Ref As Integer = FTIR_OpenRef(513, "Ref: Synthetic emerald, hydrothermal process, Tairus", "#ffa500", 0, OverallMaxInt, 0, 15000)
 
         Int = CType(ScatterGraph1.Plots(Ref), NationalInstruments.UI.XYPlot).GetYData
         Pos = CType(ScatterGraph1.Plots(Ref), NationalInstruments.UI.XYPlot).GetXData
@@ -97,7 +97,7 @@ Partial Public Class Scan
                 If MaxInt < Int(i) Then MaxInt = Int(i)
                 If Int(i) < MinInt Then MinInt = Int(i)
             End If
-            If CountsAt4000 < Int(i) Then CountsAt4000 = Int(i)
+            If OverallMaxInt < Int(i) Then OverallMaxInt = Int(i)
         Next
 
         ScatterGraph1.ZoomAnimation = True

@@ -15,7 +15,7 @@ Partial Public Class Scan
         'baltic
         Dim YData As Object = CType(ScatterGraph1.Plots(5), NationalInstruments.UI.XYPlot).GetYData
         Dim XData As Object = CType(ScatterGraph1.Plots(5), NationalInstruments.UI.XYPlot).GetXData
-        Dim YMin As Double = 0
+        Dim YMaxZoom As Double = 0
         ' Starts high so the first in-band point replaces it.
         Dim YMinZoom As Double = 1.0E+11
         Dim YMax As Double = 0
@@ -23,9 +23,8 @@ Partial Public Class Scan
         Dim XMax As Integer = 3200
         For n As Integer = 0 To UBound(XData)
             If XData(n) <= XMax And XData(n) >= XMin Then
-                ' Despite its name, YMin tracks the highest Y inside the band.
-                If YMin < YData(n) Then
-                    YMin = YData(n)
+                If YMaxZoom < YData(n) Then
+                    YMaxZoom = YData(n)
                 End If
                 If YData(n) < YMinZoom Then
                     YMinZoom = YData(n)
@@ -43,8 +42,8 @@ Partial Public Class Scan
         ' Keeps the sample's extremes, so the zoom spans both curves.
         For n As Integer = 0 To UBound(XData)
             If XData(n) <= XMax And XData(n) >= XMin Then
-                If YMin < YData(n) Then
-                    YMin = YData(n)
+                If YMaxZoom < YData(n) Then
+                    YMaxZoom = YData(n)
                 End If
                 If YData(n) < YMinZoom Then
                     YMinZoom = YData(n)
@@ -57,7 +56,7 @@ Partial Public Class Scan
         ScatterGraph1.ZoomAnimation = True
         ' The height adds 20% headroom above the band's highest point. For example, band Y from
         ' 0.2 to 0.7 gives height 0.6 and a top of 0.8.
-        CType(ScatterGraph1, NationalInstruments.UI.WindowsForms.XYGraph).ZoomXY(CType(ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot), XMin, YMinZoom, XMax - XMin, (YMin - YMinZoom) * 1.2)
+        CType(ScatterGraph1, NationalInstruments.UI.WindowsForms.XYGraph).ZoomXY(CType(ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot), XMin, YMinZoom, XMax - XMin, (YMaxZoom - YMinZoom) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         ' Relies on XData being in ascending order. The Y at 1186 must be read before the points

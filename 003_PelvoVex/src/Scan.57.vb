@@ -20,20 +20,18 @@ Partial Public Class Scan
 
         Dim YArray As Object = ScatterGraph1.Plots(5).GetYData()
         Dim XArray As Object = ScatterGraph1.Plots(5).GetXData()
-        Dim ybot As Double = 0
-        Dim ytop As Double = 100000000000
-        ' xendup is the lower wavelength bound and xendlow the upper.
-        Dim xendup As Integer = 360
-        Dim xendlow As Integer = 1000
+        Dim ytop As Double = 0
+        Dim ybot As Double = 100000000000
+        Dim xendlow As Integer = 360
+        Dim xendup As Integer = 1000
         For counter2 = 0 To UBound(XArray)
-            If XArray(counter2) <= xendlow And XArray(counter2) >= xendup Then
-                ' Despite the names, ybot collects the largest Y and ytop the smallest. ytop
-                ' starts at 1E11 so the first in-range value replaces it.
-                If ybot < YArray(counter2) Then
-                    ybot = YArray(counter2)
-                End If
-                If YArray(counter2) < ytop Then
+            If XArray(counter2) <= xendup And XArray(counter2) >= xendlow Then
+                ' ybot starts at 1E11 so the first in-range value replaces it.
+                If ytop < YArray(counter2) Then
                     ytop = YArray(counter2)
+                End If
+                If YArray(counter2) < ybot Then
+                    ybot = YArray(counter2)
                 End If
             End If
         Next
@@ -41,7 +39,7 @@ Partial Public Class Scan
 
 
 
-        refCounter1 = ABS_Openref(56, "Ref: Jadeite, green, natural color", "#008000", 0, ybot, xendup, xendlow)
+        refCounter1 = ABS_Openref(56, "Ref: Jadeite, green, natural color", "#008000", 0, ytop, xendlow, xendup)
 
 
         Dim yArrayd As Object = ScatterGraph1.Plots(refCounter1).GetYData()
@@ -51,12 +49,12 @@ Partial Public Class Scan
 
         ' This widens the sample's Y range with the reference so both curves fit in one zoom.
         For counter2d = 0 To UBound(xArrayd)
-            If xArrayd(counter2d) <= xendlow And xArrayd(counter2d) >= xendup Then
-                If ybot < yArrayd(counter2d) Then
-                    ybot = yArrayd(counter2d)
-                End If
-                If yArrayd(counter2d) < ytop Then
+            If xArrayd(counter2d) <= xendup And xArrayd(counter2d) >= xendlow Then
+                If ytop < yArrayd(counter2d) Then
                     ytop = yArrayd(counter2d)
+                End If
+                If yArrayd(counter2d) < ybot Then
+                    ybot = yArrayd(counter2d)
                 End If
             End If
         Next
@@ -67,7 +65,7 @@ Partial Public Class Scan
         ' The window starts at 360 nm and is 640 nm wide. Its height is the Y span plus 20%
         ' headroom: with a minimum of 0.2 and a maximum of 1.2, the height is 1.2, so the top is
         ' at 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), xendup, ytop, xendlow - xendup, (ybot - ytop) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), xendlow, ybot, xendup - xendlow, (ytop - ybot) * 1.2)
         ' Animation is switched off again so later zooms are not animated.
         ScatterGraph1.ZoomAnimation = False
 
@@ -108,18 +106,18 @@ Partial Public Class Scan
 
         Dim YArray As Object = ScatterGraph1.Plots(5).GetYData()
         Dim XArray As Object = ScatterGraph1.Plots(5).GetXData()
-        Dim ybot As Double = 0
-        Dim ytop As Double = 100000000000
-        Dim xendup As Integer = 360
-        Dim xendlow As Integer = 1000
+        Dim ytop As Double = 0
+        Dim ybot As Double = 100000000000
+        Dim xendlow As Integer = 360
+        Dim xendup As Integer = 1000
         For counter2 = 0 To UBound(XArray)
-            If XArray(counter2) <= xendlow And XArray(counter2) >= xendup Then
-                ' ybot ends as the maximum and ytop as the minimum over 360–1000 nm.
-                If ybot < YArray(counter2) Then
-                    ybot = YArray(counter2)
-                End If
-                If YArray(counter2) < ytop Then
+            If XArray(counter2) <= xendup And XArray(counter2) >= xendlow Then
+                ' ytop ends as the maximum and ybot as the minimum over 360–1000 nm.
+                If ytop < YArray(counter2) Then
                     ytop = YArray(counter2)
+                End If
+                If YArray(counter2) < ybot Then
+                    ybot = YArray(counter2)
                 End If
             End If
         Next
@@ -127,7 +125,7 @@ Partial Public Class Scan
 
 
 
-        refCounter1 = ABS_Openref(169, "Ref: Co-doped glass-filled sapphire, manufactured product", "#008000", 0, ybot, xendup, xendlow)
+        refCounter1 = ABS_Openref(169, "Ref: Co-doped glass-filled sapphire, manufactured product", "#008000", 0, ytop, xendlow, xendup)
 
 
         Dim yArrayd As Object = ScatterGraph1.Plots(refCounter1).GetYData()
@@ -137,19 +135,19 @@ Partial Public Class Scan
 
         ' This extends the min/max with the reference curve before zooming.
         For counter2d = 0 To UBound(xArrayd)
-            If xArrayd(counter2d) <= xendlow And xArrayd(counter2d) >= xendup Then
-                If ybot < yArrayd(counter2d) Then
-                    ybot = yArrayd(counter2d)
-                End If
-                If yArrayd(counter2d) < ytop Then
+            If xArrayd(counter2d) <= xendup And xArrayd(counter2d) >= xendlow Then
+                If ytop < yArrayd(counter2d) Then
                     ytop = yArrayd(counter2d)
+                End If
+                If yArrayd(counter2d) < ybot Then
+                    ybot = yArrayd(counter2d)
                 End If
             End If
         Next
 
         ScatterGraph1.ZoomAnimation = True
         ' Same zoom as the jadeite view: a 640 nm window with a 20% taller Y span.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), xendup, ytop, xendlow - xendup, (ybot - ytop) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), xendlow, ybot, xendup - xendlow, (ytop - ybot) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
 

@@ -21,12 +21,11 @@ Partial Public Class Scan
         ' Starts very high so the first in-range Y replaces it. If no X lies in 370–1000, Min and
         ' Max keep their start values and the zoom height comes out negative.
         Dim MinFTIR_Y As Double = 100000000000
-        ' Despite its name, this is the lower X limit, paired with Xuplim.
-        Dim Ymax As Integer = 370 'Lower limit - Value of first control point
+        Dim Xlowlim As Integer = 370 'Lower limit - Value of first control point
         Dim Xuplim As Integer = 1000
         Dim i As Integer
         For i = 0 To UBound(ABScm)
-            If ABScm(i) <= Xuplim And ABScm(i) >= Ymax Then
+            If ABScm(i) <= Xuplim And ABScm(i) >= Xlowlim Then
                 If MaxFTIR_Y < ABSint(i) Then
                     MaxFTIR_Y = ABSint(i)
                 End If
@@ -40,7 +39,7 @@ Partial Public Class Scan
         ScatterGraph1.ZoomAnimation = True
         ' Width is the fixed 630 span from 370 to 1000. Height is 1.2 × the Y span, which leaves
         ' 20% headroom: min 0.2 and max 1.2 give a height of 1.2 and a top of 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), Ymax, MinFTIR_Y, Xuplim - Ymax, (MaxFTIR_Y - MinFTIR_Y) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), Xlowlim, MinFTIR_Y, Xuplim - Xlowlim, (MaxFTIR_Y - MinFTIR_Y) * 1.2)
         ' Animation is switched off again so later zooms are not animated.
         ScatterGraph1.ZoomAnimation = False
 
