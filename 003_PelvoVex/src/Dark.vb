@@ -46,7 +46,7 @@ Public Class Dark
         Button1.Focus()
 
         ' Tank2 is hidden for exposures under 1500 ms. Timer1 still runs and updates it.
-        If CDbl(IntegrationTime) < 1500 Then ' We add the regulation so that the Bar progression is not delated
+        If IntegrationTime < 1500 Then ' We add the regulation so that the Bar progression is not delated
             Tank2.Visible = False
         End If
 
@@ -167,7 +167,7 @@ Public Class Dark
 
         ' Each tick adds Interval / IntegrationTime of the bar. With 50 ms and 1000 ms, that is 5%
         ' per tick, so the bar fills after 20 ticks, and the value is capped at 100.
-        Dim CurrentStatus As Double = CDbl(Tank2.Value) + CDbl((Timer1.Interval / IntegrationTime) * 100)
+        Dim CurrentStatus As Double = Tank2.Value + (Timer1.Interval / IntegrationTime) * 100
 
         If CurrentStatus <= 100 Then
             Tank2.Value = CurrentStatus

@@ -117,7 +117,7 @@ Public Class ManagLibRamanImport
         rs1.Open(myString, MyConnection)
         Dim inthandle As StreamReader
         Dim imported As String
-        Dim rowseparator As String = CType(New String(vbCr, 1), String)
+        Dim rowseparator As String = New String(vbCr, 1)
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
@@ -415,7 +415,7 @@ LoopSpecD2:
         rs1.Open(myString, MyConnection)
         Dim intHandle As StreamReader
         Dim imported As String
-        Dim rowSeparator As String = CType(New String(vbCr, 1), String)
+        Dim rowSeparator As String = New String(vbCr, 1)
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
@@ -578,7 +578,7 @@ LoopSelectedDataSearchRamanAVACSV:
         rs1.Open(myString, MyConnection)
         Dim intHandle As StreamReader
         Dim imported As String
-        Dim rowseparator As String = CType(New String(vbCr, 1), String)
+        Dim rowseparator As String = New String(vbCr, 1)
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
@@ -761,7 +761,7 @@ LoopSpecD2:
 
         Dim intHandle As StreamReader
         Dim imported As String
-        Dim rowSeparator As String = CType(New String(vbCr, 1), String)
+        Dim rowSeparator As String = New String(vbCr, 1)
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String

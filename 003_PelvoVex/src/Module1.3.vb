@@ -288,7 +288,7 @@ Partial Module Module1
     End Function
 
     Private Function ConvertToSByte(ByVal shortValue As Short) As SByte
-        Dim unsignedValue = CInt(shortValue And &HFF)
+        Dim unsignedValue = shortValue And &HFF
         If (unsignedValue > &H7F) Then
             ' Reinterprets the low byte as two's complement, because the I2C call takes SByte.
             ' Worked number: &HC8 (200) becomes 72 - 128 = -56, and &H80 becomes -128. Bits above

@@ -337,8 +337,8 @@ Public Class SaveSpectrum
                 Select Case MessageBox.Show("File already exists. Do you want to overwrite?", "Warning", _
                  MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 
-                    Case CType(DialogResult.Yes, Windows.Forms.DialogResult)
-                    Case CType(DialogResult.No, Windows.Forms.DialogResult)
+                    Case DialogResult.Yes
+                    Case DialogResult.No
                         Exit Sub
                 End Select
             End If

@@ -91,17 +91,17 @@ Partial Public Class Scan
         ' in ascending X order when the two ranges do not overlap.
         If SelectedPlotXValues(0) < CurrentXvalues(0) Then
             For i As Integer = 0 To UBound(SelectedPlotXValues)
-                CType(ScatterGraph1.Plots.Item(PrimarySpectrum), ScatterPlot).PlotXYAppend(SelectedPlotXValues(i), SelectedPlotYValues(i))
+                ScatterGraph1.Plots.Item(PrimarySpectrum).PlotXYAppend(SelectedPlotXValues(i), SelectedPlotYValues(i))
             Next
             For i As Integer = 0 To UBound(CurrentXvalues)
-                CType(ScatterGraph1.Plots.Item(PrimarySpectrum), ScatterPlot).PlotXYAppend(CurrentXvalues(i), CurrentYvalues(i))
+                ScatterGraph1.Plots.Item(PrimarySpectrum).PlotXYAppend(CurrentXvalues(i), CurrentYvalues(i))
             Next
         Else
             For i As Integer = 0 To UBound(CurrentXvalues)
-                CType(ScatterGraph1.Plots.Item(PrimarySpectrum), ScatterPlot).PlotXYAppend(CurrentXvalues(i), CurrentYvalues(i))
+                ScatterGraph1.Plots.Item(PrimarySpectrum).PlotXYAppend(CurrentXvalues(i), CurrentYvalues(i))
             Next
             For i As Integer = 0 To UBound(SelectedPlotXValues)
-                CType(ScatterGraph1.Plots.Item(PrimarySpectrum), ScatterPlot).PlotXYAppend(SelectedPlotXValues(i), SelectedPlotYValues(i))
+                ScatterGraph1.Plots.Item(PrimarySpectrum).PlotXYAppend(SelectedPlotXValues(i), SelectedPlotYValues(i))
             Next
         End If
         SelectedPlotLaserLineColor = CType(ScatterGraph1.Plots.Item(SelectedPlot), Plot).LineColor
@@ -338,7 +338,7 @@ Partial Public Class Scan
 
         ScatterGraph1.Plots.Item(0).ClearData()
         For i As Integer = 0 To UBound(SampleXValues) - 1
-            CType(ScatterGraph1.Plots.Item(0), ScatterPlot).PlotXYAppend(SampleXValues(i), SampleYValues(i))
+            ScatterGraph1.Plots.Item(0).PlotXYAppend(SampleXValues(i), SampleYValues(i))
         Next
         CType(ScatterGraph1.Plots(5), XYPlot).Visible = True
 

@@ -41,7 +41,7 @@ Partial Public Class Scan
         ' Both ends are inclusive, so points at exactly 800 and 1500 count.
         For j As Integer = 0 To UBound(xs)
             If xs(j) <= iFinish And xs(j) >= iStart Then
-                If mins < CType(ys, Object)(j) Then
+                If mins < ys(j) Then
                     mins = ys(j)
                 End If
 
@@ -62,7 +62,7 @@ Partial Public Class Scan
         For j As Integer = 0 To UBound(xs)
             If xs(j) <= iFinish And xs(j) >= iStart Then
 
-                If mins < CType(ys, Object)(j) Then
+                If mins < ys(j) Then
                     mins = ys(j)
                 End If
 
@@ -77,7 +77,7 @@ Partial Public Class Scan
 
         For j As Integer = 0 To UBound(xs)
             If xs(j) <= iFinish And xs(j) >= iStart Then
-                If mins < CType(ys, Object)(j) Then
+                If mins < ys(j) Then
                     mins = ys(j)
                 End If
 
@@ -123,7 +123,7 @@ Partial Public Class Scan
 
         For j As Integer = 0 To UBound(xs)
             If xs(j) <= iFinish And xs(j) >= iStart Then
-                If mins < CType(ys, Object)(j) Then
+                If mins < ys(j) Then
                     mins = ys(j)
                 End If
 
@@ -149,46 +149,46 @@ Partial Public Class Scan
 
             If xs(j) = 481 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "IaA", FTIRAnnotationColor, 1)
 
 
             End If
 
             If xs(j) = 775 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "IaB", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1282 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1)
+                FTIR_DrawAnnotation(xs(j), ys(j), "IaA", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1096 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaA", FTIRAnnotationColor, 1, 38, -74)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "IaA", FTIRAnnotationColor, 1, 38, -74)
 
 
             End If
 
             If xs(j) = 1175 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1)
+                FTIR_DrawAnnotation(xs(j), ys(j), "IaB", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1010 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
 
 
             End If
 
             If xs(j) = 1100 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "IaB", FTIRAnnotationColor, 1, 18, -34)
 
 
             End If
@@ -196,7 +196,7 @@ Partial Public Class Scan
 
             If xs(j) = 1344 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1, -50, -50)
+                FTIR_DrawAnnotation(xs(j), ys(j), "Ib", FTIRAnnotationColor, 1, -50, -50)
 
 
             End If
@@ -205,34 +205,34 @@ Partial Public Class Scan
             ' This point lies outside the 400–1500 window set above.
             If xs(j) = 2688 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "Ib", FTIRAnnotationColor, 1)
 
             End If
 
             If xs(j) = 1130 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "Ib", FTIRAnnotationColor, 1, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "Ib", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 950 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor, 1, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "N+", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 1046 Then
 
-                FTIR_DrawAnnotationMinor(xs(j), CType(ys, Object)(j), "N+", FTIRAnnotationColor, 1, 18, -34)
+                FTIR_DrawAnnotationMinor(xs(j), ys(j), "N+", FTIRAnnotationColor, 1, 18, -34)
 
             End If
 
 
             If xs(j) = 1360 Then
 
-                FTIR_DrawAnnotation(xs(j), CType(ys, Object)(j), "Platelets", FTIRAnnotationColor, 1, -70, -70)
+                FTIR_DrawAnnotation(xs(j), ys(j), "Platelets", FTIRAnnotationColor, 1, -70, -70)
 
             End If
 

@@ -24,7 +24,7 @@ Public Class UVNDiamondN3Wiz
         LabelResult.Refresh()
 
         WaitStep = 1
-        CaptionBeforePreScan = CStr(Scan.ScatterGraph1.Caption)
+        CaptionBeforePreScan = Scan.ScatterGraph1.Caption
         Probe.Succeeded = False
         Scan.PreScanuvvisnirToolStripMenuItem_Click(Scan, EventArgs.Empty)
         Timer1.Start()
@@ -37,7 +37,7 @@ Public Class UVNDiamondN3Wiz
         Select Case WaitStep
             Case 1
                 If PreScan.IsHandleCreated Or Probe.IsHandleCreated Then Exit Sub
-                If Scan.btnXenon.Checked = False And (CStr(Scan.ScatterGraph1.Caption) = CaptionBeforePreScan Or Not CStr(Scan.ScatterGraph1.Caption).StartsWith("PreScan")) Then
+                If Scan.btnXenon.Checked = False And (Scan.ScatterGraph1.Caption = CaptionBeforePreScan Or Not Scan.ScatterGraph1.Caption.StartsWith("PreScan")) Then
                     StopRun("The measurement was stopped.")
                     Exit Sub
                 End If

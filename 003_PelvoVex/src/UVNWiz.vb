@@ -126,7 +126,7 @@ Public Class UVNWiz
     End Sub
 
     Private Sub StartPreScan()
-        CaptionBeforePreScan = CStr(Scan.ScatterGraph1.Caption)
+        CaptionBeforePreScan = Scan.ScatterGraph1.Caption
         Probe.Succeeded = False
         Scan.wrapper.setScansToAverage(spectrometerIndex, 1)
         Scan.PreScanuvvisnirToolStripMenuItem_Click(Scan, EventArgs.Empty)
@@ -166,7 +166,7 @@ Public Class UVNWiz
             If Scan.btnXenon.Checked Then
                 Found = Probe.Succeeded
             Else
-                Found = CStr(Scan.ScatterGraph1.Caption) <> CaptionBeforePreScan And CStr(Scan.ScatterGraph1.Caption).StartsWith("PreScan")
+                Found = Scan.ScatterGraph1.Caption <> CaptionBeforePreScan And Scan.ScatterGraph1.Caption.StartsWith("PreScan")
             End If
             If Not Found Then
                 Me.Close()

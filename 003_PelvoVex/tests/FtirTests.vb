@@ -128,8 +128,8 @@ Public Class FtirTests
 
     ''' <summary>Mean of plot 0 of the main graph over the wavenumbers between lo and hi.</summary>
     Private Shared Function MeanBetween(main As Scan, lo As Double, hi As Double) As Double
-        Dim xs = CType(main.ScatterGraph1.Plots(0).GetXData(), Double())
-        Dim ys = CType(main.ScatterGraph1.Plots(0).GetYData(), Double())
+        Dim xs = main.ScatterGraph1.Plots(0).GetXData()
+        Dim ys = main.ScatterGraph1.Plots(0).GetYData()
         Return Enumerable.Range(0, xs.Length).Where(Function(i) xs(i) > lo And xs(i) < hi).Select(Function(i) ys(i)).Average()
     End Function
 
@@ -446,8 +446,8 @@ Public Class FtirTests
                        main.ButtonFTIRApplication.PerformClick()
                        Dim last = main.ScatterGraph1.Plots.Count - 1
                        Assert.Equal("Ref: Synthetic (CVD) diamond, colorless, Gemesis", CStr(Module1.CustomSnapShots(last, 2)))
-                       Dim xs = CType(main.ScatterGraph1.Plots(last).GetXData(), Double())
-                       Dim ys = CType(main.ScatterGraph1.Plots(last).GetYData(), Double())
+                       Dim xs = main.ScatterGraph1.Plots(last).GetXData()
+                       Dim ys = main.ScatterGraph1.Plots(last).GetYData()
                        Assert.Equal(6601, xs.Length)
                        Dim marks = main.ScatterGraph1.Annotations.OfType(Of NationalInstruments.UI.XYPointAnnotation)().Where(Function(a) CStr(a.Tag) & "" = "FTIRApplication1").ToList()
                        Assert.Equal(8, marks.Count)

@@ -33,16 +33,16 @@ Public Class ProcessingTests
         scan.ScatterGraph1.Cursors(0).Visible = False
         Ui.Messages.Clear()
         scan.OpenFile(folder, "proc.txt")
-        Assert.True(n = CType(scan.ScatterGraph1.Plots(0).GetXData(), Double()).Length, "not opened: " & String.Join(" | ", Ui.Messages))
+        Assert.True(n = scan.ScatterGraph1.Plots(0).GetXData().Length, "not opened: " & String.Join(" | ", Ui.Messages))
         Return scan
     End Function
 
     Private Shared Function Ys(scan As PelvoVex.Scan, Optional plot As Integer = 0) As Double()
-        Return CType(scan.ScatterGraph1.Plots(plot).GetYData(), Double())
+        Return scan.ScatterGraph1.Plots(plot).GetYData()
     End Function
 
     Private Shared Function Xs(scan As PelvoVex.Scan, Optional plot As Integer = 0) As Double()
-        Return CType(scan.ScatterGraph1.Plots(plot).GetXData(), Double())
+        Return scan.ScatterGraph1.Plots(plot).GetXData()
     End Function
 
     Private Shared Function YAt(scan As PelvoVex.Scan, x As Double, Optional plot As Integer = 0) As Double
