@@ -36,8 +36,7 @@ Public Class Calibration2
 
         ' A missing key gives 80 ms. A value outside the control's 1–2000 range makes the
         ' assignment below throw.
-        Dim dummyVar = MyTempIniFile.GetString("Settings", "LaserCalibrationStandardExposureTime", "80")
-        LaserCalibrationStandardExposureTime = CDbl(dummyVar)
+        LaserCalibrationStandardExposureTime = CDbl(MyTempIniFile.GetString("Settings", "LaserCalibrationStandardExposureTime", "80"))
         NumericUpDownExp.Value = LaserCalibrationStandardExposureTime
 
         Threading.Thread.Sleep(200)

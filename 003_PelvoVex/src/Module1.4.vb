@@ -90,30 +90,21 @@ Partial Module Module1
         GetWavelengthScale = Wavelengthincm * 10 ^ 7
     End Function
     Public Function GetWavelenghtScaleFTIR(ByVal WaveNumber As Double) As Object
-        Dim CalculatedWavelengths As Double
         ' 1E3 * 1E4 = 1E7, so 2000 cm^-1 gives 5000 nm. A wavenumber of 0 yields Infinity rather
         ' than an error.
-        CalculatedWavelengths = (1 / WaveNumber) * 10 ^ 3 * 10 ^ 4
-        GetWavelenghtScaleFTIR = CalculatedWavelengths
+        GetWavelenghtScaleFTIR = (1 / WaveNumber) * 10 ^ 3 * 10 ^ 4
     End Function
     Public Function GetMicronsScaleFTIR(ByVal WaveNumber As Double) As Object
-        Dim CalculatedWavelengths As Double
-        CalculatedWavelengths = (1 / WaveNumber) * 10 ^ 3
-        GetMicronsScaleFTIR = CalculatedWavelengths
+        GetMicronsScaleFTIR = (1 / WaveNumber) * 10 ^ 3
     End Function
 
     Public Function CelsiusToFahrenheit(ByVal CelsiusDegrees As Double) As Double
-        Dim tempvalue As Double
         ' 25 °C gives 77 °F.
-        tempvalue = (CelsiusDegrees * 9 / 5) + 32
-        CelsiusToFahrenheit = tempvalue
+        CelsiusToFahrenheit = (CelsiusDegrees * 9 / 5) + 32
     End Function
 
     Public Function App_Path() As String
-        Dim tempAppPath As String
-        tempAppPath = New FileInfo(Application.ExecutablePath).DirectoryName
-
-        App_Path = tempAppPath
+        App_Path = New FileInfo(Application.ExecutablePath).DirectoryName
     End Function
 
     Public Sub OpenSelectedDatabaseSpectrumBSForReference()

@@ -645,13 +645,9 @@ Public Class SaveSpectrum
         ' Show the dialog
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
-            Dim modifiedpath As String
-            modifiedpath = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
-            TextBoxFolder.Text = modifiedpath
+            TextBoxFolder.Text = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
 
-            Dim getfilename As String
-            getfilename = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
-            TextBoxFileName.Text = getfilename
+            TextBoxFileName.Text = System.IO.Path.GetFileNameWithoutExtension(SaveFileDialog1.FileName)
             ' This must come after the two text assignments, since their TextChanged handlers
             ' clear the flag.
             CheckBoxNameVerified.Checked = True
@@ -668,8 +664,7 @@ Public Class SaveSpectrum
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Each click replaces the tag with a new random GUID in 8-4-4-4-12 hex form.
-        Dim guid As String = System.Guid.NewGuid().ToString()
-        TextBoxTag.Text = guid
+        TextBoxTag.Text = System.Guid.NewGuid().ToString()
     End Sub
 
     Private Sub TextBoxFileName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxFileName.TextChanged

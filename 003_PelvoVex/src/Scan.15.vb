@@ -249,10 +249,7 @@ Partial Public Class Scan
 
         ' The duration becomes the estimate shown at the start of the next search.
         FinishTime = Now
-        Dim XXX As TimeSpan
-        XXX = FinishTime.Subtract(StartTime)
-
-        LatestPLSearchTime = XXX
+        LatestPLSearchTime = FinishTime.Subtract(StartTime)
     End Sub
 
     ''' <summary>

@@ -332,10 +332,7 @@ Partial Public Class Scan
         ScatterGraph1.Plots(ScatterGraph1.Plots.Count - 1).LineColor =
            CType(CustomSnapShots(ScatterGraph1.Plots.Count - 1, 1), Color)
 
-        Dim Snapshot_QueueID As Integer
-        Snapshot_QueueID = ScatterGraph1.Plots.Count - 1
-
-        CustomSnapShots(Snapshot_QueueID, 0) = True
+        CustomSnapShots(ScatterGraph1.Plots.Count - 1, 0) = True
 
     End Sub
 
