@@ -577,25 +577,25 @@ Public Class FTIRScan
                 ' If measuring background, update the data to display this info
                 If FTIRLatestMeasurementType = 0 Then
                     ' Write "background" in the Scan.statusbar's FTIR spectrum type label
-                    CurrentSpectrumType = 7
+                    CurrentSpectrumType = enumSpectrum.FourierRaman
                     Scan.ModifyGraphType("FTR")
                 End If
                 If FTIRLatestMeasurementType = 1 Then
                     ' Write "sample" in the Scan.statusbar's FTIR spectrum type label
                     If Scan.ComboBoxFTIRResult.Text = "Absorption" Then
-                        CurrentSpectrumType = 5
+                        CurrentSpectrumType = enumSpectrum.FourierAbsorbance
                         Scan.ModifyGraphType("FTA")
                     End If
                     If Scan.ComboBoxFTIRResult.Text = "Transmission" Then
-                        CurrentSpectrumType = 6
+                        CurrentSpectrumType = enumSpectrum.FourierTransmittance
                         Scan.ModifyGraphType("FTT")
                     End If
                     If Scan.ComboBoxFTIRResult.Text = "Raw Spectrum" Then
-                        CurrentSpectrumType = 7
+                        CurrentSpectrumType = enumSpectrum.FourierRaman
                         Scan.ModifyGraphType("FTR")
                     End If
                     If Scan.ComboBoxFTIRResult.Text = "Specular reflectance" Then
-                        CurrentSpectrumType = 8
+                        CurrentSpectrumType = enumSpectrum.FourierTransform
                         Scan.ModifyGraphType("FTS")
                         ' Reflectance is normalised here regardless of the Normalize setting
                         ' below.

@@ -765,11 +765,11 @@ Public Class Full
         If Module1.SoftwareMode = "Ram" And IntensityCalibrationMode = False Then
             Call Scan.ModifyGraphType("RAM")
             ' CurrentSpectrumType is 1 for a Raman-shift spectrum and 2 for every other mode.
-            Module1.CurrentSpectrumType = 1
+            Module1.CurrentSpectrumType = enumSpectrum.Raman
         Else
             Call Scan.ModifyGraphType("RAW")
             Scan.ScatterGraph1.XAxes(1).Visible = False
-            Module1.CurrentSpectrumType = 2
+            Module1.CurrentSpectrumType = enumSpectrum.RawSpectrometer
         End If
 
         Module1.CurrentSpectrumLaserWavelength = Scan.NumericUpDown1.Value
@@ -974,12 +974,12 @@ Public Class Full
         ClearTmp()
 
         If AutoScanIsInitiated = True Then
-            If AutoScanType = 1 Then
+            If AutoScanType = PreScanTypeRaman Then
                 Me.Hide()
                 Scan.TrimFingerprintZoneToolStripMenuItem1.PerformClick()
             End If
 
-            If AutoScanType = 2 Then
+            If AutoScanType = PreScanTypePL Then
                 Me.Hide()
                 If RunSearchAfterPLAutoScan Then
                     Scan.SearchAgainstBroadScanLibraryToolStripMenuItem.PerformClick()

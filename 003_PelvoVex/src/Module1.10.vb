@@ -164,7 +164,7 @@ Partial Module Module1
 
         Dim MinForFTIR As Double = 0
         ' Adding 1 keeps the lowest FTIR point at 1 rather than 0.
-        If CurrentSpectrumType = 4 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 8 Then MinForFTIR = 1
+        If CurrentSpectrumType = enumSpectrum.Transmittance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierTransform Then MinForFTIR = 1
         For j = 0 To UBound(X)
             Y(j) = Y(j) - min + MinForFTIR
             Scan.ScatterGraph1.Plots(5).PlotXYAppend(X(j), Y(j))
@@ -184,9 +184,9 @@ Partial Module Module1
 
         ' Only types 3 to 8 set normfact; any other type leaves it 0, so every output point
         ' becomes 0. A flat Raman spectrum leaves max at 0 and the division has no finite result.
-        If CurrentSpectrumType = 3 Or CurrentSpectrumType = 5 Or CurrentSpectrumType = 7 Then
+        If CurrentSpectrumType = enumSpectrum.Absorbance Or CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierRaman Then
             If NormF = 0 Then normfact = 2 / max Else normfact = CurrentSpectrumMax / max
-        ElseIf CurrentSpectrumType = 4 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 8 Then 'FTIR
+        ElseIf CurrentSpectrumType = enumSpectrum.Transmittance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierTransform Then 'FTIR
             If NormF = 0 Then normfact = 99 / max Else normfact = CurrentSpectrumMax / max
         End If
 

@@ -182,7 +182,7 @@ Partial Module Module1
             Scan.ScatterGraph1.Plots(1).ClearData()
             Scan.ScatterGraph1.Plots(2).ClearData()
 
-            If CurrentSpectrumExists And CurrentSpectrumType = 4 Then 'Information will be converted into transmission and superimposed
+            If CurrentSpectrumExists And CurrentSpectrumType = enumSpectrum.Transmittance Then 'Information will be converted into transmission and superimposed
                 For Counter = 0 To UBound(YRange)
                     ' Turns absorbance into percent transmission so it matches a transmission
                     ' spectrum on screen: A = 0 gives 100, A = 1 gives 10, A = 2 gives 1.
@@ -203,7 +203,7 @@ Partial Module Module1
             Scan.ScatterGraph1.Plots(1).ClearData()
             Scan.ScatterGraph1.Plots(2).ClearData()
 
-            If CurrentSpectrumExists And CurrentSpectrumType = 6 Then 'Information will be converted into transmission and superimposed
+            If CurrentSpectrumExists And CurrentSpectrumType = enumSpectrum.FourierTransmittance Then 'Information will be converted into transmission and superimposed
                 For Counter = 0 To UBound(YRange)
                     YRange(Counter) = 10 ^ (2 - YRange(Counter))
                 Next

@@ -262,7 +262,7 @@ Partial Module Module1
         Dim v As Double
 
         ' Runs only from Raman shift, so calling it twice does not convert the data twice.
-        If CurrentSpectrumType <> 1 Then Exit Sub
+        If CurrentSpectrumType <> enumSpectrum.Raman Then Exit Sub
 
         ' A laser wavelength of 0 means it is unknown, and the data is left as it is.
         If LaserWavelenght = 0 Then
@@ -286,7 +286,7 @@ Partial Module Module1
         Scan.ModifyGraphType("RAW")
         ' The secondary wavelength axis is hidden because the main axis now shows wavelength.
         Scan.ScatterGraph1.XAxes(1).Visible = False
-        CurrentSpectrumType = 2
+        CurrentSpectrumType = enumSpectrum.RawSpectrometer
 
         Scan.Cursor = Cursors.Default
 
@@ -303,7 +303,7 @@ Partial Module Module1
         Dim i As Integer
         Dim v As Double
 
-        If CurrentSpectrumType <> 2 Then Exit Sub
+        If CurrentSpectrumType <> enumSpectrum.RawSpectrometer Then Exit Sub
 
         If LaserWavelenght = 0 Then
             MsgBox("Modifying X-axis is not possible. No laser wavelenght data available.", vbOKOnly, "Notice")
@@ -335,7 +335,7 @@ Partial Module Module1
         Else
             Scan.ScatterGraph1.XAxes(1).Visible = False
         End If
-        CurrentSpectrumType = 1
+        CurrentSpectrumType = enumSpectrum.Raman
 
         Scan.Cursor = Cursors.Default
 

@@ -141,17 +141,17 @@ Module ModulePrint
 
             ' Types 1 and 2 share the same rows. Exactly one of the two inner checks adds the file
             ' type value, which keeps the label/value pairs intact.
-            If CurrentSpectrumType = 1 Or CurrentSpectrumType = 2 Then
+            If CurrentSpectrumType = enumSpectrum.Raman Or CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
                 'Populate info2table
                 pdfCell = New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Paragraph("File type:", fontBasic))
                 pdfCell.PaddingBottom = 4
                 info2table.AddCell(pdfCell)
-                If CurrentSpectrumType = 1 Then
+                If CurrentSpectrumType = enumSpectrum.Raman Then
                     pdfCell = New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Paragraph("RAM - Raman/PL spectrum", fontBasic))
                     pdfCell.PaddingBottom = 4
                     info2table.AddCell(pdfCell)
                 End If
-                If CurrentSpectrumType = 2 Then
+                If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
                     pdfCell = New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Paragraph("RAW - Raw spectrum", fontBasic))
                     pdfCell.PaddingBottom = 4
                     info2table.AddCell(pdfCell)
@@ -216,10 +216,10 @@ Module ModulePrint
 
             ' These rows use AddCell with a plain string, so they get the table's default cell
             ' font and padding instead of fontBasic and PaddingBottom 4.
-            If CurrentSpectrumType = 3 Or CurrentSpectrumType = 4 Then
+            If CurrentSpectrumType = enumSpectrum.Absorbance Or CurrentSpectrumType = enumSpectrum.Transmittance Then
                 info2table.AddCell("File type:")
-                If CurrentSpectrumType = 3 Then info2table.AddCell("ABS - Absorption spectrum")
-                If CurrentSpectrumType = 4 Then info2table.AddCell("TRA - Transmission spectrum")
+                If CurrentSpectrumType = enumSpectrum.Absorbance Then info2table.AddCell("ABS - Absorption spectrum")
+                If CurrentSpectrumType = enumSpectrum.Transmittance Then info2table.AddCell("TRA - Transmission spectrum")
                 info2table.AddCell("Instrument:")
                 info2table.AddCell(Scan.LabelHW.Text)
                 info2table.AddCell("Serial number:")
@@ -235,12 +235,12 @@ Module ModulePrint
             End If
 
             ' FTIR types list no instrument or serial number and show the resolution instead.
-            If CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
+            If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierRaman Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
                 info2table.AddCell("File type:")
-                If CurrentSpectrumType = 5 Then info2table.AddCell("FTA - FTIR Absorption spectrum")
-                If CurrentSpectrumType = 6 Then info2table.AddCell("FTT - FTIR Transmission spectrum")
-                If CurrentSpectrumType = 7 Then info2table.AddCell("FTR - FTIR Raw spectrum")
-                If CurrentSpectrumType = 8 Then info2table.AddCell("FTS - FTIR Specular Reflectance spectrum")
+                If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Then info2table.AddCell("FTA - FTIR Absorption spectrum")
+                If CurrentSpectrumType = enumSpectrum.FourierTransmittance Then info2table.AddCell("FTT - FTIR Transmission spectrum")
+                If CurrentSpectrumType = enumSpectrum.FourierRaman Then info2table.AddCell("FTR - FTIR Raw spectrum")
+                If CurrentSpectrumType = enumSpectrum.FourierTransform Then info2table.AddCell("FTS - FTIR Specular Reflectance spectrum")
                 info2table.AddCell("Software version:")
                 info2table.AddCell(Scan.LabelSWver.Text)
                 info2table.AddCell("Averages:")

@@ -990,7 +990,7 @@ Module ModuleSPAM
 
         For i = 0 To UBound(xData)
 
-            If CurrentSpectrumType = 3 Then 'Natural Log (-Log(Y))
+            If CurrentSpectrumType = enumSpectrum.Absorbance Then 'Natural Log (-Log(Y))
                 ' A zero reading is replaced by 1 in the source array before conversion, so it
                 ' becomes 10^1 = 10.
                 If xData(i) = 0 Then xData(i) = 1

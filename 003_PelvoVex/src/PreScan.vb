@@ -608,12 +608,12 @@ BreakOut:
 
             If SoftwareMode = "Ram" And IntensityCalibrationMode = False Then
                 Scan.ModifyGraphType("RAM")
-                CurrentSpectrumType = 1
+                CurrentSpectrumType = enumSpectrum.Raman
             Else
                 Scan.ModifyGraphType("RAW")
                 Scan.ScatterGraph1.XAxes(0).Caption = "Wavelength (nm)"
                 Scan.ScatterGraph1.XAxes(1).Visible = False
-                CurrentSpectrumType = 2
+                CurrentSpectrumType = enumSpectrum.RawSpectrometer
             End If
 
             CurrentSpectrumLaserWavelength = Scan.NumericUpDown1.Value

@@ -260,7 +260,7 @@ Partial Public Class Scan
 
         ' Only these spectrum types are in Raman shift. All others are in nanometres and are
         ' refused below.
-        If CurrentSpectrumType = 1 Or CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Or CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierRaman Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
             ScaleType = 1
         Else
             ScaleType = 2

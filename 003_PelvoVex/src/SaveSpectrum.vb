@@ -77,7 +77,7 @@ Public Class SaveSpectrum
 
 
         '## disable fields that are not needed.... ##
-        If CurrentSpectrumType <> 1 And CurrentSpectrumType <> 2 Then
+        If CurrentSpectrumType <> enumSpectrum.Raman And CurrentSpectrumType <> enumSpectrum.RawSpectrometer Then
             ' Laser wavelength, laser power and intensity correction are shown only for types 1
             ' (RAM) and 2 (RAW).
             Label13.Visible = False
@@ -87,27 +87,27 @@ Public Class SaveSpectrum
             CheckBox1.Visible = False
         End If
 
-        If CurrentSpectrumType = 1 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Then
             Spectrumtype.Text = "RAM"
             SpectrumTypeExplanation.Text = "(Raman/PL spectrum)"
         End If
 
-        If CurrentSpectrumType = 2 Then
+        If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
             Spectrumtype.Text = "RAW"
             SpectrumTypeExplanation.Text = "(Raw spectrum)"
         End If
 
-        If CurrentSpectrumType = 3 Then
+        If CurrentSpectrumType = enumSpectrum.Absorbance Then
             Spectrumtype.Text = "ABS"
             SpectrumTypeExplanation.Text = "(Absorption spectrum)"
         End If
 
-        If CurrentSpectrumType = 4 Then
+        If CurrentSpectrumType = enumSpectrum.Transmittance Then
             Spectrumtype.Text = "TRA"
             SpectrumTypeExplanation.Text = "(Transmission spectrum)"
         End If
 
-        If CurrentSpectrumType = 5 Then
+        If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Then
             Spectrumtype.Text = "FTA"
             SpectrumTypeExplanation.Text = "(FTIR - absorption spectrum)"
             TextBoxExpTime.Visible = False
@@ -149,7 +149,7 @@ Public Class SaveSpectrum
 
         End If
 
-        If CurrentSpectrumType = 6 Then
+        If CurrentSpectrumType = enumSpectrum.FourierTransmittance Then
             Spectrumtype.Text = "FTT"
             SpectrumTypeExplanation.Text = "(FTIR - transmission spectrum)"
             TextBoxExpTime.Visible = False
@@ -189,7 +189,7 @@ Public Class SaveSpectrum
 
         End If
 
-        If CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.FourierTransform Then
             Spectrumtype.Text = "FTS"
             SpectrumTypeExplanation.Text = "(FTIR - specular reflectance spectrum)"
             TextBoxExpTime.Visible = False
@@ -229,7 +229,7 @@ Public Class SaveSpectrum
 
         End If
 
-        If CurrentSpectrumType = 7 Then
+        If CurrentSpectrumType = enumSpectrum.FourierRaman Then
             Spectrumtype.Text = "FTR"
             SpectrumTypeExplanation.Text = "(FTIR - raw spectrum)"
             ' For type 7 only the resolution and gain labels are moved and shown. FTR still writes

@@ -30,7 +30,7 @@ Partial Public Class Scan
 
         ' Columns 2 and 3 hold source and sample counts. The transmittance result is written into
         ' column 4 so the table keeps it.
-        If CurrentSpectrumType = 2 Then
+        If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
             CType(ScatterGraph1.Plots(PrimarySpectrum), NationalInstruments.UI.Plot).ClearData()
 
             For i = 0 To UBound(UvVisNirSpectrum, VB.DimNum.FirstDimension) - 1
@@ -60,11 +60,11 @@ Partial Public Class Scan
             ' The second X axis is hidden after every conversion.
             CType(ScatterGraph1.XAxes(1), NationalInstruments.UI.Axis).Visible = False
             ' Setting type 4 makes a second press fall into the no-op branch below.
-            CurrentSpectrumType = 4 'Point current spectrum type to something than Ft transmittance for consistency.
-        ElseIf CurrentSpectrumType = 4 Or CurrentSpectrumType = 8 Then
+            CurrentSpectrumType = enumSpectrum.Transmittance 'Point current spectrum type to something than Ft transmittance for consistency.
+        ElseIf CurrentSpectrumType = enumSpectrum.Transmittance Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
             'Don't duplicate
             Cursor = Cursors.Default
-        ElseIf CurrentSpectrumType = 5 Then
+        ElseIf CurrentSpectrumType = enumSpectrum.FourierAbsorbance Then
             Dim YData = CType(ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot).GetYData()
             Dim XData = CType(ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot).GetXData()
 
@@ -79,8 +79,8 @@ Partial Public Class Scan
             ModifyGraphType("FTT")
             CType(ScatterGraph1.XAxes(1), NationalInstruments.UI.Axis).Visible = False
             ' Type 6 marks FT transmittance, so a repeat press exits without converting again.
-            CurrentSpectrumType = 6 'Point current spectrum type to something than Ft transmittance for consistency.
-        ElseIf CurrentSpectrumType = 6 Then
+            CurrentSpectrumType = enumSpectrum.FourierTransmittance 'Point current spectrum type to something than Ft transmittance for consistency.
+        ElseIf CurrentSpectrumType = enumSpectrum.FourierTransmittance Then
             'Don't duplicate
             Cursor = Cursors.Default
             ' This branch exits directly. The other no-op branch falls through to the cursor reset
@@ -105,7 +105,7 @@ Partial Public Class Scan
             ScatterGraph1.Plots(0).PlotXY(XData, YDataExp)
             ModifyGraphType("TRA")
             CType(ScatterGraph1.XAxes(1), NationalInstruments.UI.Axis).Visible = False
-            CurrentSpectrumType = 4 'Point current spectrum type to something than Ft transmittance for consistency.
+            CurrentSpectrumType = enumSpectrum.Transmittance 'Point current spectrum type to something than Ft transmittance for consistency.
 
         End If
         Cursor = Cursors.Default
@@ -123,7 +123,7 @@ Partial Public Class Scan
     ''' 5. Types 3 and 5 are already absorbance and are left untouched.
     ''' </summary>
     Public Sub ToolStripButton18_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripButton18.Click
-        If CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.FourierTransform Then
             Dim text = MessageBox.Show("Advice: Calculating absorption spectrum directly from specular reflection data may produce erroneus results due to abnormal dispersion effect." + vbCrLf + vbCrLf + "Do you want to proceed?", "Notice", MessageBoxButtons.YesNo)
             ' Answering No returns before the cursor or the data are touched.
             If text = DialogResult.No Then Return
@@ -132,7 +132,7 @@ Partial Public Class Scan
         End If
         Cursor = Cursors.WaitCursor
 
-        If CurrentSpectrumType = 2 Then
+        If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
             CType(ScatterGraph1.Plots(PrimarySpectrum), NationalInstruments.UI.Plot).ClearData()
 
             For i = 0 To UBound(UvVisNirSpectrum, VB.DimNum.FirstDimension) - 1
@@ -162,7 +162,7 @@ Partial Public Class Scan
 
         Else
             ' The cursor was set to wait above, so it must be reset before this early exit.
-            If CurrentSpectrumType = 3 Or CurrentSpectrumType = 5 Then
+            If CurrentSpectrumType = enumSpectrum.Absorbance Or CurrentSpectrumType = enumSpectrum.FourierAbsorbance Then
                 Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -183,18 +183,18 @@ Partial Public Class Scan
         ' These checks use the type the spectrum had before conversion. Types 2 and 4 end as 3,
         ' and types 8 and 6 end as 5. No branch tests 3 or 5, so one pass moves the state exactly
         ' once. Any other type is converted but keeps its type and axis captions.
-        If CurrentSpectrumType = 2 Or CurrentSpectrumType = 4 Then
+        If CurrentSpectrumType = enumSpectrum.RawSpectrometer Or CurrentSpectrumType = enumSpectrum.Transmittance Then
             ModifyGraphType("ABS")
-            CurrentSpectrumType = 3
+            CurrentSpectrumType = enumSpectrum.Absorbance
         End If
-        If CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.FourierTransform Then
             ' Runs only for type 8, after the log conversion and before the axes are relabelled.
             Normalize(0, 0, 0)
-            CurrentSpectrumType = 5
+            CurrentSpectrumType = enumSpectrum.FourierAbsorbance
             ModifyGraphType("FTA")
         End If
-        If CurrentSpectrumType = 6 Then
-            CurrentSpectrumType = 5
+        If CurrentSpectrumType = enumSpectrum.FourierTransmittance Then
+            CurrentSpectrumType = enumSpectrum.FourierAbsorbance
             ModifyGraphType("FTA")
         End If
 

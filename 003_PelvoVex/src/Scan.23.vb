@@ -215,7 +215,7 @@ Partial Public Class Scan
             Me.ScatterGraph1.XAxes(1).Visible = False
             Exit Sub
         ElseIf SoftwareMode = "Ram" Then
-            If CurrentSpectrumType <> 1 Then
+            If CurrentSpectrumType <> enumSpectrum.Raman Then
                 Me.ScatterGraph1.XAxes(1).Visible = False
                 Exit Sub
             ElseIf CurrentSpectrumLaserWavelength = 0.0 Then

@@ -34,7 +34,7 @@ Partial Public Class Scan
 
         ' Both branches store the spectrum and clear plot 0's peak marks first. Only the second
         ' argument to SPAMFindPeaks depends on the spectrum type.
-        If CurrentSpectrumType = 1 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Then
             StoreTmp()
             ClearPeakFindsOfPlot(0)
             SPAMFindPeaks(0, 1, 2)

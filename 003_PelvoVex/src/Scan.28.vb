@@ -269,13 +269,13 @@ Partial Public Class Scan
 
             ' An unlisted SpectrumType leaves CurrentSpectrumType at its earlier value. Code 7 is
             ' never set here, although the switch below handles it.
-            If SpectrumType = "RAM" Then CurrentSpectrumType = 1
-            If SpectrumType = "RAW" Then CurrentSpectrumType = 2
-            If SpectrumType = "ABS" Then CurrentSpectrumType = 3
-            If SpectrumType = "TRA" Then CurrentSpectrumType = 4
-            If SpectrumType = "FTA" Then CurrentSpectrumType = 5
-            If SpectrumType = "FTT" Then CurrentSpectrumType = 6
-            If SpectrumType = "FTS" Then CurrentSpectrumType = 8
+            If SpectrumType = "RAM" Then CurrentSpectrumType = enumSpectrum.Raman
+            If SpectrumType = "RAW" Then CurrentSpectrumType = enumSpectrum.RawSpectrometer
+            If SpectrumType = "ABS" Then CurrentSpectrumType = enumSpectrum.Absorbance
+            If SpectrumType = "TRA" Then CurrentSpectrumType = enumSpectrum.Transmittance
+            If SpectrumType = "FTA" Then CurrentSpectrumType = enumSpectrum.FourierAbsorbance
+            If SpectrumType = "FTT" Then CurrentSpectrumType = enumSpectrum.FourierTransmittance
+            If SpectrumType = "FTS" Then CurrentSpectrumType = enumSpectrum.FourierTransform
 
             AnnotationTextReference = ""
 
@@ -329,21 +329,21 @@ Partial Public Class Scan
             RefreshSaturationWarning()
             ' The graph type is applied after the data is plotted and the snapshots are reset, so
             ' the axes fit the loaded spectrum type.
-            If CurrentSpectrumType = 1 Then
+            If CurrentSpectrumType = enumSpectrum.Raman Then
                 ModifyGraphType("RAM")
-            ElseIf CurrentSpectrumType = 2 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
                 ModifyGraphType("RAW")
-            ElseIf CurrentSpectrumType = 3 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.Absorbance Then
                 ModifyGraphType("ABS")
-            ElseIf CurrentSpectrumType = 4 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.Transmittance Then
                 ModifyGraphType("TRA")
-            ElseIf CurrentSpectrumType = 5 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.FourierAbsorbance Then
                 ModifyGraphType("FTA")
-            ElseIf CurrentSpectrumType = 6 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.FourierTransmittance Then
                 ModifyGraphType("FTT")
-            ElseIf CurrentSpectrumType = 7 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.FourierRaman Then
                 ModifyGraphType("FTR")
-            ElseIf CurrentSpectrumType = 8 Then
+            ElseIf CurrentSpectrumType = enumSpectrum.FourierTransform Then
                 ModifyGraphType("FTS")
             End If
             ScatterGraph1.Plots(5).Visible = False

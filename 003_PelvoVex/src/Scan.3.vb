@@ -157,7 +157,7 @@ Partial Public Class Scan
 
         If ScatterGraph1.Cursors(0).Visible = True Then
 
-            If CurrentSpectrumType = 1 Then
+            If CurrentSpectrumType = enumSpectrum.Raman Then
                 CursorLabel.Visible = True
                 ' A laser wavelength of 0 means no excitation line is known, so only the Raman
                 ' shift and intensity are shown.
@@ -172,23 +172,23 @@ Partial Public Class Scan
             Else
 
                 CursorLabel.Visible = True
-                If CurrentSpectrumType = 4 Then
+                If CurrentSpectrumType = enumSpectrum.Transmittance Then
                     ' Type 4 is shown as a percentage, type 3 with three decimals and type 2 with
                     ' one. All three have x in nm.
                     CursorLabel.Text = FormatNumber(args.XPosition, 2) & " nm, " & "(" & FormatNumber(1241 / args.XPosition, 3) & "eV) " & FormatNumber(args.YPosition, 2) & "%"
                 End If
 
-                If CurrentSpectrumType = 3 Then
+                If CurrentSpectrumType = enumSpectrum.Absorbance Then
                     CursorLabel.Text = FormatNumber(args.XPosition, 2) & " nm, " & "(" & FormatNumber(1241 / args.XPosition, 3) & "eV) " & FormatNumber(args.YPosition, 3)
                 End If
 
-                If CurrentSpectrumType = 2 Then
+                If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
                     CursorLabel.Text = FormatNumber(args.XPosition, 2) & " nm, " & "(" & FormatNumber(1241 / args.XPosition, 3) & "eV) " & FormatNumber(args.YPosition, 1)
                 End If
 
                 ' Types 5 to 8 are FTIR modes with x in cmˉ¹, given to whole numbers along with
                 ' the matching wavelength.
-                If CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
+                If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierRaman Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
                     CursorLabel.Text = FormatNumber(args.XPosition, 0) & " cmˉ¹, " & FormatNumber(args.YPosition, 1)
 
                     CursorLabel.Text = FormatNumber(args.XPosition, 0) & " cmˉ¹ (" & _
@@ -265,7 +265,7 @@ Partial Public Class Scan
             If SoftwareMode <> "Ram" Then
                 RamanToolStripMenuItem.PerformClick()
             Else
-                If CurrentSpectrumType = 2 Then
+                If CurrentSpectrumType = enumSpectrum.RawSpectrometer Then
                     ModifyXaxisFromWavelenghtToWaveNumber(CurrentSpectrumLaserWavelength)
                 End If
             End If
@@ -274,7 +274,7 @@ Partial Public Class Scan
             ' Ctrl+N is the reverse of Ctrl+R and acts only on a Raman shift axis (type 1) in
             ' Raman mode.
             If e.Control = True And e.KeyCode = Keys.N Then
-                If CurrentSpectrumType = 1 Then
+                If CurrentSpectrumType = enumSpectrum.Raman Then
                     ModifyXaxisFromWavenumberToWavelength(CurrentSpectrumLaserWavelength)
                 End If
             End If

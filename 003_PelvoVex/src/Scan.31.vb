@@ -253,7 +253,7 @@ Partial Public Class Scan
         Loop
         ' The peak-finding mode follows the X unit. Type 1 is a Raman-shift axis, as in
         ' FindPeakscm1ToolStripMenuItem_Click.
-        If CurrentSpectrumType = 1 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Then
             FindPeaksNew(2, 0)
         Else
             FindPeaksNew(3, 0)
@@ -288,7 +288,7 @@ Partial Public Class Scan
     Private Sub PreviewToolStripMenuItem3_Click_1(sender As System.Object, e As System.EventArgs) Handles PreviewToolStripMenuItem3.Click
         ' Preview splines plot 0 into plot 5 without calling StoreTmp, so nothing is stored for
         ' undo.
-        If CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierRaman Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
             SPAMSPline_to_FTIRInteger(0, 5, True)
         Else
             SPAMSPline_to_RamanInteger(0, 5, True)
@@ -300,7 +300,7 @@ Partial Public Class Scan
         StoreTmp()
         ' Spectrum types 5 to 8 take the FTIR spline. All others take the Raman spline, and only
         ' that path logs the step.
-        If CurrentSpectrumType = 5 Or CurrentSpectrumType = 6 Or CurrentSpectrumType = 7 Or CurrentSpectrumType = 8 Then
+        If CurrentSpectrumType = enumSpectrum.FourierAbsorbance Or CurrentSpectrumType = enumSpectrum.FourierTransmittance Or CurrentSpectrumType = enumSpectrum.FourierRaman Or CurrentSpectrumType = enumSpectrum.FourierTransform Then
             SPAMSPline_to_FTIRInteger(0, 0, True)
         Else
             SPAMSPline_to_RamanInteger(0, 0, True)
@@ -434,7 +434,7 @@ Partial Public Class Scan
 
     Private Sub FindPeakscm1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FindPeakscm1ToolStripMenuItem.Click
         Dim UnitInt As Integer
-        If CurrentSpectrumType = 1 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Then
             UnitInt = 1
         Else
             UnitInt = 2

@@ -64,7 +64,7 @@ Partial Public Class Scan
     Private Sub FindPeaksnmToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindPeaksnmToolStripMenuItem.Click
         Dim SpecType As Integer
 
-        If CurrentSpectrumType = 1 Then
+        If CurrentSpectrumType = enumSpectrum.Raman Then
             SpecType = 1
         Else
             SpecType = 2

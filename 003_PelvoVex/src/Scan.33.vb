@@ -191,14 +191,14 @@ Partial Public Class Scan
             PreScan.Label13.Visible = False
             PreScan.Refresh()
 
-            AutoScanType = 2
+            AutoScanType = PreScanTypePL
             ' OmniDriver reports integration time in microseconds. Spectrometers whose minimum
             ' exceeds 10000 get fixed arguments, and the ini step is ignored.
             If wrapper.getMinimumIntegrationTime(spectrometerIndex) > 10000 Then
-                PreScan.PreScanWizard(2, 10, 100)
+                PreScan.PreScanWizard(PreScanTypePL, 10, 100)
             Else
 
-                PreScan.PreScanWizard(2, PreScanTime, 10)
+                PreScan.PreScanWizard(PreScanTypePL, PreScanTime, 10)
             End If
         End If
 

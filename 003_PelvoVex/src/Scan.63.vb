@@ -386,7 +386,7 @@ Partial Public Class Scan
 
         ' Only spectrum types 3 and 4 are accepted; the message names them as absorption or
         ' transmission.
-        If CurrentSpectrumType <> 3 And CurrentSpectrumType <> 4 Then
+        If CurrentSpectrumType <> enumSpectrum.Absorbance And CurrentSpectrumType <> enumSpectrum.Transmittance Then
             MsgBox("Color Analysis requires absorption or transmission spectrum.", , "Spectrum type error")
             Exit Sub
         End If

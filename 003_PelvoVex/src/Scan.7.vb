@@ -618,7 +618,7 @@ locked:
         ElseIf SoftwareMode = "FTIR" Then
 
             ' Type 5 is required here. The message describes it as an FTIR absorption spectrum.
-            If CurrentSpectrumType <> 5 Then
+            If CurrentSpectrumType <> enumSpectrum.FourierAbsorbance Then
                 MsgBox("Current spectrum type must be FTIR Absorption spectrum before executing this tool.", MsgBoxStyle.OkOnly, "Incorrect spectrum type")
                 Exit Sub
             End If

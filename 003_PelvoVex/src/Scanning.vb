@@ -253,7 +253,7 @@ Partial Public Class Scan
         ' A required type of 58 is met by a current spectrum of type 5 or 8, so it is checked here
         ' and excluded from the exact-match test below.
         If rsFTIR.Fields("ReqSpectrumType").Value = 58 Then
-            If CurrentSpectrumType <> 5 And CurrentSpectrumType <> 8 Then
+            If CurrentSpectrumType <> enumSpectrum.FourierAbsorbance And CurrentSpectrumType <> enumSpectrum.FourierTransform Then
                 MsgBox("Current spectrum must be FTIR Specular Reflectance Spectrum before executing this tool.", , "Incorrect spectrum type")
                 Exit Sub
             End If
