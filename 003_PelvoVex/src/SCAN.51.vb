@@ -33,7 +33,7 @@ Partial Public Class Scan
         'set spectrum to FTIR
         SPAMSPline_to_FTIRInteger(0, 5, False)
 
-        Dim yDataFTIR, xDataFTIR As Object, AvgMin As Double, AbsMAx As Double, lMinX As Integer, lMaxX As Integer
+        Dim yDataFTIR, xDataFTIR As Object, yMaxFTIR As Double, yMinFTIR As Double, lMinX As Integer, lMaxX As Integer
 
 
         ' Plot 5 must already hold the FTIR spectrum. Its data is read late-bound as Object, which
@@ -41,16 +41,17 @@ Partial Public Class Scan
         yDataFTIR = ScatterGraph1.Plots(5).GetYData
         xDataFTIR = ScatterGraph1.Plots(5).GetXData
 
-        AvgMin = 0
-        AbsMAx = 100000000000.0#
+        yMaxFTIR = 0
+        yMinFTIR = 100000000000.0#
         lMinX = 2200
         lMaxX = 5700
-        ' In this loop AvgMin collects the largest y and AbsMAx the smallest y between 2200 and
-        ' 5700. If no point falls in that range, both keep their starting values of 0 and 1E11.
+        ' In this loop yMaxFTIR collects the largest y and yMinFTIR the smallest y between 2200
+        ' and 5700. If no point falls in that range, both keep their starting values of 0 and
+        ' 1E11.
         For l As Integer = 0 To UBound(xDataFTIR) Step 1
             If xDataFTIR(l) <= lMaxX And xDataFTIR(l) >= lMinX Then
-                If AvgMin < yDataFTIR(l) Then AvgMin = yDataFTIR(l) 'find max y in range
-                If yDataFTIR(l) < AbsMAx Then AbsMAx = yDataFTIR(l) 'find min y in range
+                If yMaxFTIR < yDataFTIR(l) Then yMaxFTIR = yDataFTIR(l) 'find max y in range
+                If yDataFTIR(l) < yMinFTIR Then yMinFTIR = yDataFTIR(l) 'find min y in range
             End If
         Next
         With ScatterGraph1
@@ -59,7 +60,7 @@ Partial Public Class Scan
             ' The zoom height is the range's max minus min, plus 20% headroom. For example, min
             ' 0.1 and max 0.6 give a height of 0.6, so the view runs from 0.1 to 0.7. The width is
             ' always 3500.
-            .ZoomXY(ScatterGraph1.Plots(0), lMinX, AbsMAx, lMaxX - lMinX, (AvgMin - AbsMAx) * 1.2)
+            .ZoomXY(ScatterGraph1.Plots(0), lMinX, yMinFTIR, lMaxX - lMinX, (yMaxFTIR - yMinFTIR) * 1.2)
             .ZoomAnimation = False
         End With
 

@@ -9,18 +9,18 @@ Partial Public Class Scan
         ClearAllSnapshotsToolStripMenuItem1.PerformClick()
         ClearPeakFinds()
         SPAMSPline_to_FTIRInteger(0, 5, False)
-        Dim MinY As Double
         Dim MaxY As Double
+        Dim MinY As Double
         Dim PlotYdata
         Dim PlotXdata
         ' Plot 5 is read only after the call above, so the scan sees whatever that call left in
         ' it.
         PlotYdata = ScatterGraph1.Plots(5).GetYData
         PlotXdata = ScatterGraph1.Plots(5).GetXData
-        ' MinY ends up holding the largest Y and MaxY the smallest; with no point in range, the
+        ' MaxY ends up holding the largest Y and MinY the smallest; with no point in range, the
         ' zoom height comes out negative.
-        MinY = 0
-        MaxY = 1000000000
+        MaxY = 0
+        MinY = 1000000000
         Dim MinWavenumber As Integer
         Dim MaxWavenumber As Integer
         MinWavenumber = 2000
@@ -28,14 +28,14 @@ Partial Public Class Scan
 
         For I = 0 To UBound(PlotXdata)
             If PlotXdata(I) <= MaxWavenumber And PlotXdata(I) >= MinWavenumber Then
-                If MinY < PlotYdata(I) Then MinY = PlotYdata(I)
-                If PlotYdata(I) < MaxY Then MaxY = PlotYdata(I)
+                If MaxY < PlotYdata(I) Then MaxY = PlotYdata(I)
+                If PlotYdata(I) < MinY Then MinY = PlotYdata(I)
             End If
         Next
         ScatterGraph1.ZoomAnimation = True
         ' The view starts at the lowest Y, with a height of 1.2 times the span: for Y from 100 to
         ' 600 it shows 100 to 700.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), MinWavenumber, MaxY, MaxWavenumber - MinWavenumber, (MinY - MaxY) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), MinWavenumber, MinY, MaxWavenumber - MinWavenumber, (MaxY - MinY) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         Dim tColor As Color

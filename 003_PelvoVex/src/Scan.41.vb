@@ -34,7 +34,7 @@ Partial Public Class Scan
         ' Needs at least one point in 400–7000; otherwise the minimum stays at this start value
         ' and the zoom height goes negative.
         Dim YAxisHeightMin As Double = 100000000000.0
-        Dim YAxisBottom As Double = 0.0
+        Dim OverallMaxY As Double = 0.0
         Dim XAxisLeft As Integer = 400
         Dim XAxisRight As Integer = 7000
         ' Only points with X from 400 to 7000 inclusive set the zoom limits, so strong values
@@ -48,8 +48,8 @@ Partial Public Class Scan
                     YAxisHeightMin = YdatDIAMONDCVD(i)
                 End If
             End If
-            If YAxisBottom < YdatDIAMONDCVD(i) Then
-                YAxisBottom = YdatDIAMONDCVD(i)
+            If OverallMaxY < YdatDIAMONDCVD(i) Then
+                OverallMaxY = YdatDIAMONDCVD(i)
             End If
         Next
         YdatDIAMONDCVD = ScatterGraph1.Plots.Item(5).GetYData

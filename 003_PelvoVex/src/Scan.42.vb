@@ -37,7 +37,7 @@ Partial Public Class Scan
 
         Dim FTIRDisplayarray_max As Double
         Dim FTIRDisplayarray_min As Double
-        Dim FTIRDisplayarray_localmin As Double
+        Dim FTIRDisplayarray_overallmax As Double
 
         FTIRDisplayarray = ScatterGraph1.Plots(5).GetYData
         FTIRXarray = ScatterGraph1.Plots(5).GetXData
@@ -47,7 +47,7 @@ Partial Public Class Scan
         ' it. If no X lies in 400–7000, it stays at 1e11 and the zoom height below comes out
         ' negative.
         FTIRDisplayarray_min = 100000000000.0
-        FTIRDisplayarray_localmin = 0
+        FTIRDisplayarray_overallmax = 0
 
         Dim LocalMinX As Integer
         Dim LocalMaxX As Integer
@@ -65,15 +65,15 @@ Partial Public Class Scan
             End If
             ' This tracks the largest Y over the whole plot, outside 400–7000 too. It is the value
             ' passed to FTIR_OpenRef.
-            If FTIRDisplayarray_localmin < FTIRDisplayarray(j) Then
-                FTIRDisplayarray_localmin = FTIRDisplayarray(j)
+            If FTIRDisplayarray_overallmax < FTIRDisplayarray(j) Then
+                FTIRDisplayarray_overallmax = FTIRDisplayarray(j)
             End If
 
         Next
 
         ' The returned index is the plot the reference went into. The labels below read from that
         ' plot.
-        FTIRPlot_index = FTIR_OpenRef(466, "Ref: Synthetic (CVD) diamond, colorless, Gemesis", "#008000", 0, FTIRDisplayarray_localmin, False, 15000)
+        FTIRPlot_index = FTIR_OpenRef(466, "Ref: Synthetic (CVD) diamond, colorless, Gemesis", "#008000", 0, FTIRDisplayarray_overallmax, False, 15000)
         ' From here on, the arrays hold the reference plot, not plot 5, so the peak labels sit on
         ' the reference curve.
         FTIRDisplayarray = ScatterGraph1.Plots(FTIRPlot_index).GetYData
@@ -149,14 +149,14 @@ Partial Public Class Scan
 
         Dim FTIRDisplayarray_max As Double
         Dim FTIRDisplayarray_min As Double
-        Dim FTIRDisplayarray_localmin As Double
+        Dim FTIRDisplayarray_overallmax As Double
 
         FTIRDisplayarray = ScatterGraph1.Plots(5).GetYData
         FTIRXarray = ScatterGraph1.Plots(5).GetXData
 
         FTIRDisplayarray_max = 0
         FTIRDisplayarray_min = 100000000000.0
-        FTIRDisplayarray_localmin = 0
+        FTIRDisplayarray_overallmax = 0
 
         Dim LocalMinX As Integer
         Dim LocalMaxX As Integer
@@ -172,8 +172,8 @@ Partial Public Class Scan
                     FTIRDisplayarray_min = FTIRDisplayarray(j)
                 End If
             End If
-            If FTIRDisplayarray_localmin < FTIRDisplayarray(j) Then
-                FTIRDisplayarray_localmin = FTIRDisplayarray(j)
+            If FTIRDisplayarray_overallmax < FTIRDisplayarray(j) Then
+                FTIRDisplayarray_overallmax = FTIRDisplayarray(j)
             End If
 
         Next

@@ -15,26 +15,26 @@ Partial Public Class Scan
         ' at run time. Y and X are read from the same plot and are indexed together.
         YArray = CType(ScatterGraph1.Plots(5), XYPlot).GetYData()
         XArray = CType(ScatterGraph1.Plots(5), XYPlot).GetXData()
-        Dim MinimumHeight As Double = 0
-        Dim MaximumHeight As Double = 100000000000
+        Dim MaximumHeight As Double = 0
+        Dim MinimumHeight As Double = 100000000000
         Dim XValuesMin As Integer = 400
         Dim XValuesMax As Integer = 7000
         'rescale aka NationalInstruments.UI.WindowsForms.XYGraph.ZoomXY
         Dim point As Integer
-        ' MinimumHeight starts at 0 and keeps the largest Y inside the X window. MaximumHeight
+        ' MaximumHeight starts at 0 and keeps the largest Y inside the X window. MinimumHeight
         ' starts at 1E11 and keeps the smallest. If no point falls in the window, both keep their
-        ' start values. If every Y there is negative, MinimumHeight stays 0.
+        ' start values. If every Y there is negative, MaximumHeight stays 0.
         For point = 0 To UBound(XArray)
             If XArray(point) <= XValuesMax And XArray(point) >= XValuesMin Then
-                If MinimumHeight < YArray(point) Then MinimumHeight = YArray(point)
-                If YArray(point) < MaximumHeight Then MaximumHeight = YArray(point)
+                If MaximumHeight < YArray(point) Then MaximumHeight = YArray(point)
+                If YArray(point) < MinimumHeight Then MinimumHeight = YArray(point)
             End If
         Next point
         CType(Me.ScatterGraph1, Graph).ZoomAnimation = True
         ' The view starts at the smallest Y and spans 1.2 times the Y range, which leaves headroom
         ' over the tallest peak. Example: Y from 0.2 to 1.2 gives a height of 1.2, so the view
         ' shows 0.2 to 1.4.
-        CType(Me.ScatterGraph1, XYGraph).ZoomXY(CType(Me.ScatterGraph1.Plots(0), XYPlot), XValuesMin, MaximumHeight, XValuesMax - XValuesMin, (MinimumHeight - MaximumHeight) * 1.2)
+        CType(Me.ScatterGraph1, XYGraph).ZoomXY(CType(Me.ScatterGraph1.Plots(0), XYPlot), XValuesMin, MinimumHeight, XValuesMax - XValuesMin, (MaximumHeight - MinimumHeight) * 1.2)
         CType(Me.ScatterGraph1, Graph).ZoomAnimation = False ' Disable the zoom animation when updating the View.
         Dim index As Integer
         ' A label is drawn only where an X value equals the band position exactly. A band with no
@@ -63,8 +63,8 @@ Partial Public Class Scan
 
         YArray = CType(ScatterGraph1.Plots(5), XYPlot).GetYData()
         XArray = CType(ScatterGraph1.Plots(5), XYPlot).GetXData()
-        Dim MinimumHeight As Double = 0
-        Dim MaximumHeight As Double = 100000000000
+        Dim MaximumHeight As Double = 0
+        Dim MinimumHeight As Double = 100000000000
         Dim XValuesMin As Integer = 1800
         Dim XValuesMax As Integer = 4500
         'rescale aka NationalInstruments.UI.WindowsForms.XYGraph.ZoomXY
@@ -72,12 +72,12 @@ Partial Public Class Scan
         ' Same window search as the boron scan, narrowed to 1800 to 4500.
         For point = 0 To UBound(XArray)
             If XArray(point) <= XValuesMax And XArray(point) >= XValuesMin Then
-                If MinimumHeight < YArray(point) Then MinimumHeight = YArray(point)
-                If YArray(point) < MaximumHeight Then MaximumHeight = YArray(point)
+                If MaximumHeight < YArray(point) Then MaximumHeight = YArray(point)
+                If YArray(point) < MinimumHeight Then MinimumHeight = YArray(point)
             End If
         Next point
         CType(Me.ScatterGraph1, Graph).ZoomAnimation = True
-        CType(Me.ScatterGraph1, XYGraph).ZoomXY(CType(Me.ScatterGraph1.Plots(5), XYPlot), XValuesMin, MaximumHeight, XValuesMax - XValuesMin, (MinimumHeight - MaximumHeight) * 1.2)
+        CType(Me.ScatterGraph1, XYGraph).ZoomXY(CType(Me.ScatterGraph1.Plots(5), XYPlot), XValuesMin, MinimumHeight, XValuesMax - XValuesMin, (MaximumHeight - MinimumHeight) * 1.2)
         CType(Me.ScatterGraph1, Graph).ZoomAnimation = False ' Disable the zoom animation when updating the View.
 
         Dim index As Integer

@@ -37,7 +37,7 @@ Partial Public Class Scan
         Dim tempindex As Integer
         Dim tempY As Object
         Dim tempX As Object
-        Dim tempminY, tempmaxY, temppeakheightY As Double
+        Dim tempmaxY, tempminY, temppeakheightY As Double
         Dim tempi As Integer
 
         Dim pstartX, pendX As Integer
@@ -45,11 +45,11 @@ Partial Public Class Scan
         tempY = ScatterGraph1.Plots(5).GetYData
         tempX = ScatterGraph1.Plots(5).GetXData
 
-        ' The names are swapped: tempminY collects the largest Y in the band and tempmaxY the
-        ' smallest. Both start at sentinels, so if no point falls in 1900–4400 the zoom gets
-        ' origin 1e11 and a negative height.
-        tempminY = 0
-        tempmaxY = 100000000000
+        ' tempmaxY collects the largest Y in the band and tempminY the smallest. Both start at
+        ' sentinels, so if no point falls in 1900–4400 the zoom gets origin 1e11 and a negative
+        ' height.
+        tempmaxY = 0
+        tempminY = 100000000000
         temppeakheightY = 0
         pstartX = 1900
         pendX = 4400
@@ -57,8 +57,8 @@ Partial Public Class Scan
         For tempi = 0 To UBound(tempX)
             ' finds the ymax and ymin for the entire range of pstartX and pendX
             If tempX(tempi) <= pendX And tempX(tempi) >= pstartX Then
-                If tempminY < tempY(tempi) Then tempminY = tempY(tempi)
-                If tempY(tempi) < tempmaxY Then tempmaxY = tempY(tempi)
+                If tempmaxY < tempY(tempi) Then tempmaxY = tempY(tempi)
+                If tempY(tempi) < tempminY Then tempminY = tempY(tempi)
             End If
             ' finds the highest y value for auto-scaling of the peakvaltextbox
             If temppeakheightY < tempY(tempi) Then temppeakheightY = tempY(tempi)
@@ -74,15 +74,15 @@ Partial Public Class Scan
         For tempi = 0 To UBound(tempX)
             ' finds the ymax and ymin for the entire range of pstartX and pendX
             If tempX(tempi) <= pendX And tempX(tempi) >= pstartX Then
-                If tempminY < tempY(tempi) Then tempminY = tempY(tempi)
-                If tempY(tempi) < tempmaxY Then tempmaxY = tempY(tempi)
+                If tempmaxY < tempY(tempi) Then tempmaxY = tempY(tempi)
+                If tempY(tempi) < tempminY Then tempminY = tempY(tempi)
             End If
         Next tempi
 
         ScatterGraph1.ZoomAnimation = True
         ' The height is the band span plus 20%. For example, a lowest Y of 0.2 and a highest of
         ' 1.2 give an origin of 0.2 and a height of 1.2, so the top is 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), pstartX, tempmaxY, (pendX - pstartX), (tempminY - tempmaxY) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), pstartX, tempminY, (pendX - pstartX), (tempmaxY - tempminY) * 1.2)
         ' Animation is turned back off so that only this zoom animates.
         ScatterGraph1.ZoomAnimation = False
 

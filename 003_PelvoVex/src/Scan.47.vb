@@ -31,7 +31,7 @@ Partial Public Class Scan
 
         Dim OHStart As Integer = 1800
         Dim OHEnd As Integer = 6000
-        Dim StartPosition As Double
+        Dim MaximumPosition As Double
         Dim MinimumPosition As Double
 
         Dim Reference As Integer
@@ -39,15 +39,15 @@ Partial Public Class Scan
         Dim plotYData As Object = CType(ScatterGraph1.Plots(5), XYPlot).GetYData()
         Dim plotXData As Object = CType(ScatterGraph1.Plots(5), XYPlot).GetXData()
 
-        ' StartPosition holds the in-band maximum, not a start. Starting it at 0 means the top
-        ' never falls below 0. If no sample lies in the band, MinimumPosition keeps this sentinel.
-        StartPosition = 0
+        ' MaximumPosition holds the in-band maximum. Starting it at 0 means the top never falls
+        ' below 0. If no sample lies in the band, MinimumPosition keeps this sentinel.
+        MaximumPosition = 0
         MinimumPosition = 100000000000
 
         For j As Integer = 0 To UBound(plotXData)
             If plotXData(j) <= OHEnd And plotXData(j) >= OHStart Then
-                If StartPosition < plotYData(j) Then
-                    StartPosition = plotYData(j)
+                If MaximumPosition < plotYData(j) Then
+                    MaximumPosition = plotYData(j)
                 End If
                 If plotYData(j) < MinimumPosition Then
                     MinimumPosition = plotYData(j)
@@ -58,7 +58,7 @@ Partial Public Class Scan
 
         ' The sample's in-band maximum is passed in with the band limits, so it has to be found
         ' before the reference is opened.
-        Reference = ABS_Openref(599, ReferenceString, "#008000", 0, StartPosition, OHStart, OHEnd)
+        Reference = ABS_Openref(599, ReferenceString, "#008000", 0, MaximumPosition, OHStart, OHEnd)
 
         ' From here plotXData and plotYData hold the reference curve, so the scan below and every
         ' label use the reference, not the sample in plot 5.
@@ -69,8 +69,8 @@ Partial Public Class Scan
         ' curves.
         For j As Integer = 0 To UBound(plotXData)
             If plotXData(j) <= OHEnd And plotXData(j) >= OHStart Then
-                If StartPosition < plotYData(j) Then
-                    StartPosition = plotYData(j)
+                If MaximumPosition < plotYData(j) Then
+                    MaximumPosition = plotYData(j)
                 End If
                 If plotYData(j) < MinimumPosition Then
                     MinimumPosition = plotYData(j)
@@ -82,7 +82,7 @@ Partial Public Class Scan
         ' The Y range is the minimum plus 1.2 times the span, leaving 20% headroom. A minimum of
         ' 0.1 and a maximum of 0.6 give 0.1 to 0.7. X starts at 1800 and is 4200 wide, ending at
         ' 6000.
-        ScatterGraph1.ZoomXY(CType(ScatterGraph1.Plots(5), XYPlot), OHStart, MinimumPosition, OHEnd - OHStart, (StartPosition - MinimumPosition) * 1.2)
+        ScatterGraph1.ZoomXY(CType(ScatterGraph1.Plots(5), XYPlot), OHStart, MinimumPosition, OHEnd - OHStart, (MaximumPosition - MinimumPosition) * 1.2)
 
         AnnotationString = "IMPORTANT NOTE: This testing rule applies only for metamorphic (Met) blue sapphire." & vbCrLf
         AnnotationString += "IMPORTANT NOTE: Microscopical evidence of heat treatment always overrules FTIR test results. " & vbCrLf & vbCrLf
@@ -145,9 +145,9 @@ Partial Public Class Scan
 
         Dim AnnotationString As String
 
-        Dim StartPosition As Double
+        Dim MaximumPosition As Double
         Dim MinimumPosition As Double
-        Dim LocalMinimumPosition As Double
+        Dim OverallMaximumPosition As Double
         Dim OHStart As Integer = 2400
         Dim OHEnd As Integer = 3800
 
@@ -156,29 +156,29 @@ Partial Public Class Scan
         Dim plotYData As Object = CType(ScatterGraph1.Plots(5), XYPlot).GetYData()
         Dim plotXData As Object = CType(ScatterGraph1.Plots(5), XYPlot).GetXData()
 
-        StartPosition = 0
+        MaximumPosition = 0
         MinimumPosition = 100000000000
-        ' LocalMinimumPosition tracks the largest Y over the whole spectrum, not just the band.
+        ' OverallMaximumPosition tracks the largest Y over the whole spectrum, not just the band.
         ' The reference is opened with it over 0–15000.
-        LocalMinimumPosition = 0
+        OverallMaximumPosition = 0
 
 
         For j As Integer = 0 To UBound(plotXData)
             If plotXData(j) <= OHEnd And plotXData(j) >= OHStart Then
-                If StartPosition < plotYData(j) Then
-                    StartPosition = plotYData(j)
+                If MaximumPosition < plotYData(j) Then
+                    MaximumPosition = plotYData(j)
                 End If
                 If plotYData(j) < MinimumPosition Then
                     MinimumPosition = plotYData(j)
                 End If
             End If
             ' This check sits outside the band test, so points beyond 2400–3800 count too.
-            If LocalMinimumPosition < plotYData(j) Then
-                LocalMinimumPosition = plotYData(j)
+            If OverallMaximumPosition < plotYData(j) Then
+                OverallMaximumPosition = plotYData(j)
             End If
         Next
 
-        Reference = FTIR_OpenRef(728, ReferenceString, "#ffa500", 0, LocalMinimumPosition, 0, 15000)
+        Reference = FTIR_OpenRef(728, ReferenceString, "#ffa500", 0, OverallMaximumPosition, 0, 15000)
 
         ' As in the metamorphic rule, labels go on the reference curve.
         plotYData = CType(ScatterGraph1.Plots(Reference), XYPlot).GetYData()
@@ -186,21 +186,21 @@ Partial Public Class Scan
 
         For j As Integer = 0 To UBound(plotXData)
             If plotXData(j) <= OHEnd And plotXData(j) >= OHStart Then
-                If StartPosition < plotYData(j) Then
-                    StartPosition = plotYData(j)
+                If MaximumPosition < plotYData(j) Then
+                    MaximumPosition = plotYData(j)
                 End If
                 If plotYData(j) < MinimumPosition Then
                     MinimumPosition = plotYData(j)
                 End If
             End If
-            If LocalMinimumPosition < plotYData(j) Then
-                LocalMinimumPosition = plotYData(j)
+            If OverallMaximumPosition < plotYData(j) Then
+                OverallMaximumPosition = plotYData(j)
             End If
         Next
 
         ScatterGraph1.ZoomAnimation = False
         ' The zoom is keyed to plot 0 here, while the extremes come from plot 5 and the reference.
-        ScatterGraph1.ZoomXY(CType(ScatterGraph1.Plots(0), XYPlot), OHStart, MinimumPosition, OHEnd - OHStart, (StartPosition - MinimumPosition) * 1.2)
+        ScatterGraph1.ZoomXY(CType(ScatterGraph1.Plots(0), XYPlot), OHStart, MinimumPosition, OHEnd - OHStart, (MaximumPosition - MinimumPosition) * 1.2)
 
 
         AnnotationString = "A 3161 cmˉ¹ peak (or 3161-series of peaks) in a yellow, orange or padparadscha colored sapphire is a proof" & vbCrLf

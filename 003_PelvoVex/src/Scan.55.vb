@@ -12,60 +12,60 @@ Partial Public Class Scan
         'RETRIEVE THE DATA FROM THE LIBRARY AND PLACE IT ON THE  SCATTER GRAPH!! 
         Dim ydata As Object = CType(ScatterGraph1.Plots(5), NationalInstruments.UI.XYPlot).GetYData()
         Dim xdata As Object = CType(ScatterGraph1.Plots(5), NationalInstruments.UI.XYPlot).GetXData()
-        Dim ymin As Double
-        ymin = 0.0R
         Dim ymax As Double
-        ymax = 1E+11
-        Dim yfloor As Double
-        yfloor = 0.0R
+        ymax = 0.0R
+        Dim ymin As Double
+        ymin = 1E+11
+        Dim yoverallmax As Double
+        yoverallmax = 0.0R
         Dim xminlimit As Integer
         xminlimit = 500
         Dim xmaxlimit As Integer
         xmaxlimit = 4000
         Dim i As Integer
 
-        ' In the 500–4000 band, ymin is raised to the largest y and ymax is lowered to the
-        ' smallest. yfloor takes the largest y over every point, inside the band or not. If no
-        ' point falls in the band, ymax stays at 1E+11.
+        ' In the 500–4000 band, ymax is raised to the largest y and ymin is lowered to the
+        ' smallest. yoverallmax takes the largest y over every point, inside the band or not. If
+        ' no point falls in the band, ymin stays at 1E+11.
         For i = 0 To UBound(xdata)
             If (xdata(i) <= xmaxlimit And xdata(i) >= xminlimit) Then
-                If ymin < ydata(i) Then
-                    ymin = ydata(i)
-                End If
-                If ydata(i) < ymax Then
+                If ymax < ydata(i) Then
                     ymax = ydata(i)
                 End If
+                If ydata(i) < ymin Then
+                    ymin = ydata(i)
+                End If
             End If
-            If yfloor < ydata(i) Then
-                yfloor = ydata(i)
+            If yoverallmax < ydata(i) Then
+                yoverallmax = ydata(i)
             End If
         Next
 
         Dim Zplot As Integer
-        ' yfloor is passed here from the library plot alone, before the reference is loaded.
-        Zplot = FTIR_OpenRef(533, "Ref: Natural turquoise, polymer-impregnated. Specular reflectance method", "#ffa500", 0, yfloor, xminlimit, xmaxlimit)
+        ' yoverallmax is passed here from the library plot alone, before the reference is loaded.
+        Zplot = FTIR_OpenRef(533, "Ref: Natural turquoise, polymer-impregnated. Specular reflectance method", "#ffa500", 0, yoverallmax, xminlimit, xmaxlimit)
         ydata = CType(ScatterGraph1.Plots(Zplot), NationalInstruments.UI.XYPlot).GetYData()
         xdata = CType(ScatterGraph1.Plots(Zplot), NationalInstruments.UI.XYPlot).GetXData()
         ' The bounds are not reset, so this pass widens the library's range to also cover the
         ' reference. The zoom then fits both curves.
         For i = 0 To UBound(xdata)
             If (xdata(i) <= xmaxlimit And xdata(i) >= xminlimit) Then
-                If ymin < ydata(i) Then
-                    ymin = ydata(i)
-                End If
-                If ydata(i) < ymax Then
+                If ymax < ydata(i) Then
                     ymax = ydata(i)
                 End If
+                If ydata(i) < ymin Then
+                    ymin = ydata(i)
+                End If
             End If
-            If yfloor < ydata(i) Then
-                yfloor = ydata(i)
+            If yoverallmax < ydata(i) Then
+                yoverallmax = ydata(i)
             End If
         Next
 
         ScatterGraph1.ZoomAnimation = True
         ' The window starts at the smallest y, and its height is 1.2 times the span. For example,
         ' a span of 0.2 to 1.2 gives a height of 1.2, leaving 20% headroom above the highest band.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), xminlimit, ymax, xmaxlimit - xminlimit, (ymin - ymax) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(0), xminlimit, ymin, xmaxlimit - xminlimit, (ymax - ymin) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         ' xdata and ydata now belong to the reference plot, so labels sit on the reference curve.

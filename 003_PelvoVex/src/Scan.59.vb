@@ -16,12 +16,12 @@ Partial Public Class Scan
         Dim Refnumber As Integer
         Dim YS, XS As Object
         Dim RowI As Integer
-        Dim YMIN, YMAX As Double
+        Dim YMAX, YMIN As Double
         Dim Upper, Lower, PointI As Integer
-        ' YMIN ends up holding the largest Y in range and YMAX the smallest. The start values 0
+        ' YMAX ends up holding the largest Y in range and YMIN the smallest. The start values 0
         ' and 1E11 cap what each can end up as.
-        YMIN = 0
-        YMAX = 10 ^ 11
+        YMAX = 0
+        YMIN = 10 ^ 11
         Lower = 370
         Upper = 1000
 
@@ -31,14 +31,14 @@ Partial Public Class Scan
 
         For PointI = 0 To UBound(XS)
             If XS(PointI) <= Upper And XS(PointI) >= Lower Then
-                If YMIN < YS(PointI) Then YMIN = YS(PointI)
-                If YS(PointI) < YMAX Then YMAX = YS(PointI)
+                If YMAX < YS(PointI) Then YMAX = YS(PointI)
+                If YS(PointI) < YMIN Then YMIN = YS(PointI)
             End If
         Next
 
-        ' At this point YMIN holds only the measured spectrum's largest value, because the
+        ' At this point YMAX holds only the measured spectrum's largest value, because the
         ' reference has not been scanned yet.
-        Refnumber = ABS_Openref(231, "Ref: Natural sapphire, blue, magmatic origin", "#008000", 0, YMIN, Lower, Upper)
+        Refnumber = ABS_Openref(231, "Ref: Natural sapphire, blue, magmatic origin", "#008000", 0, YMAX, Lower, Upper)
 
         ' Scanning the reference as well widens the range so the zoom fits both curves. XS and YS
         ' stay on the reference for the labels below.
@@ -46,8 +46,8 @@ Partial Public Class Scan
         XS = ScatterGraph1.Plots(Refnumber).GetXData
         For PointI = 0 To UBound(XS)
             If XS(PointI) <= Upper And XS(PointI) >= Lower Then
-                If YMIN < YS(PointI) Then YMIN = YS(PointI)
-                If YS(PointI) < YMAX Then YMAX = YS(PointI)
+                If YMAX < YS(PointI) Then YMAX = YS(PointI)
+                If YS(PointI) < YMIN Then YMIN = YS(PointI)
             End If
         Next
 
@@ -56,7 +56,7 @@ Partial Public Class Scan
 
         ' The height is the span plus 20%: Y values from 0.2 to 1.2 give a window 1.2 high that
         ' starts at 0.2.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), Lower, YMAX, Upper - Lower, (YMIN - YMAX) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), Lower, YMIN, Upper - Lower, (YMAX - YMIN) * 1.2)
 
         ScatterGraph1.ZoomAnimation = False
 

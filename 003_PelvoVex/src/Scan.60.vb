@@ -19,10 +19,10 @@ Partial Public Class Scan
         dataY = ScatterGraph1.Plots(5).GetYData
 
         dataX = ScatterGraph1.Plots(5).GetXData
-        ' minYstart ends up holding the largest Y and maxYstart the smallest. Starting at 0 keeps
-        ' the upper bound at least 0. If no point lies in range, maxYstart stays 100000000000.
-        Dim minYstart As Double = 0
-        Dim maxYstart As Double = 100000000000
+        ' maxYstart ends up holding the largest Y and minYstart the smallest. Starting at 0 keeps
+        ' the upper bound at least 0. If no point lies in range, minYstart stays 100000000000.
+        Dim maxYstart As Double = 0
+        Dim minYstart As Double = 100000000000
         'FEATURES OF INTEREST
 
         startindex2 = 370
@@ -31,17 +31,17 @@ Partial Public Class Scan
 
         For i As Integer = 0 To UBound(dataX)
             If (dataX(i) <= startindex And dataX(i) >= startindex2) Then
-                If (minYstart < dataY(i)) Then
-                    minYstart = dataY(i)
-                End If
-                If (dataY(i) < maxYstart) Then
+                If (maxYstart < dataY(i)) Then
                     maxYstart = dataY(i)
+                End If
+                If (dataY(i) < minYstart) Then
+                    minYstart = dataY(i)
                 End If
             End If
         Next i
 
         'references are in the top graph so that they scale separately
-        iRef = ABS_Openref(233, "Ref: Natural sapphire, blue, metamorphic origin", "#008000", 0, minYstart, startindex2, startindex)
+        iRef = ABS_Openref(233, "Ref: Natural sapphire, blue, metamorphic origin", "#008000", 0, maxYstart, startindex2, startindex)
         dataY = ScatterGraph1.Plots(iRef).GetYData
         dataX = ScatterGraph1.Plots(iRef).GetXData
 
@@ -49,11 +49,11 @@ Partial Public Class Scan
         ' measurement and the reference.
         For i As Integer = 0 To UBound(dataX)
             If (dataX(i) <= startindex And dataX(i) >= startindex2) Then
-                If (minYstart < dataY(i)) Then
-                    minYstart = dataY(i)
-                End If
-                If (dataY(i) < maxYstart) Then
+                If (maxYstart < dataY(i)) Then
                     maxYstart = dataY(i)
+                End If
+                If (dataY(i) < minYstart) Then
+                    minYstart = dataY(i)
                 End If
             End If
         Next i
@@ -62,7 +62,7 @@ Partial Public Class Scan
         ' The zoom starts at 370 and spans 630 units (1000 − 370). Its height is 1.2 times the Y
         ' range, which leaves 20% headroom. Example: Y from 0.2 to 1.2 gives a height of 1.2, so
         ' the top sits at 1.4.
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), startindex2, maxYstart, startindex - startindex2, (minYstart - maxYstart) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), startindex2, minYstart, startindex - startindex2, (maxYstart - minYstart) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         ' dataX and dataY now hold the reference plot, so these labels land on the reference
@@ -116,8 +116,8 @@ Partial Public Class Scan
         Dim dataY, dataX As Object, startindex, startindex2 As Integer
         dataY = ScatterGraph1.Plots(5).GetYData
         dataX = ScatterGraph1.Plots(5).GetXData
-        Dim minYstart As Double = 0
-        Dim maxYstart As Double = 100000000000
+        Dim maxYstart As Double = 0
+        Dim minYstart As Double = 100000000000
         'FEATURES OF INTEREST
 
         startindex2 = 360
@@ -125,17 +125,17 @@ Partial Public Class Scan
 
         For i As Integer = 0 To UBound(dataX)
             If (dataX(i) <= startindex And dataX(i) >= startindex2) Then
-                If (minYstart < dataY(i)) Then
-                    minYstart = dataY(i)
-                End If
-                If (dataY(i) < maxYstart) Then
+                If (maxYstart < dataY(i)) Then
                     maxYstart = dataY(i)
+                End If
+                If (dataY(i) < minYstart) Then
+                    minYstart = dataY(i)
                 End If
             End If
         Next i
 
         ScatterGraph1.ZoomAnimation = True
-        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), startindex2, maxYstart, startindex - startindex2, (minYstart - maxYstart) * 1.2)
+        ScatterGraph1.ZoomXY(ScatterGraph1.Plots(5), startindex2, minYstart, startindex - startindex2, (maxYstart - minYstart) * 1.2)
         ScatterGraph1.ZoomAnimation = False
 
         For i As Integer = 0 To UBound(dataX)
