@@ -105,7 +105,7 @@ Partial Class AddLabel
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.Button1
+        Me.CancelButton = Me.Button2
         Me.ClientSize = New System.Drawing.Size(331, 130)
         Me.Controls.Add(Me.Panel14)
         Me.Controls.Add(Me.Button2)

@@ -4,10 +4,6 @@ Public Class AddLabel
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' Button1 is also the form's CancelButton, so pressing Escape runs this handler too and adds
-    ''' the label.
-    ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call StoreTmp()
 
