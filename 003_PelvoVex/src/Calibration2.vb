@@ -95,7 +95,7 @@ Public Class Calibration2
                             AveragedCalibrationDark(j) = Spectrum(j)
 
                         Else
-                            AveragedCalibrationDark(j) = (AveragedCalibrationDark(j) * x + Spectrum(j)) / (x + 1)
+                            AveragedCalibrationDark(j) = (AveragedCalibrationDark(j) * (x - 1) + Spectrum(j)) / x
                         End If
 
                     End If
@@ -137,6 +137,7 @@ Public Class Calibration2
 
         ' The caller waits BackgroundCorrectionDelay before reading tempB.txt. GET1STDIFF kills
         ' the tool after the same delay, whether or not it has finished.
+        System.IO.File.Delete(App_Path() & "\Tools\tempB.txt")
         Dim backgroundCorThread As New System.Threading.Thread(AddressOf GET1STDIFF)
         backgroundCorThread.Start()
         Threading.Thread.Sleep(BackgroundCorrectionDelay)
@@ -213,7 +214,9 @@ Public Class Calibration2
 
         ScatterGraph1.Refresh()
 
-        If (targetKnobValue > Knob1.Range.Minimum) And (targetKnobValue < Knob1.Range.Maximum) Then
+        If Double.IsNaN(targetKnobValue) Then
+            ' No sign change was found in the window, so the knob stays where it is.
+        ElseIf (targetKnobValue > Knob1.Range.Minimum) And (targetKnobValue < Knob1.Range.Maximum) Then
             Knob1.Value = targetKnobValue
         Else
             If targetKnobValue > Knob1.Range.Maximum Then
@@ -361,9 +364,8 @@ Public Class Calibration2
                             CalibratedSpectrum(j) = CurrentSpectrum0(j) * ConversionFactor - AveragedCalibrationDark(j)
 
                         Else
-                            CalibratedSpectrum(j) = CalibratedSpectrum(j) + (ConversionFactor * CurrentSpectrum0(j) - AveragedCalibrationDark(j))
-                            CalibratedSpectrum(j) = (CurrentSpectrum0(j) * j + CalibratedSpectrum(j)) / (j + 1) _
-                            - AveragedCalibrationDark(j)
+                            CalibratedSpectrum(j) = CalibratedSpectrum(j) * (x - 1) + (ConversionFactor * CurrentSpectrum0(j) - AveragedCalibrationDark(j))
+                            CalibratedSpectrum(j) = CalibratedSpectrum(j) / x
 
                         End If
 
@@ -446,6 +448,7 @@ Public Class Calibration2
 
     'CALIB APPLY
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        Timer1.Enabled = False
 
 
         CloseShutter()
