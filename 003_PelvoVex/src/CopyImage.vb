@@ -135,17 +135,26 @@ Public Class CopyImage
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' ChangeImage, copy, then ChangeImageBack. Copying after the restore would put the
         ' on-screen look on the clipboard.
-        ChangeImage()
-        Scan.ScatterGraph1.ToClipboard()
-        ChangeImageBack()
+        Try
+            ChangeImage()
+            Scan.ScatterGraph1.ToClipboard()
+        Finally
+            ChangeImageBack()
+        End Try
         Close()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ChangeImage()
-        ' The bitmap is captured before the save dialog opens, so the dialog has no effect on the
-        ' rendered image.
-        Dim bm As System.Drawing.Bitmap = Scan.ScatterGraph1.ToImage
+        Dim bm As System.Drawing.Bitmap = Nothing
+        Try
+            ChangeImage()
+            ' The bitmap is captured before the save dialog opens, so the dialog has no effect on the
+            ' rendered image.
+            bm = Scan.ScatterGraph1.ToImage
+        Catch
+            ChangeImageBack()
+            Throw
+        End Try
 
         Dim ActionSoftwareMode, LastImagePath As String
 
@@ -197,6 +206,7 @@ Public Class CopyImage
         Catch exc As Exception
             MsgBox(exc.Message)
         End Try
+        bm.Dispose()
 
         ' Sits after the Try, and every exception is caught there, so the graph is restored even
         ' when saving fails or the dialog is cancelled.
@@ -364,8 +374,11 @@ Public Class CopyImage
                     LastImagePath = Replace(LastImagePath, "/", "\")
                     LatestUsedImagePath = LastImagePath
                 Catch de As iTextSharp.text.DocumentException
+                    MsgBox(de.Message)
                 Catch ioe As IOException
+                    MsgBox(ioe.Message)
                 Catch ex As Exception
+                    MsgBox(ex.Message)
                 Finally
                     ' Runs on success and on failure, so the document is always closed once
                     ' opened. A failure before the folder is remembered leaves LatestUsedImagePath
@@ -378,6 +391,7 @@ Public Class CopyImage
         Catch exc As Exception
             MsgBox(exc.Message)
         End Try
+        bm.Dispose()
         ChangeImageBack()
         Close()
     End Sub
