@@ -114,6 +114,8 @@ Public Class DiaColorMasterSet
             DatabaseCommand.Execute()
         Next
 
+        DataBaseConnection.Close()
+
         Me.Cursor = Cursors.Default
 
     End Sub
