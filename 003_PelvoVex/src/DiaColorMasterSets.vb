@@ -63,6 +63,10 @@ Public Class DiaColorMasterSets
 
     Sub btnEdit_Click(sender As System.Object, e As System.EventArgs) Handles btnEdit.Click
 
+        If MasterSetListGrid.CurrentRow Is Nothing Then
+            Return
+        End If
+
         ' TopMost is dropped so the editor form can come in front of this dialog.
         TopMost = False
 
@@ -113,6 +117,7 @@ Public Class DiaColorMasterSets
         ' row.
         SQL = "SELECT * FROM MSStones WHERE SetID = " & DiaColorMasterSet.txtMasterSetID.Text & " ORDER BY ShowOrder"
         rs.Open(SQL, cn)
+        DiaColorMasterSet.MasterStoneList.Rows.Clear()
         While rs.EOF = False
             DiaColorMasterSet.MasterStoneList.Rows.Add(rs.Fields("ID").Value, rs.Fields("Stone").Value, rs.Fields("Position").Value, rs.Fields("Weight").Value)
             rs.MoveNext()
@@ -200,6 +205,10 @@ Public Class DiaColorMasterSets
     End Sub
 
     Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click
+
+        If MasterSetListGrid.CurrentRow Is Nothing Then
+            Return
+        End If
 
         Dim tmpID As Integer
         tmpID = CInt(MasterSetListGrid.CurrentRow.Cells(0).Value)
