@@ -357,6 +357,7 @@ Public Class FTIRScan
                 Tank1.Value = FinalProgress
                 ' The tank does not always repaint the last value, so it is set once more
                 Tank1.Value = FinalProgress - 1
+                Tank1.Value = FinalProgress
                 ' 1. Update the moving tanks to display the current progress
                 Tank1.Refresh()
                 Label4.Text = "Total Progress: " & Math.Round(FinalProgress, 0) & "%"
@@ -547,7 +548,7 @@ Public Class FTIRScan
                     ' Transform code 8 is used for absorption and 4 for transmission and
                     ' reflectance. If the text matches none of the four results, the array stays
                     ' all zeros.
-                    ReDim FTCurrSpectrum(gSpCount - 1)
+                    ReDim FTCurrSpectrum(gSpCount)
                     If Scan.ComboBoxFTIRResult.Text = "Absorption" Then
                         dl_GetAccumulatedSPTransform(8, CurrentSessWavenumber, CurrentNrCarPoints, CurrentMaxWavenumber, CurrentMinWavenumber, CurrentWavenumberStep, FTCurrSpectrum)
                     End If
