@@ -11,6 +11,11 @@ Public Class LaserPowerMeter
         Close()
     End Sub
 
+    Private Sub LaserPowerMeter_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Timer1.Stop()
+        pm.Dispose()
+    End Sub
+
     Private Sub LaserPowerMeter_Load(sender As Object, e As EventArgs) Handles Me.Load
         Scan.ClearAllSpectraToolStripMenuItem1.PerformClick()
         Scan.LibraryUpdateAvailableToolStripMenuItem.Visible = True
