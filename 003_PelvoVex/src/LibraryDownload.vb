@@ -68,7 +68,7 @@ Public Class LibraryDownload
         LabelSize.Refresh()
         LabelDownloaded.Text = Math.Ceiling(bytesIn / 1024) & " kb"
         LabelDownloaded.Refresh()
-        LabelSpeed.Text = (Math.Ceiling((bytesIn / 1024) / SecondsPassed)) & " kb/s"
+        LabelSpeed.Text = (Math.Ceiling((bytesIn / 1024) / Math.Max(SecondsPassed, 1))) & " kb/s"
 
 
     End Sub
