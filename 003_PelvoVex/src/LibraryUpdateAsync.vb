@@ -36,8 +36,9 @@ Public Class LibraryUpdateAsync
         Try
             Dim myRequest As System.Net.WebRequest = System.Net.WebRequest.Create(URL5)
             ' Read the entire page
-            Dim myStream As System.IO.Stream = myRequest.GetResponse.GetResponseStream()
-            Dim myReader As New System.IO.StreamReader(myStream)
+            Using myResponse As System.Net.WebResponse = myRequest.GetResponse()
+            Dim myStream As System.IO.Stream = myResponse.GetResponseStream()
+            Using myReader As New System.IO.StreamReader(myStream)
             Dim StrLine As String = ""
             Dim Counter As Integer = 0
             While StrLine IsNot Nothing
@@ -49,6 +50,8 @@ Public Class LibraryUpdateAsync
                 Counter = Counter + 1
             End While
             myReader.Close()
+            End Using
+            End Using
         Catch ex As Exception
             ' A blacklist download failure also skips the version check.
             Exit Sub
@@ -105,8 +108,9 @@ Public Class LibraryUpdateAsync
         Try
             Dim myRequest2 As System.Net.WebRequest = System.Net.WebRequest.Create(URL5)
             ' Read the entire page
-            Dim myStream2 As System.IO.Stream = myRequest2.GetResponse.GetResponseStream()
-            Dim myReader2 As New System.IO.StreamReader(myStream2)
+            Using myResponse2 As System.Net.WebResponse = myRequest2.GetResponse()
+            Dim myStream2 As System.IO.Stream = myResponse2.GetResponseStream()
+            Using myReader2 As New System.IO.StreamReader(myStream2)
             Dim StrLine2 As String = ""
             Dim Counter2 As Integer = 0
             'Read the Library version number...
@@ -120,6 +124,8 @@ Public Class LibraryUpdateAsync
                 Counter2 = Counter2 + 1
             End While
             myReader2.Close()
+            End Using
+            End Using
         Catch ex As Exception
             ' A failed download or a line that CInt cannot convert ends the check with the flag
             ' unchanged.
