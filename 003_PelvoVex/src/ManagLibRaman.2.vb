@@ -401,6 +401,8 @@ Partial Public Class ManagLibRaman
 
         End If
 
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+
     End Sub ' Rows added to the grid
 
 #End Region
