@@ -31,13 +31,14 @@ Partial Public Class ManagLibRaman
             ScatterGraph1.ClearData()
             ScatterGraph1.Refresh()
 
+            Dim wasDirty As Boolean = CheckBoxDirty.Checked
             TextBoxFileRam.Text = ""
             TextBoxRamAverages.Text = ""
             TextBoxRamExposureTime.Text = ""
             TextBoxRamLaser.Text = ""
             ' This must come after the text boxes are cleared. Clearing them raises their
             ' TextChanged handlers, which set the flag back to True.
-            CheckBoxDirty.Checked = False
+            CheckBoxDirty.Checked = wasDirty
 
             Me.Cursor = Cursors.Default
 
