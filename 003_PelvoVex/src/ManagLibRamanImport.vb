@@ -99,6 +99,7 @@ Public Class ManagLibRamanImport
         MyConnection = New ADODB.Connection
         MyConnection.ConnectionString = ManagLibRaman.cn.ConnectionString
         MyConnection.Open()
+        Try
         MyInsDBSComm = New ADODB.Command
         MyInsDBSComm.ActiveConnection = MyConnection
 
@@ -121,16 +122,15 @@ Public Class ManagLibRamanImport
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
-        ' Rows are split on CR only, and LF is stripped from each row below. A file with LF-only
-        ' line breaks yields a single piece, which the loop never reads, so nothing is imported.
-        rows = imported.Split(CType(rowseparator, Char))
+        ' Rows are split on CR and on LF, so a CRLF break leaves an empty row, which the loop
+        ' skips.
+        rows = imported.Split(CType(rowseparator, Char), CChar(vbLf))
         intHandle.Close()
         ManagLibRaman.ScatterGraph2.Plots(0).ClearData()
 
         j = 0
-        ' Stops one short of the last piece, so text after the final CR is ignored. A last data
-        ' row without a trailing line break is dropped.
-        For m = 0 To UBound(rows) - 1
+        ' Runs to the last piece, so a last data row without a trailing line break is read too.
+        For m = 0 To UBound(rows)
             Dim row As String
             row = rows(m)
             row = Replace(row, vbLf, "")
@@ -139,9 +139,9 @@ Public Class ManagLibRamanImport
             row = Trim(row)
 
             ' Every row not starting with # is treated as data and needs at least two
-            ' comma-separated fields. An empty row has only one field and raises an index error.
+            ' comma-separated fields. Empty rows are skipped.
             ' Val gives 0 for text that does not start with a number.
-            If Strings.Left(row, 1) <> "#" Then
+            If row <> "" And Strings.Left(row, 1) <> "#" Then
                 ReDim Preserve x(j)
                 ReDim Preserve y(j)
                 Dim rowData() As String
@@ -156,11 +156,11 @@ Public Class ManagLibRamanImport
                     Scan.ScatterGraph1.Refresh()
                     WriteCounter = 0
                 End If
-                MyInsDBSComm.CommandText = "INSERT INTO RamanDataBS (SpectrumID,WaveNumber,[Count]) VALUES (" + CStr(rs1.Fields("id").Value) + "," + CStr(x(j)) + "," + CStr(y(j)) + ")"
+                MyInsDBSComm.CommandText = "INSERT INTO RamanDataBS (SpectrumID,WaveNumber,[Count]) VALUES (" + CStr(rs1.Fields("id").Value) + "," + x(j).ToString(Globalization.CultureInfo.InvariantCulture) + "," + y(j).ToString(Globalization.CultureInfo.InvariantCulture) + ")"
                 MyInsDBSComm.Execute()
 
                 j = j + 1
-            Else
+            ElseIf row <> "" Then
                 'COMMENT lines:
                 If IsRowHeader(row, "# ExposureTime=") Then
                     ' CDbl raises an error on a value that is not a number, and that ends the
@@ -289,7 +289,7 @@ Public Class ManagLibRamanImport
         recordset1.CursorType = CursorTypeEnum.adOpenKeyset
         recordset1.LockType = LockTypeEnum.adLockReadOnly
         Dim AU(), AUprev() As Double, WaveNumber() As Double, ng As Integer, ImportState As Integer
-        Dim Position As Integer, MaxY As Integer, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
+        Dim Position As Integer, MaxY As Double, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
         Dim MaxIndex1 As Integer, MaxIndex2 As Integer
         Dim MaxIndexCh As Integer, in2 As Integer
         ng = 0
@@ -316,8 +316,7 @@ LoopSelectedDataSearchRamanB:
         Dim Y1() As Double, X1() As Double
         Y1 = ManagLibRaman.ScatterGraph2.Plots(0).GetYData
         X1 = ManagLibRaman.ScatterGraph2.Plots(0).GetXData
-        ' MaxY is an Integer, so each new maximum is rounded to a whole number when stored. Data
-        ' peaking below 0.5 leaves it at 0.
+        ' MaxY holds the largest value found so far.
         For k = 0 To UBound(Y1)
             If Y1(k) > MaxY Then MaxY = Y1(k)
         Next k
@@ -374,6 +373,9 @@ LoopSpecD2:
         rs1.Close()
         rs1.ActiveConnection = Nothing
         MyConnection.Close()
+        Finally
+            If MyConnection.State <> ObjectStateEnum.adStateClosed Then MyConnection.Close()
+        End Try
 
     End Sub
 
@@ -654,7 +656,7 @@ LoopSelectedDataSearchRamanAVACSV:
         recordset1.CursorType = CursorTypeEnum.adOpenKeyset
         recordset1.LockType = LockTypeEnum.adLockReadOnly
         Dim AU(), AUprev() As Double, WaveNumber() As Double, ng As Integer, ImportState As Integer
-        Dim Position As Integer, MaxY As Integer, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
+        Dim Position As Integer, MaxY As Double, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
         Dim MaxIndex1 As Integer, MaxIndex2 As Integer
         Dim MaxIndexCh As Integer, in2 As Integer
         ng = 0
@@ -778,7 +780,7 @@ LoopSpecD2:
             row = Replace(row, vbCr, "")
             row = Trim(row)
 
-            If Strings.Left(row, 1) <> "#" Then
+            If row <> "" And Strings.Left(row, 1) <> "#" Then
                 ReDim Preserve x(j)
                 ReDim Preserve y(j)
                 Dim rowData() As String
@@ -795,7 +797,7 @@ LoopSpecD2:
                 rs3.Update()
 
                 j = j + 1
-            Else
+            ElseIf row <> "" Then
                 'COMMENT lines:
                 If IsRowHeader(row, "# ExposureTime=") Then
                     ' The Raman import fills the columns ending in 2 and Spectra2File, while
