@@ -209,13 +209,16 @@ Partial Module Module1
         Dim cn As New ADODB.Connection
         cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
         cn.Open()
+        Try
         Dim cm As New ADODB.Command
         cm.ActiveConnection = cn
         ' There is no WHERE clause, so the open flag and both match columns are cleared on every
         ' row of the table.
         cm.CommandText = "UPDATE RamanSpectras SET [Open]='', [M%]=null, [M%BS]=null"
         cm.Execute()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -242,7 +245,7 @@ Partial Module Module1
 
         Try
             ' Open the file and return a Stream for the file
-            FS = New System.IO.FileStream(FileFullPath1, System.IO.FileMode.Open)
+            FS = New System.IO.FileStream(FileFullPath1, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
 
             ' Read the content of the file
             Dim SR As New System.IO.StreamReader(FS)
@@ -251,14 +254,14 @@ Partial Module Module1
             bytevalue1 = ASCIIenc.GetBytes(SR.ReadToEnd())
 
             ' Compute the hash for each file of the given byte array
-            hashvalue1 = ASCIIenc.GetString(MD5.ComputeHash(bytevalue1))
+            hashvalue1 = BitConverter.ToString(MD5.ComputeHash(bytevalue1))
 
             ' Close the underlying file and reader
             SR.Close()
             FS.Close()
 
             ' Open the file and return a Stream for the file
-            FS = New System.IO.FileStream(FileFullPath2, System.IO.FileMode.Open)
+            FS = New System.IO.FileStream(FileFullPath2, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
 
             ' Read the content of the file
             SR = New System.IO.StreamReader(FS)
@@ -267,7 +270,7 @@ Partial Module Module1
             bytevalue2 = ASCIIenc.GetBytes(SR.ReadToEnd())
 
             ' Compute the hash for each file of the given byte array
-            hashvalue2 = ASCIIenc.GetString(MD5.ComputeHash(bytevalue2))
+            hashvalue2 = BitConverter.ToString(MD5.ComputeHash(bytevalue2))
 
             CompareFiles = (hashvalue1 = hashvalue2)
 
