@@ -64,7 +64,7 @@ Partial Module Module1
         Dim YMaxValue As Integer = 0
         Dim ii As Integer
 
-        For ii = 0 To UBound(XData) - 1
+        For ii = 0 To UBound(XData)
             If XData(ii) = XPosition Then
                 YMaxValue = YData(ii)
             End If
