@@ -101,7 +101,8 @@ Partial Module Module1
         Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(destinationURL)
         ' Exceptions from GetResponse, such as an unreachable host or an HTTP error, are not
         ' caught here and reach the caller.
-        Dim srm As System.IO.Stream = request.GetResponse.GetResponseStream
+        Dim response As System.Net.WebResponse = request.GetResponse
+        Dim srm As System.IO.Stream = response.GetResponseStream
         Dim reader As New System.IO.StreamReader(srm)
         Dim line As String = ""
         Dim i As Integer = 0
@@ -110,6 +111,7 @@ Partial Module Module1
         Dim valuex(4) As Integer
 
         ' Read the file line by line
+        Try
         Do While (line IsNot Nothing)
 
             line = reader.ReadLine
@@ -119,7 +121,10 @@ Partial Module Module1
             i = i + 1
 
         Loop
-        reader.Close()
+        Finally
+            reader.Close()
+            response.Close()
+        End Try
 
         Dim destinationLibVer1string As String = "", destinationLibVer2string As String = ""
         Dim destinationLibVer As Integer, destinationLib1 As Integer, destinationLib2 As Integer
