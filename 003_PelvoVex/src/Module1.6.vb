@@ -168,7 +168,7 @@ Errorcheck:
         NIRIntensityDifference -= UVVISNIRMinIntensity
         Scan.ScatterGraph1.Plots(PlotNumber).ClearData()
 
-        For i = 0 To UBound(NIRPlotIntensity) - 1
+        For i = 0 To UBound(NIRPlotIntensity)
             ' Both branches subtract the difference, moving this plot's minimum onto plot 0's
             ' minimum.
             If NIRIntensityDifference > 0 Then
