@@ -42,7 +42,7 @@ Partial Module Module1
                     ' If the key is absent or the file cannot be loaded, the exception is
                     ' swallowed. BackgroundImage then keeps whatever image the previous theme
                     ' left. Image.FromFile keeps the file locked while the image is alive.
-                    Scan.BackgroundImage = Image.FromFile(App_Path() + "/tools/img/" + IniTheme.GetString(ThemeName, "MainBkgImg", ""))
+                    ReplaceScanBackgroundImage(Image.FromFile(App_Path() + "/tools/img/" + IniTheme.GetString(ThemeName, "MainBkgImg", "")))
                 Catch ex As Exception
                 End Try
                 Scan.ScatterGraph1.PlotAreaColor = Color.FromArgb(IniTheme.GetInteger(ThemeName, "GraphPlotAreaColor", -16777216))
@@ -99,7 +99,7 @@ Partial Module Module1
                 Scan.ScatterGraph1.BackColor = System.Drawing.Color.FromArgb(0, 148, 255)
                 ' This clears any image set by MAGI Black or Gray & White. Otherwise that image
                 ' would remain behind the solid colour.
-                Scan.BackgroundImage = Nothing
+                ReplaceScanBackgroundImage(Nothing)
                 Scan.TextBox1.BackColor = System.Drawing.Color.FromArgb(0, 148, 255)
                 Scan.TextBox2.BackColor = System.Drawing.Color.FromArgb(0, 148, 255)
 
@@ -135,7 +135,7 @@ Partial Module Module1
                 Scan.Refresh()
             Case "Steel Blue"
                 Scan.BackColor = System.Drawing.Color.LightSteelBlue
-                Scan.BackgroundImage = Nothing
+                ReplaceScanBackgroundImage(Nothing)
                 Scan.ScatterGraph1.BackColor = System.Drawing.Color.LightSteelBlue
                 Scan.TextBox1.BackColor = System.Drawing.Color.LightSteelBlue
                 Scan.TextBox2.BackColor = System.Drawing.Color.LightSteelBlue
@@ -174,7 +174,7 @@ Partial Module Module1
                 Scan.BackColor = System.Drawing.Color.DimGray
                 Scan.ScatterGraph1.BackColor = Color.Transparent
                 Try
-                    Scan.BackgroundImage = Image.FromFile(App_Path() + "/tools/img/" + IniTheme.GetString(ThemeName, "MainBkgImg", ""))
+                    ReplaceScanBackgroundImage(Image.FromFile(App_Path() + "/tools/img/" + IniTheme.GetString(ThemeName, "MainBkgImg", "")))
                 Catch ex As Exception
                 End Try
                 ' 105,105,105 is the RGB value of DimGray, so the text boxes blend with the form
@@ -212,7 +212,7 @@ Partial Module Module1
             Case "Green laser"
                 Scan.BackColor = System.Drawing.Color.Black
                 Scan.ScatterGraph1.BackColor = System.Drawing.Color.Black
-                Scan.BackgroundImage = Nothing
+                ReplaceScanBackgroundImage(Nothing)
                 Scan.TextBox1.BackColor = System.Drawing.Color.FromArgb(0, 0, 0)
                 Scan.TextBox2.BackColor = System.Drawing.Color.FromArgb(0, 0, 0)
 
@@ -244,7 +244,7 @@ Partial Module Module1
                 Scan.Refresh()
             Case "White"
                 Scan.BackColor = System.Drawing.Color.White
-                Scan.BackgroundImage = Nothing
+                ReplaceScanBackgroundImage(Nothing)
                 Scan.ScatterGraph1.BackColor = System.Drawing.Color.White
                 Scan.TextBox1.BackColor = System.Drawing.Color.White
                 Scan.TextBox2.BackColor = System.Drawing.Color.White
@@ -282,6 +282,14 @@ Partial Module Module1
         ' The axis is redrawn with the colour chosen above. The second argument is passed as True
         ' in every case.
         Scan.RefreshNMAxis(CurrentNMAxisColor, True)
+    End Sub
+
+    Private Sub ReplaceScanBackgroundImage(ByVal NewImage As Image)
+        Dim OldImage As Image = Scan.BackgroundImage
+        Scan.BackgroundImage = NewImage
+        If OldImage IsNot Nothing AndAlso OldImage IsNot NewImage Then
+            OldImage.Dispose()
+        End If
     End Sub
 
 End Module
