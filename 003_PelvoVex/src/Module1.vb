@@ -376,7 +376,7 @@ Partial Module Module1
     ''' <summary>
     ''' Reconnects both reference lists to another Access file and rebuilds the grids and the DBID
     ''' combo box. ReferenceListsLocked is True for the whole run and is cleared only on the last
-    ''' line. There is no exception handling, so any throw on the way leaves it True.
+    ''' line. Any throw on the way leaves it True.
     ''' </summary>
     Public Sub ChangeDataBase(ByVal DatabasePath As String, ByVal DataBaseFile As String)
         ' Set first, before any filter, Fill or selection change below runs.
@@ -407,6 +407,7 @@ Partial Module Module1
         MyConnection = New ADODB.Connection
         MyConnection.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Databaselocation + ";OLE DB Services=-1;Persist Security Info=False;"
         MyConnection.Open()
+        Try
         MyRecordset = New ADODB.Recordset
         MyRecordset.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         MyRecordset.CursorType = ADODB.CursorTypeEnum.adOpenKeyset
@@ -421,9 +422,9 @@ Partial Module Module1
         Loop
         MyRecordset.Close()
 
-        ' SelectedIndex 0 throws ArgumentOutOfRangeException when the query returned no rows. That
-        ' exception leaves the ADO connection open and ReferenceListsLocked still True.
-        Scan.ComboBoxPLDB.SelectedIndex = 0
+        ' SelectedIndex is set only when the query returned rows, so an empty result leaves no
+        ' selection.
+        If Scan.ComboBoxPLDB.Items.Count > 0 Then Scan.ComboBoxPLDB.SelectedIndex = 0
         ' Every other case keeps the combo box locked to the first entry selected above.
         If Mode = "ADM3ei2fa" Or Hardware = "PelvoVexSG" Or DiaLibrary = "85ae6252c6e9f702346c341e5ca07328" Then
             Scan.ComboBoxPLDB.Enabled = True
@@ -450,8 +451,10 @@ Partial Module Module1
         Scan.DataGridView1.Refresh()
         Scan.DataGridView2.Refresh()
         MDIParent1.ToolStripStatusLabel.Text = ""
-        ' Closed only here, after the UI refresh. The recordset was closed earlier.
-        MyConnection.Close()
+        ' Closed after the UI refresh, or on any throw after opening. The recordset was closed earlier.
+        Finally
+            MyConnection.Close()
+        End Try
 
         ' InStr gives a position, or 0 when the text is absent. Or on the two Integers is nonzero
         ' when either name occurs, and that counts as True. The match is on a substring, so a file
