@@ -129,7 +129,7 @@ Module ModuleGPIO
                 .setDirectionBit(2, False)
                 ReturnedBit = .getValueBits()
             End With
-            Return ReturnedBit.get(2) '0 is NO POWER (Unit off). 1 is POWER (unit on)
+            Return If(ReturnedBit.get(2), 1, 0) '0 is NO POWER (Unit off). 1 is POWER (unit on)
         Else
             Return -1
         End If
