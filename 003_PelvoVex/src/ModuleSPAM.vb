@@ -64,6 +64,7 @@ Module ModuleSPAM
         ' returns a value of 0 or less.
         Do Until DeltaWavelength <= 0
             DeltaWavelength = Finder.getNextPeakWavelength(Buffer, Order, Threshold)
+            If DeltaWavelength <= 0 Then Exit Do
             ' N3Det is set whenever a peak falls between 414.7 and 415.9 in the finder's units.
             ' Nothing here clears it again.
             If DeltaWavelength >= 414.7 And DeltaWavelength <= 415.9 Then
@@ -224,6 +225,7 @@ Module ModuleSPAM
 
         Do Until DeltaWavelength <= 0
             DeltaWavelength = Finder.getNextPeakWavelength(Buffer, Order, Threshold)
+            If DeltaWavelength <= 0 Then Exit Do
 
 
             SignalHeight = 0
@@ -303,9 +305,9 @@ Module ModuleSPAM
     Public Function SPAMEmeraldOilPeaks2(ByVal PlotNumber As Integer, Optional ByVal ScaleIn As Integer = 1, Optional ByVal ScaleOut As Integer = 1) As Integer
         'Weighted Peaks
         Dim NumOfPeaks As Integer
+        Dim PolymerConn As New ADODB.Connection
         Try
 
-            Dim PolymerConn As New ADODB.Connection
             Dim PeakCmd As New ADODB.Command
             Dim PeakRs As New ADODB.Recordset
             Dim PeakName As String
@@ -350,8 +352,8 @@ Module ModuleSPAM
             Dim Spectrum As Object = EmeOil.ScatterGraph1.Plots(PlotNumber).GetYData
             Dim xData As Object = EmeOil.ScatterGraph1.Plots(PlotNumber).GetXData
 
-            Dim xSpectrum(5000) As Double
-            Dim ySpectrum(5000) As Double
+            Dim xSpectrum(Max(5000, UBound(xData))) As Double
+            Dim ySpectrum(Max(5000, UBound(xData))) As Double
 
             Dim j As Integer = 0
 
@@ -409,6 +411,7 @@ Module ModuleSPAM
 
             Do Until DeltaWavelength <= 0
                 DeltaWavelength = Finder.getNextPeakWavelength(Buffer, Order, Threshold)
+                If DeltaWavelength <= 0 Then Exit Do
 
                 SignalHeight = 0
 
@@ -648,6 +651,8 @@ Module ModuleSPAM
             MsgBox("An error occured during the analysis. If the problem persits, please contact SYRADEX support.", _
             MsgBoxStyle.OkOnly, "Error")
 
+        Finally
+            If PolymerConn.State <> ADODB.ObjectStateEnum.adStateClosed Then PolymerConn.Close()
         End Try
         ' The return value is the first row's SumOfPoints, or 0 when it is null or the analysis
         ' failed.
@@ -681,6 +686,7 @@ Module ModuleSPAM
         PolymerConn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;" & _
         "Persist Security Info=False;"
         PolymerConn.Open()
+        Try
 
         PeakCmd.ActiveConnection = PolymerConn
         PeakCmd.CommandText = "DELETE FROM PolymersTemp"
@@ -699,8 +705,8 @@ Module ModuleSPAM
         Dim Spectrum As Object = Scan.ScatterGraph1.Plots(PlotNumber).GetYData
         Dim xData As Object = Scan.ScatterGraph1.Plots(PlotNumber).GetXData
 
-        Dim xSpectrum(5000) As Double
-        Dim ySpectrum(5000) As Double
+        Dim xSpectrum(Max(5000, UBound(xData))) As Double
+        Dim ySpectrum(Max(5000, UBound(xData))) As Double
 
         Dim j As Integer = 0
 
@@ -758,6 +764,7 @@ Module ModuleSPAM
 
         Do Until DeltaWavelength <= 0
             DeltaWavelength = Finder.getNextPeakWavelength(Buffer, Order, Threshold)
+            If DeltaWavelength <= 0 Then Exit Do
 
 
             SignalHeight = 0
@@ -974,7 +981,9 @@ Module ModuleSPAM
         ' the caller.
         PeakResults.ListView1.Items(0).Selected = True
         PeakResults.ListView1.Focus()
-        PolymerConn.Close()
+        Finally
+            PolymerConn.Close()
+        End Try
 
     End Sub
 
@@ -1014,10 +1023,13 @@ Module ModuleSPAM
 
         Dim numericalMethodsObj As New SPAM.NETNumericalMethods()
 
-        ' This warns when the data does not reach down to 380 nm or up to 780 nm. The OkCancel
-        ' answer is not read, so the analysis continues either way.
+        ' This warns when the data does not reach down to 380 nm or up to 780 nm. Cancel stops
+        ' the analysis; OK continues it.
         If spectrumXData(numericalMethodsObj.findSmallestElement(spectrumXData)) > 380 Or spectrumXData(numericalMethodsObj.findLargestElement(spectrumXData)) < 780 Then
-            MsgBox("Spectral range of 380-780nm is required for reliable color analysis.", MsgBoxStyle.OkCancel, "Notice")
+            If MsgBox("Spectral range of 380-780nm is required for reliable color analysis.", MsgBoxStyle.OkCancel, "Notice") = MsgBoxResult.Cancel Then
+                numericalMethodsObj.Dispose()
+                Exit Sub
+            End If
         End If
 
         numericalMethodsObj.Dispose()
@@ -1753,6 +1765,7 @@ Module ModuleSPAM
             SplineX(i * 2) = xData(i)
             SplineX(i * 2 + 1) = (xData(i) + xData(i + 1)) / 2
         Next i
+        SplineX(UBound(xData) * 2) = xData(UBound(xData))
 
         Dim NumericalMethodsObj As New SPAM.NETNumericalMethods
 
@@ -1762,8 +1775,7 @@ Module ModuleSPAM
         Scan.ScatterGraph1.Plots(PlotNumberOut).ClearData()
 
         For i = 0 To UBound(SplineX)
-            ' The final slot of SplineX is never filled. It stays 0, and this filter skips it
-            ' along with any other point at x of 0 or less.
+            ' Points at x of 0 or less are skipped.
             If SplineX(i) > 0 Then
 
                 Scan.ScatterGraph1.Plots(PlotNumberOut).PlotXYAppend(SplineX(i), SplineY(i))
@@ -1803,9 +1815,11 @@ Module ModuleSPAM
         Dim NumericalMethodsObj As New SPAM.NETNumericalMethods
 
         ReDim SplineX(4400)
+        Dim k As Integer = 0
 
         For X = 1288.8 To 1363.8 Step 0.1
-            SplineX(X) = X
+            SplineX(k) = X
+            k += 1
         Next X
 
         ReDim SplineY(440)
@@ -1986,10 +2000,10 @@ Module ModuleSPAM
 
         Dim DataCount As Integer = 0
 
-        Dim DataArray(10000) As Double
+        Dim DataArray(Max(10000, CInt((XAxisMax - XAxisMin) * 10) + 1)) As Double
 
-        ' The grid steps by 0.1 across the axis range. With 10001 slots, the range can be at most
-        ' 1000 units wide; for example, 400–450 gives 501 points.
+        ' The grid steps by 0.1 across the axis range, with at least 10001 slots; for example,
+        ' 400–450 gives 501 points.
         For DeltaNM = XAxisMin To XAxisMax Step 0.1
 
             DataArray(DataCount) = DeltaNM
