@@ -72,12 +72,24 @@ Partial Public Class Options
 
             ConfigFileSettings.WriteString("Spectrometer", "Key", TextBox1.Text)
             HardwareKey = TextBox1.Text
-            ' CInt throws on empty or non-numeric text. The Key entry is already written by then,
-            ' and the dialog stays open.
-            ConfigFileSettings.WriteInteger("Settings", "DefaultFingerprintZoneMin", CInt(TextBox2.Text))
-            DefaultFingerprintZoneMin = CInt(TextBox2.Text)
-            ConfigFileSettings.WriteInteger("Settings", "DefaultFingerprintZoneMax", CInt(TextBox3.Text))
-            DefaultFingerprintZoneMax = CInt(TextBox3.Text)
+            ' CInt throws on empty or non-numeric text. Both zone values are converted before any
+            ' of them is written, so on bad input no zone is saved and the dialog stays open.
+            Dim zoneMin As Integer
+            Dim zoneMax As Integer
+            Try
+                zoneMin = CInt(TextBox2.Text)
+                zoneMax = CInt(TextBox3.Text)
+            Catch ex As InvalidCastException
+                MsgBox("Please enter whole numbers for the fingerprint zone.", vbExclamation, "Notice!")
+                Exit Sub
+            Catch ex As OverflowException
+                MsgBox("Please enter whole numbers for the fingerprint zone.", vbExclamation, "Notice!")
+                Exit Sub
+            End Try
+            ConfigFileSettings.WriteInteger("Settings", "DefaultFingerprintZoneMin", zoneMin)
+            DefaultFingerprintZoneMin = zoneMin
+            ConfigFileSettings.WriteInteger("Settings", "DefaultFingerprintZoneMax", zoneMax)
+            DefaultFingerprintZoneMax = zoneMax
 
             ConfigFileSettings.WriteInteger("Settings", "PreScanMaxTimeRaman", CInt(NumericUpDown2.Value))
             ConfigFileSettings.WriteInteger("Settings", "PreScanMaxTimePL", CInt(NumericUpDown1.Value))
