@@ -111,7 +111,7 @@ Sets:
                     If xcounter >= FirstPixelOfTheSpectrometer And xcounter <= LastPixelOfTheSpectrometer Then
                         RawDarkSpectrum(xcounter) = spectrum(xcounter)  'averaging of the dark spectrum
                         If counter = 1 Then DarkSpectrum(xcounter) = RawDarkSpectrum(xcounter) Else _
-                        DarkSpectrum(xcounter) = (DarkSpectrum(xcounter) * counter + RawDarkSpectrum(xcounter)) / (counter + 1)
+                        DarkSpectrum(xcounter) = (DarkSpectrum(xcounter) * (counter - 1) + RawDarkSpectrum(xcounter)) / counter
 
                         Dim RScale As Double = GetRamanScale(Scan.NumericUpDown1.Value, lWavelength(xcounter))
 
