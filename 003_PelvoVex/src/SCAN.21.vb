@@ -36,7 +36,7 @@ Partial Public Class Scan
         For x = 0 To UBound(YData)
             If YData(x) < 0 Then Negative = True
         Next
-        If Negative Then MsgBox("Peak finding can not be performed for negative Y-axis values. Please drag & drop the spectrum vertically above the zero and try again.", MsgBoxStyle.Information, "Negative values detected") : Exit Sub
+        If Negative Then Cursor = Cursors.Default : MsgBox("Peak finding can not be performed for negative Y-axis values. Please drag & drop the spectrum vertically above the zero and try again.", MsgBoxStyle.Information, "Negative values detected") : Exit Sub
 
         ' The header line is the first X value and the step between the first two points, and only
         ' Y values follow, so the helper sees the X grid as a start and a step.
@@ -50,9 +50,9 @@ Partial Public Class Scan
 
         Dim t As New Thread(AddressOf GETDIF)
         t.Start()
-        ' A fixed wait rather than a join. If the helper has not written tempB.txt by then, the
+        ' Waits for the helper to finish. If the helper has not written tempB.txt, the
         ' block below is skipped.
-        Thread.Sleep(BackgroundCorrectionDelay)
+        t.Join()
 
 
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
@@ -93,7 +93,7 @@ Partial Public Class Scan
 
 
         Dim path As String = App_Path() & "\Tools\tempB.txt"
-        ' The existence of tempB.txt is the only signal that the helper finished, so it is removed
+        ' The existence of tempB.txt marks the helper's output, so it is removed
         ' to keep the next run from reading old output.
         If File.Exists(path) Then File.Delete(path) 'Delete the file if it exists
 
@@ -151,7 +151,7 @@ Partial Public Class Scan
         YData = ScatterGraph1.Plots(5).GetYData()
 
         ' Pads YData with zeros up to index 10000.
-        ReDim Preserve YData(10000)
+        If UBound(YData) < 10000 Then ReDim Preserve YData(10000)
 
         Call ClearPeakFindsOfPlot(PlotNumber)
 
@@ -191,7 +191,7 @@ Partial Public Class Scan
                 d1 = XData(PeakPos - 1)
 
                 max4 = PeakPos - 1
-                If max4 <= 0 Then max4 = 1
+                If max4 < 0 Then max4 = 0
 
 
                 ' Fits a line through the point before the crossing and the crossing point, and d0
