@@ -117,6 +117,7 @@ Partial Public Class Scan
 
         'select
         'have to only select the relevant spectrumID, otherwise you get a huge xy array
+        Try
         rs = New ADODB.Recordset
         ' A client-side cursor gives an exact RecordCount, and the ReDim below sizes both arrays
         ' from it.
@@ -194,8 +195,10 @@ Partial Public Class Scan
 
 
         'close db
-        rs.Close()
+        Finally
+        If rs IsNot Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         conn.Close()
+        End Try
 
         'refresh snapshot annotations, checkboxes, etc
         RefreshSnapShotAnnotations()
@@ -245,6 +248,7 @@ Partial Public Class Scan
 
         'select
         'have to only select the relevant spectrumID, otherwise you get a huge xy array
+        Try
         rs = New ADODB.Recordset
         rs.CursorLocation = CursorLocationEnum.adUseClient
         rs.CursorType = CursorTypeEnum.adOpenKeyset
@@ -310,8 +314,10 @@ Partial Public Class Scan
 
 
         'close db
-        rs.Close()
+        Finally
+        If rs IsNot Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         conn.Close()
+        End Try
 
         'refresh snapshot annotations, checkboxes, etc
         RefreshSnapShotAnnotations()
