@@ -250,7 +250,6 @@ Partial Public Class Scan
             Else
                 ScatterGraph1.XAxes.Item(1).Visible = False
             End If
-            ScatterGraph1.XAxes.Item(1).Visible = False
         End If
     End Sub
 
