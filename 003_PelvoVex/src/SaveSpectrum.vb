@@ -359,7 +359,7 @@ Public Class SaveSpectrum
 
         ' This StreamWriter constructor overwrites any existing file and writes UTF-8.
         Dim sw As New System.IO.StreamWriter(TextBoxFolder.Text & "\" & FName & ".txt")
-        ' OpenFile splits lines on CR, so lines end in CR LF on every system.
+        ' Lines end in CR LF on every system.
         sw.NewLine = vbCrLf
 
         sw.WriteLine("########################################################")

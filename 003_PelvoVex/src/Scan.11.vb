@@ -19,6 +19,7 @@ Partial Public Class Scan
     Sub OpenFile(FilePath As String, FileName As String, Optional KeepTmpHistory As Boolean = False)
         Cursor = Cursors.WaitCursor
         RefreshNMAxisLocked = True
+        Try
         Dim fs As System.IO.StreamReader
         Dim LineFromFile As String
         Dim arrByLines As String()
@@ -69,10 +70,9 @@ Partial Public Class Scan
 
         fs = New System.IO.StreamReader(FilePath & "/" & FileName)
         Dim fileText As String = fs.ReadToEnd()
-        ' The text is split on CR only, so each element can still start with the LF of a CRLF
-        ' pair, and the piece after the final CR is never read by the loops below. A file that
-        ' uses LF alone arrives as one element.
-        arrByLines = fileText.Split(vbCr)
+        ' Line endings are normalised to LF and a final LF is ensured, so the empty piece after
+        ' it is the only one the loops below skip.
+        arrByLines = (fileText.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ChrW(10)) & vbLf).Split(ChrW(10))
         fs.Close()
 
         CurrentSpectrumLaserWavelength = 0
@@ -171,8 +171,10 @@ Partial Public Class Scan
                     ' line that is exactly "#EOF" ends the read. "#EOF " is trimmed to "#EOF"
                     ' first, but "#EOFX" does not match.
                     Exit For
+                ElseIf Strings.Left(LineFromFile, 1) <> "#" And InStr(LineFromFile, ",") = 0 And InStr(LineFromFile, vbTab) = 0 Then
+                    ' A line holding neither a comma nor a tab, blank lines included, is skipped.
                 ElseIf Strings.Left(LineFromFile, 1) <> "#" Then
-                    ' Every line not starting with "#" counts as a data point. Both arrays grow by
+                    ' Every other line not starting with "#" counts as a data point. Both arrays grow by
                     ' one element per point and stay the same length.
                     ReDim Preserve WvData(TempCounter) 'ADDED FOR SSR
                     ReDim Preserve IntData(TempCounter) 'ADDED FOR SSR
@@ -197,9 +199,9 @@ Partial Public Class Scan
                     If IsRowHeader(LineFromFile, "# LaserWavelengthCalibration=") Then
                         If Len(Replace(LineFromFile, "# LaserWavelengthCalibration=", "")) > 0 Then
                             laserWlCal = True
-                            ' The header text is converted to Double implicitly, using the current
-                            ' culture.
-                            CurrentSpectrumLaserWavelength = Replace(LineFromFile, "# LaserWavelengthCalibration=", "")
+                            ' The header text is read with a period as the decimal mark; a decimal
+                            ' comma is turned into a period first.
+                            CurrentSpectrumLaserWavelength = Replace(Replace(LineFromFile, "# LaserWavelengthCalibration=", ""), ",", ".")
                         End If
                     End If
 
@@ -593,6 +595,11 @@ Partial Public Class Scan
         AnnotationTextSample = "Sample: " & Label59.Text & " " & Label49.Text & " " & Label51.Text
         AnnotationTextReference = ""
 
+        If WvData Is Nothing Then
+            MsgBox("This file format is not supported.", , "Notice")
+            Exit Sub
+        End If
+
         CurrentSpectrumExists = True ' added for SS
         ' Plots 0 and 4 receive the same data. PlotXYAppend adds to what is already there, which
         ' depends on the ClearData calls made at the top.
@@ -715,6 +722,11 @@ Partial Public Class Scan
         ScatterGraph1.Refresh()
 
         Cursor = Cursors.Default
+
+        Finally
+            Cursor = Cursors.Default
+            RefreshNMAxisLocked = False
+        End Try
 
     End Sub
 
