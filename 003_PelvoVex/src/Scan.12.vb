@@ -114,27 +114,27 @@ Partial Public Class Scan
         Dim tempy2 As Double = 1000000
         Dim tempy3 As Double = 0
 
-        For i = 0 To UBound(ResultY) - 1
+        For i = 0 To UBound(ResultY)
             If ResultY(i) < tempy2 Then
                 tempy2 = ResultY(i)
             End If
         Next
 
         'Subtract Lowest Point
-        For i = 0 To UBound(ResultY) - 1
+        For i = 0 To UBound(ResultY)
 
             ResultY(i) = ResultY(i) - tempy2
         Next
 
         'Search Highest Point
-        For i = 0 To UBound(ResultY) - 1
+        For i = 0 To UBound(ResultY)
             If ResultY(i) > tempy3 Then
                 tempy3 = ResultY(i)
             End If
         Next
 
         'Divide by highest point and multiply by 2
-        For i = 0 To UBound(ResultY) - 1
+        For i = 0 To UBound(ResultY)
 
             ' After the shift the values run from 0 to 2. For example, a minimum of 100 and a
             ' maximum of 500 give a shifted maximum of 400, and a raw value of 400 becomes
@@ -148,7 +148,7 @@ Partial Public Class Scan
         Dim PeaksNeeded As Integer = 1
 
 
-        For i = 0 To UBound(ResultY) - 1
+        For i = 0 To UBound(ResultY)
             If PeaksFound = 1 Then
                 If i >= 1 Then
                     ' AUPrev is the scaled value of the preceding point, and 0 for the first
