@@ -228,6 +228,7 @@ Partial Public Class Scan
             ' different value.
             ini_Scan = New IniFile(App_Path() & "\QuavaLia.ini")
             ShowTipSearchRamReadyValue = ini_Scan.GetString("Tips", "ShowTipSearchRamReady", "True")
+            EndTime = Now
             If ShowTipSearchRamReadyValue = "True" Then
                 SearchRamReady.Owner = Me
                 SearchRamReady.ShowDialog()
@@ -236,7 +237,6 @@ Partial Public Class Scan
 
             AutoScanIsInitiated = False
 
-            EndTime = Now
             ' This time feeds the estimate shown at the start of the next search.
             LatestRamanSearchTime = EndTime.Subtract(Start)
             timefirstsqlconnection = EndSearchDBTime.Subtract(Start)
