@@ -39,6 +39,7 @@ Partial Public Class Scan
             '******* Creating a connection to the DB (Peak and Short spectra subtraction) *******
             Dim conn As New ADODB.Connection
             conn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
+            Try
             conn.Open()
             Dim comm As New ADODB.Command
             comm.ActiveConnection = conn
@@ -59,11 +60,11 @@ Partial Public Class Scan
             B1 = ScatterGraph1.Plots(0).GetYData()
             Dim B2 As Object
             B2 = ScatterGraph1.Plots(0).GetXData()
-            Dim HeightMax As Integer
+            Dim HeightMax As Double
             HeightMax = 0
             Dim VarB1 As Integer
-            ' HeightMax is an Integer, so each peak value is rounded on assignment, and the stored
-            ' maximum may differ from the true one by up to 0.5.
+            ' HeightMax is a Double, so each peak value is kept unrounded, and the stored
+            ' maximum is the true one.
             For VarB1 = 0 To UBound(B1)
                 If B1(VarB1) > HeightMax Then
                     HeightMax = B1(VarB1)
@@ -178,6 +179,13 @@ Partial Public Class Scan
             ' The recordset is detached before the connection it uses is closed.
             rs.ActiveConnection = Nothing
             conn.Close()
+            Catch
+                If conn.State <> CInt(ADODB.ObjectStateEnum.adStateClosed) Then conn.Close()
+                ReferenceListsLocked = False
+                If Searching.IsHandleCreated Then Searching.Close()
+                Me.Cursor = Cursors.Default
+                Throw
+            End Try
             Thread.Sleep(500)
             ' Old rows are cleared before the refill, so matches from a previous search don't
             ' remain.
