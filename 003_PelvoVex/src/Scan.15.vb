@@ -58,6 +58,7 @@ Partial Public Class Scan
 
         objConnection.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";" & _
                                          "OLE DB Services=-1;Persist Security Info=False;"
+        Try
         objConnection.Open()
         Dim objConnectionCommand As New ADODB.Command
         objConnectionCommand.ActiveConnection = objConnection
@@ -210,6 +211,13 @@ Partial Public Class Scan
         ' Detaches the client-side recordset before the connection is closed.
         objConnectionadoRecordset.ActiveConnection = Nothing
         objConnection.Close()
+        Catch
+            If objConnection.State <> ADODB.ObjectStateEnum.adStateClosed Then objConnection.Close()
+            ReferenceListsLocked = False
+            If Searching.IsHandleCreated Then Searching.Close()
+            Cursor = Cursors.Default
+            Throw
+        End Try
         Sleep(500)
 
         'Refresh ListView2
