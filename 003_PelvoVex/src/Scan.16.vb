@@ -177,6 +177,8 @@ Partial Public Class Scan
                 DarkFullToolStripMenuItem.Visible = True
                 ScanSourceToolStripMenuItem.Visible = False
                 ScanSampleToolStripMenuItem.Visible = False
+                FTIRScanBackgroundToolStripMenuItem.Visible = False
+                FTIRScanSampleToolStripMenuItem.Visible = False
                 SpecialToolsToolStripMenuItem.Visible = True
                 PhotoBleachingToolStripMenuItem.Visible = True
                 PhotoBleachingToolStripMenuItem.Text = "Photo-Bleaching"
@@ -199,6 +201,8 @@ Partial Public Class Scan
                 DarkFullToolStripMenuItem.Visible = True
                 ScanSourceToolStripMenuItem.Visible = True
                 ScanSampleToolStripMenuItem.Visible = True
+                FTIRScanBackgroundToolStripMenuItem.Visible = False
+                FTIRScanSampleToolStripMenuItem.Visible = False
                 SpecialToolsToolStripMenuItem.Visible = True
                 PhotoBleachingToolStripMenuItem.Visible = True
                 PhotoBleachingToolStripMenuItem.Text = "Continuous Scanning"
@@ -222,7 +226,7 @@ Partial Public Class Scan
                 DarkFullToolStripMenuItem.Visible = False
                 ScanSourceToolStripMenuItem.Visible = False
                 ScanSampleToolStripMenuItem.Visible = False
-                ' Only the F branch touches these two items; R and U do not hide them.
+                ' Only the F branch shows these two items; R and U hide them.
                 FTIRScanBackgroundToolStripMenuItem.Visible = True
                 FTIRScanSampleToolStripMenuItem.Visible = True
                 SpecialToolsToolStripMenuItem.Visible = False
@@ -812,6 +816,7 @@ Partial Public Class Scan
                 'UVN mode, populate DBID drop-down menu based on 'DBID' that use 'GroupingID'=1000 from Microsoft Access.
                 Dim DRIFTdbSavedList As New ADODB.Connection
                 DRIFTdbSavedList.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
+                Try
                 DRIFTdbSavedList.Open()
 
                 Dim DRIFTdbRcordSet As New ADODB.Recordset
@@ -832,7 +837,13 @@ Partial Public Class Scan
                     DRIFTdbRcordSet.MoveNext()
                 Loop
                 DRIFTdbRcordSet.Close()
-                DRIFTdbSavedList.Close()
+                Catch
+                    ReferenceListsLocked = False
+                    Cursor = Cursors.Default
+                    Throw
+                Finally
+                    If DRIFTdbSavedList.State <> ADODB.ObjectStateEnum.adStateClosed Then DRIFTdbSavedList.Close()
+                End Try
 
                 ComboBoxPLDB.Enabled = False
                 ComboBoxPLDB.Visible = False
@@ -893,6 +904,7 @@ Partial Public Class Scan
                 'FTIR mode, populate DBID drop-down menu based on 'DBID' that use 'GroupingID'=100 from Microsoft Access.
                 Dim DRIFTdbSavedList As New ADODB.Connection
                 DRIFTdbSavedList.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Databaselocation & ";OLE DB Services=-1;Persist Security Info=False;"
+                Try
                 DRIFTdbSavedList.Open()
 
                 Dim DRIFTdbRcordSet As New ADODB.Recordset
@@ -910,7 +922,13 @@ Partial Public Class Scan
                     DRIFTdbRcordSet.MoveNext()
                 Loop
                 DRIFTdbRcordSet.Close()
-                DRIFTdbSavedList.Close()
+                Catch
+                    ReferenceListsLocked = False
+                    Cursor = Cursors.Default
+                    Throw
+                Finally
+                    If DRIFTdbSavedList.State <> ADODB.ObjectStateEnum.adStateClosed Then DRIFTdbSavedList.Close()
+                End Try
                 ComboBoxPLDB.Enabled = False
                 ComboBoxPLDB.Visible = False
                 ComboBoxDRIFT.Enabled = True
