@@ -95,7 +95,6 @@ Partial Public Class Scan
             Dim YDataExp(UBound(YData, VB.DimNum.FirstDimension)) As Double
 
             For i = 0 To UBound(YData, VB.DimNum.FirstDimension)
-                If YData(i) = 0 Then YData(i) = 1
                 ' This is the same 10^(2 - A) relation, built into a new array and plotted in a
                 ' single call.
                 YDataExp(i) = 10 ^ (2 - YData(i))
@@ -266,6 +265,8 @@ Partial Public Class Scan
         Dim xlabelcolor2bg As Color = CType(CType(ScatterGraph1.XAxes(1), NationalInstruments.UI.Axis).MajorDivisions, NationalInstruments.UI.ScaleLabeledDivisions).LabelBackColor
         Dim xlabelcolor2 As Color = CType(CType(ScatterGraph1.XAxes(1), NationalInstruments.UI.Axis).MajorDivisions, NationalInstruments.UI.ScaleLabeledDivisions).LabelForeColor
         Dim spectrumcolor As Color = CType(ScatterGraph1.Plots(1), NationalInstruments.UI.Plot).LineColor
+        Dim headercaption As String = ScatterGraph1.Caption
+        Dim headervisible As Boolean = ScatterGraph1.CaptionVisible
 
         ScatterGraph1.BackColor = Color.WhiteSmoke
         ScatterGraph1.CaptionForeColor = Color.Black
@@ -279,7 +280,6 @@ Partial Public Class Scan
         myhead = myhead & " - Raman/PL Broad Scan with spectral artifacts - "
         myhead = myhead & Label14.Text
 
-        myhead = "PL Spectrum of clinohumite - Green=intesity corrected, white=uncorrected"
 
         ScatterGraph1.Caption = myhead
         CType(ScatterGraph1.YAxes(0), NationalInstruments.UI.Axis).CaptionForeColor = Color.Black
@@ -303,6 +303,8 @@ Partial Public Class Scan
         CType(ScatterGraph1.Plots(1), NationalInstruments.UI.Plot).LineColor = spectrumcolor
         ScatterGraph1.BackColor = backgroundColor
         ScatterGraph1.CaptionForeColor = headertextcolor
+        ScatterGraph1.Caption = headercaption
+        ScatterGraph1.CaptionVisible = headervisible
         CType(ScatterGraph1.YAxes(0), NationalInstruments.UI.Axis).CaptionForeColor = yaxiscolor
         CType(ScatterGraph1.YAxes(0), NationalInstruments.UI.Axis).CaptionBackColor = yaxiscolorbg
         CType(ScatterGraph1.XAxes(0), NationalInstruments.UI.Axis).CaptionForeColor = xaxiscolor
