@@ -57,11 +57,16 @@ Partial Public Class Scan
         Next
         objWriter.Close()
 
+        FNAME = App_Path() & "\Tools\tempB.txt"
+        If System.IO.File.Exists(FNAME) = True Then
+            System.IO.File.Delete(FNAME)
+        End If
         Dim processA As New Thread(AddressOf GETDIF)
         processA.Start()
-        ' The result is read only if tempB.txt exists once this delay ends; otherwise Plots(5)
-        ' keeps its old data.
+        ' The result is read only if tempB.txt exists once this delay ends and the helper
+        ' thread has finished; otherwise Plots(5) keeps its old data.
         Thread.Sleep(BackgroundCorrectionDelay)
+        processA.Join()
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
 
             ScatterGraph1.Plots(5).ClearData()
