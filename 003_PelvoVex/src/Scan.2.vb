@@ -236,6 +236,8 @@ Partial Public Class Scan
 
         Thread.Sleep(300)
         stringrow = p.StandardOutput.ReadLine
+        If Not p.HasExited Then p.Kill()
+        p.Close()
     End Sub
 
     ''' <summary>
