@@ -27,9 +27,9 @@ Partial Public Class Scan
         objWriter.Close()
         Dim oThread As New Thread(AddressOf GETDIF2)         'passo il piano corrente alla funzione GETDIF2
         oThread.Start()                                     'funzione che mi legge il background e calcola la derivata seconda 2 punti
-        ' The helper thread is never joined. Its output is read only after this fixed wait, and if
-        ' tempB is not there yet the whole block is skipped.
-        System.Threading.Thread.Sleep(BackgroundCorrectionDelay)
+        ' The helper thread is joined before its output is read, and if
+        ' tempB is not there the whole block is skipped.
+        oThread.Join()
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             ScatterGraph1.Plots(5).ClearData()
             Dim ProvaBackground As String() = File.ReadAllLines(App_Path() & "\Tools\tempB.txt")
@@ -114,7 +114,7 @@ Partial Public Class Scan
                 If SensorImageX(i) * PTH > Prova Then                      'solo nei picchi che si vedono mi piazzo dei marker, quelli piccoli e non visibili no
                     KneePointsWL(LineCounter) = SensorImageX_DataX(i)
                     ' The label height is taken from plot 0, two points after the knee.
-                    KneePointsWLI(LineCounter) = si(i + 2)
+                    KneePointsWLI(LineCounter) = si(Math.Min(i + 2, UBound(si)))
                     ' Each rising point clears the slot before it, so in a run of rising values
                     ' only the last one stays as a knee point.
                     KneePointsWL(LineCounter - 1) = 0                          'se sono in un picco metto a zero il punto prima per disabilitare i picchi successivi
@@ -138,7 +138,7 @@ Partial Public Class Scan
         objWriter2.Close()
         Dim oThread2 As New Thread(AddressOf GETDIF)         'passo il piano corrente alla funzione GETDIF
         oThread2.Start()                                     'funzione che mi legge il background e calcola la derivata seconda 2 punti
-        System.Threading.Thread.Sleep(BackgroundCorrectionDelay)
+        oThread2.Join()
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             ScatterGraph1.Plots(5).ClearData()
             Dim ProvaBackground As String() = File.ReadAllLines(App_Path() & "\Tools\tempB.txt")
@@ -171,8 +171,8 @@ Partial Public Class Scan
         ' At most 5001 labels fit.
         Dim myAnnotation(5000) As NationalInstruments.UI.XYPointAnnotation
         Dim AnnotationCounter As Integer = 0
-        ' The last knee slot is never read.
-        For i As Integer = 0 To UBound(KneePointsWL) - 1
+        ' Every knee slot is read.
+        For i As Integer = 0 To UBound(KneePointsWL)
             If KneePointsWL(i) <> 0 Then
                 Dim x1 As Double = 0
                 Dim x2, xmid, y1, y2, m, q As Double
@@ -189,6 +189,7 @@ Partial Public Class Scan
                 ' where the curve has crossed zero.
                 For s As Integer = Xcenter - 2 To Xcenter + 5
                     If s < 0 Then s = 1
+                    If s + 2 > UBound(SensorImageX_DataX) Then Exit For
                     If SensorImageX(s) < 0 Then
                         x1 = SensorImageX_DataX(s + 2)      'trovo i punti della retta di picco
                         Xleft = s
@@ -206,6 +207,7 @@ Partial Public Class Scan
                 m = (y2 - y1) / (xmid - x2)
                 q = y1 - m * x2
                 Dim absc As Double = -q / m                                'azzero la retta e trovo il picco
+                If Double.IsNaN(absc) Then Continue For
                 myAnnotation(AnnotationCounter) = XyPointAnnotation1.Clone()
                 myAnnotation(AnnotationCounter).Visible = True
                 myAnnotation(AnnotationCounter).Tag = "PeakFind"
@@ -231,6 +233,7 @@ Partial Public Class Scan
         Next
         Dim myPath2 As String = App_Path() & "\Tools\tempA.txt"
         If File.Exists(myPath2) Then File.Delete(myPath2)
+        If File.Exists(myPath) Then File.Delete(myPath)
         ScatterGraph1.Plots(5).Visible = False
         RefreshNMAxis(CurrentNMAxisColor, False)
         ScatterGraph1.Refresh()
