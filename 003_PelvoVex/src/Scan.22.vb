@@ -47,11 +47,11 @@ Partial Public Class Scan
         Next
         sw.Close()
 
-        ' GETDIF2 runs on its own thread, and this method only waits a fixed delay. tempB.txt is
-        ' used only if it exists once the delay is over.
+        ' GETDIF2 runs on its own thread, and this method waits for it to finish. tempB.txt is
+        ' used only if it exists once the thread is done.
         previewThread = New Thread(AddressOf GETDIF2)
         previewThread.Start()
-        Thread.Sleep(BackgroundCorrectionDelay)
+        previewThread.Join()
 
         If System.IO.File.Exists(App_Path() & "\Tools\tempB.txt") = True Then
             ScatterGraph1.Plots(5).ClearData()
@@ -179,6 +179,7 @@ Partial Public Class Scan
     ''' includes its shorter length.
     ''' </summary>
     Private Sub ProcessToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ProcessToolStripMenuItem.Click
+        ScatterGraph1.Plots(5).ClearData()
         PreviewToolStripMenuItem.PerformClick()
 
         Dim YData As Object
@@ -186,6 +187,9 @@ Partial Public Class Scan
 
         YData = ScatterGraph1.Plots(5).GetYData
         XData = ScatterGraph1.Plots(5).GetXData
+        If UBound(XData) < 0 Then
+            Exit Sub
+        End If
 
         ScatterGraph1.Plots(PrimarySpectrum).ClearData()
         For i As Integer = 0 To UBound(XData)
@@ -232,7 +236,7 @@ Partial Public Class Scan
         Dim XDatatemp
         Dim YData2temp
 
-        Dim peakXpos As Integer
+        Dim peakXpos As Double
 
         Dim ResEnhX As Double
 
@@ -260,18 +264,17 @@ Partial Public Class Scan
 
         ScatterGraph1.Plots(5).ClearData()
 
-        ' YData2temp is indexed over the primary spectrum's range, so it must have at least as
-        ' many points.
+        ' YData2temp and YData2 are indexed over the primary spectrum's range, so they must have
+        ' at least as many points.
         For i As Integer = 0 To UBound(XDatatemp)
-            ResEnhX = YDatatemp(i) - k2 * YData2temp(i)
+            ResEnhX = YDatatemp(i) - k2 * YData2temp(i) + k4 * YData2(i)
             ScatterGraph1.Plots(5).PlotXYAppend(XDatatemp(i), ResEnhX)
         Next
 
         YDatatemp = ScatterGraph1.Plots(5).GetYData
         XDatatemp = ScatterGraph1.Plots(5).GetXData
 
-        ' peakXpos is an Integer, so the peak is rounded when stored, e.g. 1234.6 becomes 1235. If
-        ' no value rounds above 0, the divisor is 0.
+        ' peakXpos holds the largest value. If no value is above 0, the divisor is 0.
         peakXpos = 0
         For i As Integer = 0 To UBound(YDatatemp)
             If YDatatemp(i) > peakXpos Then
