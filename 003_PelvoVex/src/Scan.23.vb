@@ -20,7 +20,7 @@ Partial Public Class Scan
 
         Dim SpecY As Object = Me.ScatterGraph1.Plots(PrimarySpectrum).GetYData()
         Dim SpecX As Object = Me.ScatterGraph1.Plots(PrimarySpectrum).GetXData()
-        Dim SW As IO.TextWriter = IO.File.CreateText(App_Path() & "\Tools\tempA.txt")
+        Using SW As IO.TextWriter = IO.File.CreateText(App_Path() & "\Tools\tempA.txt")
         ' The header line is the first X and the step between the first two points, for example
         ' 400 and 400.5 give "400,0.5". This needs at least two points and takes the spacing as
         ' even.
@@ -28,13 +28,13 @@ Partial Public Class Scan
         For I = 0 To UBound(SpecY)
             SW.WriteLine(SpecY(I))
         Next
-        SW.Close()
+        End Using
 
         Thread = New Threading.Thread(AddressOf GETNOI)
         Thread.Start()
-        ' The helper's output is read after a fixed wait, not when the thread finishes. If
-        ' tempB.txt is not there yet, plot 5 keeps its previous data.
-        System.Threading.Thread.Sleep(BackgroundCorrectionDelay)
+        ' The helper's output is read once the thread finishes. If tempB.txt is not there,
+        ' plot 5 keeps its previous data.
+        Thread.Join()
 
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             Me.ScatterGraph1.Plots(5).ClearData()
@@ -114,7 +114,7 @@ Partial Public Class Scan
         System.Threading.Thread.Sleep(500)
         Thread = New Threading.Thread(AddressOf GETASH)
         Thread.Start()
-        System.Threading.Thread.Sleep(BackgroundCorrectionDelay)
+        Thread.Join()
 
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             Me.ScatterGraph1.Plots(5).ClearData()
@@ -140,7 +140,7 @@ Partial Public Class Scan
 
             ' This rescales the result so its highest peak matches the primary spectrum, for
             ' example 10 / 2 = 5. MAX starts at 0, so only positive values set it.
-            Dim Scale2 As Double = CurrentSpectrumMax / MAX
+            Dim Scale2 As Double = If(MAX > 0, CurrentSpectrumMax / MAX, 1)
             Me.ScatterGraph1.Plots(5).ClearData()
             For T = 0 To UBound(SpecY)
                 SpecY(T) = SpecY(T) * Scale2
