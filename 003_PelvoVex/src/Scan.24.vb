@@ -257,14 +257,15 @@ Partial Public Class Scan
         ' GETLUC2 runs instead of GETLUC.
         If InStr(PostTMP, "SplineXInt") Then
             Thread2.Start()
+            Thread2.Join()
         Else
             Thread.Start()
+            Thread.Join()
         End If
        
 
-        ' The result is not awaited beyond this fixed delay. If tempB.txt is not there yet, plot 5
+        ' The result is read once the tool's thread has finished. If tempB.txt is not there, plot 5
         ' keeps its previous data and no error is shown.
-        Threading.Thread.Sleep(BackgroundCorrectionDelay)
         Dim path As String
 
 
@@ -346,9 +347,11 @@ Partial Public Class Scan
         StoreTmp()
         ' PerformClick runs the preview synchronously, so plot 5 holds the processed data when it
         ' is read on the next line.
+        ScatterGraph1.Plots(5).ClearData()
         PreviewToolStripMenuItem1.PerformClick()
         yData = ScatterGraph1.Plots(5).getyData
         xData = ScatterGraph1.Plots(5).getxData
+        If UBound(xData) < 0 Then Exit Sub
 
         ' The primary plot is rebuilt from plot 5's points, so any X values that plot 5 lacks are
         ' dropped.
@@ -510,8 +513,9 @@ Partial Public Class Scan
         Dim IniFile1 As IniFile = New IniFile(App_Path() & "\" & "QuavaLia.ini")
 
         Dim URL As String
-        ' If the key is missing, "(none)" is passed to Process.Start as the target.
+        ' If the key is missing, "(none)" is returned and nothing is opened.
         URL = IniFile1.GetString("URL", "WebSite", "(none)")
+        If URL = "(none)" Then Exit Sub
         Process.Start(URL)
     End Sub
 
