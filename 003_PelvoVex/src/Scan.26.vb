@@ -29,6 +29,9 @@ Partial Public Class Scan
                 If Not Double.IsNaN(y) Then
                     ' LineWidth + 1 marks the highlighted plot. The drag branch and MouseUp find
                     ' the plot by this width, so no other plot may have it.
+                    For If1 = 0 To ScatterGraph1.Plots.Count - 1
+                        ScatterGraph1.Plots(If1).LineWidth = LineWidth
+                    Next
                     plotHit.LineWidth = LineWidth + 1
                     Me.Cursor = Cursors.Hand
                     ScatterGrahp1InteractionModeBeforeMouseHover = ScatterGraph1.InteractionMode
