@@ -52,7 +52,7 @@ Partial Public Class Scan
             If CustomSnapShots(count, 0) = True Then
                 If CType(CustomSnapShots(count, 1), Color) = rgb Then
                     CustomSnapShots(count, 0) = False
-                    CustomSnapShots(count, 2) = vbNull
+                    CustomSnapShots(count, 2) = Nothing
                 End If
             End If
         Next
@@ -123,8 +123,8 @@ Partial Public Class Scan
         ' snapshot of the same colour.
         If CustomSnapShots(SelectedPlot, 0) = True Then
             CustomSnapShots(SelectedPlot, 0) = False
-            CustomSnapShots(SelectedPlot, 1) = vbNull
-            CustomSnapShots(SelectedPlot, 2) = vbNull
+            CustomSnapShots(SelectedPlot, 1) = Nothing
+            CustomSnapShots(SelectedPlot, 2) = Nothing
         End If
 
         ClearPeakFindsOfPlot(SelectedPlot)
@@ -447,9 +447,9 @@ Partial Public Class Scan
         Else
             path = ReadDir & "/" & ListView1.SelectedItems(0).Text
             If MessageBox.Show("Are you sure you want to move this file to the Recycle Bin?", "Delete File: " & ListView1.SelectedItems(0).Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                ' Files go to the Recycle Bin. With ThrowException, cancelling an error dialog
-                ' raises an exception from DeleteFile.
-                My.Computer.FileSystem.DeleteFile(path, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+                ' Files go to the Recycle Bin. With DoNothing, cancelling an error dialog
+                ' simply returns from DeleteFile.
+                My.Computer.FileSystem.DeleteFile(path, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                 RefreshMySpectraFolderList()
             End If
         End If
