@@ -16,6 +16,7 @@ Partial Public Class Scan
         If TabControl1.SelectedTab.Tag = "Files" Then
             If ListView1.SelectedItems.Count = 0 Then
                 MsgBox("No file was selected for opening a snapshot", MsgBoxStyle.OkOnly, "Notice")
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             RefreshNMAxisLocked = True
