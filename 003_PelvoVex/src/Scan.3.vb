@@ -38,14 +38,14 @@ Partial Public Class Scan
         Dim TempString As String = ImportStream.ReadToEnd
 
 
-        ' Environment.NewLine is cut to its first character here, so the text is split on CR alone
-        ' and each later line keeps a leading LF, which the Replace calls below strip.
-        lines = TempString.Split(New String(Environment.NewLine, 1))
+        ' The text is split on both CR and LF, so CRLF and bare LF endings each give one line per
+        ' row. The empty pieces this leaves fail the numeric check below and are skipped.
+        lines = TempString.Split(New Char() {ControlChars.Cr, ControlChars.Lf})
         ImportStream.Close()
 
         linecounter = 0
 
-        For counter = 0 To UBound(lines) - 1
+        For counter = 0 To UBound(lines)
 
             line = lines(counter)
             line = Replace(line, Chr(10), "")
@@ -67,7 +67,7 @@ Partial Public Class Scan
 
         counter2 = 0
 
-        For counter = 0 To UBound(lines) - 1
+        For counter = 0 To UBound(lines)
 
             line = lines(counter)
             line = Replace(line, Chr(10), "")
