@@ -102,8 +102,8 @@ Partial Public Class Scan
         Next
 
         For i As Integer = 0 To UBound(Xdata)
-            If Ydata(i) = 2490 Then
-                If Xdata(i) < ThBar Then
+            If Xdata(i) = 2490 Then
+                If Ydata(i) < ThBar Then
                     [Continue] = False
                     NotDiamond.Owner = Me
                     NotDiamond.Show()
@@ -236,13 +236,12 @@ Partial Public Class Scan
         Next
         objWriter.Close()
 
-        ' GETQBA runs on its own thread and is not joined. This thread only sleeps for
-        ' BackgroundCorrectionDelay, so the corrected curve is used only if tempB.txt is complete
-        ' by then. If the file is absent, plot 0 of ScatterGraph2 gets no new points from it.
+        ' GETQBA runs on its own thread, and this thread waits for it to finish before
+        ' tempB.txt is read. If the file is absent, plot 0 of ScatterGraph2 gets no new points from it.
         Dim t1 As New Thread(AddressOf GETQBA)
         t1.Start()
 
-        System.Threading.Thread.Sleep(BackgroundCorrectionDelay)
+        t1.Join()
 
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
             ' Open the file to read from.

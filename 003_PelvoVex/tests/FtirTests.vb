@@ -242,7 +242,7 @@ Public Class FtirTests
     <Fact>
     Public Sub DiamondAnalysisFindsNitrogen()
         OnTheBench(Sub(main)
-                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 2500, 80, 0.2) +
+                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 2500, 60, 0.4) +
                                                         Band(x, 3200, 300, 0.05) + Band(x, 1282, 40, 1.0))
                        main.Button6.PerformClick()
                        Dim report = Ui.OpenForm(Of DiaN)()
