@@ -176,6 +176,8 @@ Partial Public Class Scan
         If RecordsetApp.Fields("Version").Value < 50 Then
             MsgBox("Library update is needed for this Special Application. " &
                     "Please update the library from Settings -> Check for Online Library Updates", MsgBoxStyle.OkOnly, Title:="Library update is needed")
+            RecordsetApp.Close()
+            ConnectionNew.Close()
             Exit Sub
         End If
         RecordsetApp.Close()
