@@ -15,9 +15,9 @@ Partial Public Class Scan
         xt = ScatterGraph1.Plots(0).GetXData
 
         Dim i As Integer
-        For i = 0 To UBound(xt)
+        For i = 1 To UBound(xt) - 1
             If xt(i) = LatestCursorPosX Then
-                ' Replaces every point whose X equals the cursor X with the mean of its two
+                ' Replaces every inner point whose X equals the cursor X with the mean of its two
                 ' neighbours. For example, neighbours 100 and 140 give 120.
                 yt(i) = (yt(i - 1) + yt(i + 1)) / 2
             End If
