@@ -289,24 +289,26 @@ Partial Public Class Scan
         ' ReDim 1100 gives 1101 slots, so each standard file may hold at most 1101 lines. Each
         ' line is converted implicitly to Double.
         ReDim StandardWavelength(1100)
-        Dim sr As New StreamReader(App_Path() & "\Tools\W4900_4b_2nd.txt")
+        Using sr As New StreamReader(App_Path() & "\Tools\W4900_4b_2nd.txt")
 
         Dim ii As Integer = 0
         Do While sr.Peek() <> -1
             StandardWavelength(ii) = sr.ReadLine
             ii = ii + 1
         Loop
+        End Using
 
 
         ReDim StandardIntensity(1100)
 
-        Dim zr As New StreamReader(App_Path() & "\Tools\W4900_4_B.txt")
+        Using zr As New StreamReader(App_Path() & "\Tools\W4900_4_B.txt")
 
         Dim jj As Integer = 0
         Do While zr.Peek() <> -1
             StandardIntensity(jj) = zr.ReadLine
             jj = jj + 1
         Loop
+        End Using
 
         ' Plot 5 is made visible and read only after the second-difference command has run.
         Calculate2ndDiffToolStripMenuItem.PerformClick()
@@ -337,7 +339,7 @@ Partial Public Class Scan
 
 
         ScatterGraph1.Plots.Item(0).ClearData()
-        For i As Integer = 0 To UBound(SampleXValues) - 1
+        For i As Integer = 0 To UBound(SampleXValues)
             ScatterGraph1.Plots.Item(0).PlotXYAppend(SampleXValues(i), SampleYValues(i))
         Next
         CType(ScatterGraph1.Plots(5), XYPlot).Visible = True
