@@ -176,7 +176,7 @@ Partial Public Class Scan
 
         iThread = New Thread(AddressOf GETNOI)
         iThread.Start()
-        Thread.Sleep(BackgroundCorrectionDelay)
+        iThread.Join()
 
         MYK = 0
         If File.Exists(App_Path() & "\Tools\tempB.txt") Then
