@@ -22,7 +22,7 @@ Partial Public Class Scan
         Dim i As Integer
         Dim yy As Integer
         Dim ExclusionFieldPeakFind As Double
-        Dim SearchID As Integer
+        Dim SearchID As Double
         Dim SearchAlgorithm532ADV1 As Double
         Dim SearchAlgorithm532ADV2 As Double
         Dim RecordSetSQL As ADODB.Recordset
