@@ -349,8 +349,8 @@ Partial Public Class Scan
 
                 'Load Uvn scan region
 
-                UVNMinWavelenght = SpectrometerSpesificIniFile.GetInteger("Settings", "MinWavelenght", 1000)
-                UVNMaxWavelenght = SpectrometerSpesificIniFile.GetInteger("Settings", "MaxWavelenght", 360)
+                UVNMinWavelenght = SpectrometerSpesificIniFile.GetInteger("Settings", "MinWavelenght", 360)
+                UVNMaxWavelenght = SpectrometerSpesificIniFile.GetInteger("Settings", "MaxWavelenght", 1000)
 
                 'Load BoxCar
 
@@ -545,9 +545,7 @@ Partial Public Class Scan
 
             If SoftwareMode = "Ram" Or SoftwareMode = "UVN" Then
                 'LED check
-                If wrapper.isFeatureSupportedGPIO(spectrometerIndex) = 0 Then
-                    Exit Sub
-                End If
+                If wrapper.isFeatureSupportedGPIO(spectrometerIndex) <> 0 Then
 
                 'LED init
                 Dim fGPIO As NETGPIO
@@ -579,6 +577,7 @@ Partial Public Class Scan
                     fGPIO.setMuxBit(4, 0)
                     fGPIO.setDirectionBit(4, True)
                     fGPIO.setValueBit(4, 0) 'Turn off the UV source
+                End If
                 End If
             End If
 
