@@ -145,7 +145,7 @@ Partial Public Class Scan
                 ClearPeakFindsOfPlot(kkk)
                 ScatterGraph1.Plots(kkk).ClearData()
                 CustomSnapShots(kkk, 0) = False
-                CustomSnapShots(kkk, 2) = vbNull
+                CustomSnapShots(kkk, 2) = Nothing
             End If
         Next
 
