@@ -132,8 +132,8 @@ Partial Public Class Scan
         Dim i As Integer
         Dim y As Object
         y = ScatterGraph1.Plots(0).GetYData
-        ' The loop stops at UBound(y) - 1, so the last point is not examined.
-        For i = 0 To UBound(y) - 1
+        ' The loop runs to UBound(y), so every point is examined.
+        For i = 0 To UBound(y)
             If y(i) > Max Then
                 Max = y(i)
             End If
@@ -197,6 +197,7 @@ Partial Public Class Scan
         cn = CreateObject("ADODB.Connection")
         cn.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" + Databaselocation + ";OLE DB Services=-1;Persist Security Info=False;"
         cn.Open()
+        Try
         G = New Guid("00000535-0000-0010-8000-00AA006D2EA4")
         rs = CreateObject("ADODB.Recordset")
         ' A client-side, read-only cursor is enough, because the record is only read to fill the
@@ -388,9 +389,11 @@ Partial Public Class Scan
         TrimLeftOfCursorToolStripMenuItem.Enabled = False
         TrimRightOfCursorToolStripMenuItem.Enabled = False
         TrimToolStripMenuItem.Enabled = False
-        ' Reached only when a row was loaded. The locked path and the empty-grid exits skip this.
-        rs.Close()
-        cn.Close()
+        Finally
+            ' Reached once the connection is open. The locked path and the empty-grid exits skip this.
+            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+            cn.Close()
+        End Try
 locked:
 
     End Sub
