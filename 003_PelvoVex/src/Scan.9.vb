@@ -126,6 +126,7 @@ Partial Public Class Scan
                 End If
 
             ElseIf Dbid = 1 Then
+                ChangeTheme(CurrentColorTheme)
                 Label14.Text = myRecordset("Gem").Value & ", " & myRecordset("TypeClassification").Value & ", " & myRecordset("Color").Value & ", " & "RT"
                 ' Builds a sentence such as Description "X", Gem "Y", Color "Blue" giving "X type
                 ' Y blue diamond. RT (room temperature).", with the memo appended after a space.
@@ -138,6 +139,7 @@ Partial Public Class Scan
                 LabelN.Text = st
 
             ElseIf Dbid = 2 Then
+                ChangeTheme(CurrentColorTheme)
                 ' Same sentence as Dbid 1, ending in "LNT (liquid nitrogen temperature)." instead
                 ' of "RT".
                 Label14.Text = myRecordset("Gem").Value & ", " & myRecordset("TypeClassification").Value & ", " & myRecordset("Color").Value & ", " & "LNT"
@@ -199,6 +201,7 @@ Partial Public Class Scan
 
         ' FTIR types hide exposure time and boxcar and show only resolution.
         If Sptype = "FTA" Or Sptype = "FTT" Or Sptype = "FTS" Then
+            ChangeTheme(CurrentColorTheme)
 
             Label14.Text = myRecordset("Gem").Value & ", " & myRecordset("Color").Value & vbCrLf & myRecordset("Description").Value
 
@@ -246,6 +249,7 @@ Partial Public Class Scan
 
         ' ABS/TRA show integration time and boxcar and hide resolution.
         If Sptype = "ABS" Or Sptype = "TRA" Then
+            ChangeTheme(CurrentColorTheme)
 
             Label14.Text = myRecordset("Gem").Value & ", " & myRecordset("Color").Value & vbCrLf & myRecordset("Description").Value
 
