@@ -512,6 +512,7 @@ NotDiamond:
                     s1 = "Identity: Diamond" & vbCrLf & PN
                 End If
             End If
+            MsgBox(s1, , "Diamond analysis")
         End If
     End Sub
 
