@@ -88,6 +88,10 @@ Public Class Screening
                 CloseShutter()
                 Exit Sub
             End If
+            If e.Error IsNot Nothing Then
+                CloseShutter()
+                Exit Sub
+            End If
             pixels = RemoveHotPixels(CType(e.Result, Double()))
 
             wavelengths = Scan.wrapper.getWavelengths(spectrometerIndex)
@@ -101,14 +105,12 @@ Public Class Screening
 
                     If Shift <= MaxShift And Shift >= MinShift Then
                         ScatterGraph1.Plots.Item(0).PlotXYAppend(Shift, Full(i))
-                        ' Each pixel in 1325–1335 cm⁻¹ overwrites Sig2 and the flag, so only the
-                        ' last pixel in the window counts. The same holds for Sig1 in 1225–1235.
+                        ' Sig2 keeps the highest pixel in 1325–1335 cm⁻¹ and the flag stays set once
+                        ' any pixel there passes. Sig1 takes the last pixel in 1225–1235.
                         If (Shift >= 1325.0 And Shift <= 1335) Then
-                            Sig2 = Full(i)
+                            If Full(i) > Sig2 Then Sig2 = Full(i)
                             If Full(i) > 8000 Then
                                 DiamondDetected = True
-                            Else
-                                DiamondDetected = False
                             End If
                         End If
 
