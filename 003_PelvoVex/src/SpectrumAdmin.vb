@@ -124,10 +124,10 @@ Public Class SpectrumAdmin
 
                         strLine = Trim(strLine) ' Manual trim of spaces
 
-                        ' Any line not starting with '#' counts as data, so every such line,
-                        ' including a blank one, must hold at least two comma-separated fields or
-                        ' SplitLine(1) fails.
-                        If Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
+                        ' Any non-blank line not starting with '#' counts as data, so every such
+                        ' line must hold at least two comma-separated fields or SplitLine(1)
+                        ' fails.
+                        If strLine <> "" AndAlso Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
                             ReDim Preserve x(j)
                             ReDim Preserve y(j)
 
@@ -241,7 +241,7 @@ Public Class SpectrumAdmin
     End Sub
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then TextBox1.Text = FolderBrowserDialog1.SelectedPath
     End Sub
 
     ''' <summary>
@@ -310,7 +310,7 @@ Public Class SpectrumAdmin
                 xc = CType(Scan.ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot).GetXData()
 
                 'Find max value and scale
-                Dim maxAU As Integer = 0
+                Dim maxAU As Double = 0
 
                 ' Scaling to the largest count makes the strongest point 1. maxAU starts at 0, so
                 ' if no count is above 0 it stays 0, and the division below gives non-finite
@@ -515,7 +515,7 @@ Public Class SpectrumAdmin
 
                         strLine = Trim(strLine) ' Manual trim of spaces
 
-                        If Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
+                        If strLine <> "" AndAlso Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
                             ReDim Preserve x(j)
                             ReDim Preserve y(j)
 
@@ -673,7 +673,7 @@ Public Class SpectrumAdmin
                 xc = CType(Scan.ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot).GetXData()
 
                 'Find max value and scale
-                Dim maxAU As Integer = 0
+                Dim maxAU As Double = 0
 
                 For m As Integer = 0 To UBound(ycte)
 
@@ -861,7 +861,7 @@ Public Class SpectrumAdmin
 
                     strLine = Trim(strLine) ' Manual trim of spaces
 
-                    If Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
+                    If strLine <> "" AndAlso Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
                         ReDim Preserve x(j)
                         ReDim Preserve y(j)
 
@@ -984,7 +984,7 @@ Public Class SpectrumAdmin
             xc = CType(Scan.ScatterGraph1.Plots(0), NationalInstruments.UI.XYPlot).GetXData()
 
             'Find max value and scale
-            Dim maxAU As Integer = 0
+            Dim maxAU As Double = 0
 
             For m As Integer = 0 To UBound(ycte)
 
@@ -1092,6 +1092,7 @@ Public Class SpectrumAdmin
         myADOCommand.Execute()
         myADOCommand.CommandText = "DELETE * FROM RamanSearchData WHERE SpectrumID=" & CLng(Scan.DataGridView1.Item(0, Scan.DataGridView1.CurrentRow.Index).Value)
         myADOCommand.Execute()
+        MyADOConnection.Close()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -1114,6 +1115,7 @@ Public Class SpectrumAdmin
         myADOCommand.Execute()
         myADOCommand.CommandText = "DELETE * FROM RamanSearchDataBS WHERE SpectrumID=" & CLng(Scan.DataGridView2.Item(0, Scan.DataGridView2.CurrentRow.Index).Value)
         myADOCommand.Execute()
+        MyADOConnection.Close()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -1211,7 +1213,7 @@ Public Class SpectrumAdmin
 
                     strLine = Trim(strLine) ' Manual trim of spaces
 
-                    If Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
+                    If strLine <> "" AndAlso Microsoft.VisualBasic.Left(strLine, 1) <> "#" Then 'No # sign tells me this is a data point line
                         ReDim Preserve x(j)
                         ReDim Preserve y(j)
 
