@@ -228,8 +228,8 @@ Public Class StartScreen
             Ram.WriteString("Settings", "ImageFolderUVVisNIR", App_Path() & "\MySpectra")
         End If
         Dim YesSpectraFolderImageFTIR As String = Ram.GetString("Settings", "ImageFolderFTIR", "(none)")
-        If Len(YesSpectraFolderImageUVVisNIR) = 0 Then
-            Ram.WriteString("Settings", "ImageFolderNameFTIR", App_Path() & "\MySpectra")
+        If Len(YesSpectraFolderImageFTIR) = 0 Then
+            Ram.WriteString("Settings", "ImageFolderFTIR", App_Path() & "\MySpectra")
         End If
 
         Dim TestAutoConnect As String = Ram.GetString("Settings", "AutoConnect", "(none)")
