@@ -22,10 +22,9 @@ Public Class Thermo
             Else
                 CheckBox1.Checked = False
             End If
-            ' The stored setpoint must lie within the designer range of -20 to 25, since
-            ' NumericUpDown rejects values outside Minimum/Maximum. Narrowing the range below
-            ' clamps it without sending it, e.g. 0 becomes -10 for a QE65000.
-            Me.NumericUpDownTemp.Value = TECSetpointCelsius
+            ' The stored setpoint is assigned after the range is set for the model, clamped to
+            ' it since NumericUpDown rejects values outside Minimum/Maximum. It is not sent,
+            ' e.g. 0 becomes -10 for a QE65000.
             If (ConnectedSpectrometerModel = "QE-PRO") Then
                 NumericUpDownTemp.Minimum = -20.0
                 NumericUpDownTemp.Maximum = +25.0
@@ -33,6 +32,7 @@ Public Class Thermo
                 NumericUpDownTemp.Minimum = -27.0
                 NumericUpDownTemp.Maximum = -10.0
             End If
+            Me.NumericUpDownTemp.Value = Math.Min(Math.Max(CDec(TECSetpointCelsius), NumericUpDownTemp.Minimum), NumericUpDownTemp.Maximum)
             ' From here on, checkbox and setpoint changes are written to the device.
             Timer1.Tag = "Started"
             Timer1.Start()
