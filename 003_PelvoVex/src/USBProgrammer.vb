@@ -19,6 +19,7 @@ Public Class USBProgrammer
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Cursor = Cursors.WaitCursor
+        Try
         Dim coefficient As New OmniDriver.NETCoefficients
         coefficient.CreateCoefficients()
 
@@ -35,5 +36,10 @@ Public Class USBProgrammer
         MsgBox(coefficient.getWlFirst)
         MsgBox(coefficient.getWlSecond)
         MsgBox(coefficient.getWlThird)
+        Catch ex As InvalidCastException
+            MsgBox(ex.Message)
+        Finally
+            Cursor = Cursors.Default
+        End Try
     End Sub
 End Class
