@@ -208,7 +208,7 @@ Public Class UVTransparency
                         If i = 1 Then
                             AveragedCalibrationDark(j) = Dark(j)
                         Else
-                            AveragedCalibrationDark(j) = ((AveragedCalibrationDark(j) * i + Dark(j)) / (i + 1))
+                            AveragedCalibrationDark(j) = ((AveragedCalibrationDark(j) * (i - 1) + Dark(j)) / i)
                         End If
 
                         ScatterGraph1.Plots(0).PlotXYAppend(wavelengths(j), AveragedCalibrationDark(j))
