@@ -129,6 +129,36 @@ Public Class ColourTests
                End Sub)
     End Sub
 
+    ''' <summary>J57: once the only master set is deleted, Delete and Edit on the empty list do nothing.</summary>
+    <Fact>
+    Public Sub DeletingTheLastMasterSetLeavesAnEmptyList()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim oldDb = Module1.DiaColorDatabase
+                   Dim db = IO.Path.Combine(IO.Path.GetTempPath(), "pv-diacolor-" & Guid.NewGuid().ToString("N") & ".accdb")
+                   IO.File.Copy(IO.Path.Combine(Module1.App_Path(), "SelladexSphere.accdb"), db)
+                   Module1.DiaColorDatabase = db
+                   Ui.Answer = DialogResult.Yes
+                   Try
+                       main.DiamondColorGradingToolStripMenuItem2.PerformClick()
+                       Ui.Wait(300)
+                       Forms.DiaColor.Button3.PerformClick()
+                       Ui.Wait(300)
+                       Dim sets = Forms.DiaColorMasterSets
+                       sets.MasterSetListGrid.CurrentCell = sets.MasterSetListGrid.Rows(0).Cells(1)
+                       sets.btnDelete.PerformClick()
+                       Assert.Equal(0, sets.MasterSetListGrid.Rows.Count)
+                       sets.btnDelete.PerformClick()
+                       sets.btnEdit.PerformClick()
+                       sets.Button6.PerformClick()
+                       Forms.DiaColor.Close()
+                   Finally
+                       Ui.Answer = DialogResult.OK
+                       Module1.DiaColorDatabase = oldDb
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>J57 rule: grading with no spectrum open gives the code's message.</summary>
     <Fact>
     Public Sub DiamondColourGradingNeedsASpectrum()
