@@ -54,6 +54,7 @@ Partial Public Class ManagLibRaman
 
         Dim rs As New ADODB.Command
         rs.ActiveConnection = cn
+        Dim wasDirty As Boolean = CheckBoxDirty.Checked
 
         ' The Raman branch leaves SpectrumType in place; the FTIR and UVN branches below clear it.
         If (SoftwareMode = "Ram") Then
@@ -75,7 +76,7 @@ Partial Public Class ManagLibRaman
             TextBoxPLAverages.Text = ""
             TextBoxPLExposureTime.Text = ""
             TextBoxPLLaser.Text = ""
-            CheckBoxDirty.Checked = False
+            CheckBoxDirty.Checked = wasDirty
 
             Me.Cursor = Cursors.Default
 
@@ -102,7 +103,7 @@ Partial Public Class ManagLibRaman
             TextBoxPLAverages.Text = ""
             TextBoxPLExposureTime.Text = ""
             TextBoxPLLaser.Text = ""
-            CheckBoxDirty.Checked = False
+            CheckBoxDirty.Checked = wasDirty
 
             Me.Cursor = Cursors.Default
 
@@ -128,7 +129,7 @@ Partial Public Class ManagLibRaman
             TextBoxPLAverages.Text = ""
             TextBoxPLExposureTime.Text = ""
             TextBoxPLLaser.Text = ""
-            CheckBoxDirty.Checked = False
+            CheckBoxDirty.Checked = wasDirty
 
             Me.Cursor = Cursors.Default
 
@@ -149,7 +150,7 @@ Partial Public Class ManagLibRaman
 
     ''' <summary>
     ''' Every edit handler below only sets the dirty flag. None of them clears it; the delete
-    ''' handlers reset it after clearing their fields.
+    ''' handlers put it back as it was before they cleared their fields.
     ''' </summary>
     Private Sub CheckBoxPublished_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBoxPublished.CheckedChanged
         CheckBoxDirty.Checked = True
