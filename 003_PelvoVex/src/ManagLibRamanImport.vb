@@ -156,7 +156,7 @@ Public Class ManagLibRamanImport
                     Scan.ScatterGraph1.Refresh()
                     WriteCounter = 0
                 End If
-                MyInsDBSComm.CommandText = "INSERT INTO RamanDataBS (SpectrumID,WaveNumber,[Count]) VALUES (" + CStr(rs1.Fields("id").Value) + "," + x(j).ToString(Globalization.CultureInfo.InvariantCulture) + "," + y(j).ToString(Globalization.CultureInfo.InvariantCulture) + ")"
+                MyInsDBSComm.CommandText = "INSERT INTO RamanDataBS (SpectrumID,WaveNumber,[Count]) VALUES (" + CStr(rs1.Fields("id").Value) + "," + CStr(x(j)) + "," + CStr(y(j)) + ")"
                 MyInsDBSComm.Execute()
 
                 j = j + 1
@@ -400,6 +400,7 @@ LoopSpecD2:
         MyConnection = New ADODB.Connection
         MyConnection.ConnectionString = ManagLibRaman.cn.ConnectionString
         MyConnection.Open()
+        Try
         MyInsDBSComm = New ADODB.Command
         MyInsDBSComm.ActiveConnection = MyConnection
 
@@ -421,14 +422,14 @@ LoopSpecD2:
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
-        rows = imported.Split(CType(rowSeparator, Char))
+        rows = imported.Split(CType(rowSeparator, Char), CChar(vbLf))
         intHandle.Close()
         ManagLibRaman.ScatterGraph2.Plots(0).ClearData()
 
         j = 0
 
         'LINE OF DATA LOOP
-        For m = 0 To UBound(rows) - 1
+        For m = 0 To UBound(rows)
             Dim row As String
             row = rows(m)
             row = Replace(row, vbLf, "")
@@ -489,7 +490,7 @@ LoopSpecD2:
         recordset1.CursorType = CursorTypeEnum.adOpenKeyset
         recordset1.LockType = LockTypeEnum.adLockReadOnly
         Dim AU(), AUprev() As Double, WaveNumber() As Double, ng As Integer, ImportState As Integer
-        Dim Position As Integer, MaxY As Integer, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
+        Dim Position As Integer, MaxY As Double, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
         Dim MaxIndex1 As Integer, MaxIndex2 As Integer
         Dim MaxIndexCh As Integer, in2 As Integer
         ng = 0
@@ -545,6 +546,9 @@ LoopSelectedDataSearchRamanAVACSV:
         rs1.ActiveConnection = Nothing
 
         MyConnection.Close()
+        Finally
+            If MyConnection.State <> ObjectStateEnum.adStateClosed Then MyConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -564,6 +568,7 @@ LoopSelectedDataSearchRamanAVACSV:
         MyConnection = New ADODB.Connection
         MyConnection.ConnectionString = ManagLibRaman.cn.ConnectionString
         MyConnection.Open()
+        Try
         MyInsDBSComm = New ADODB.Command
         MyInsDBSComm.ActiveConnection = MyConnection
 
@@ -584,12 +589,12 @@ LoopSelectedDataSearchRamanAVACSV:
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
-        rows = imported.Split(CType(rowseparator, Char))
+        rows = imported.Split(CType(rowseparator, Char), CChar(vbLf))
         intHandle.Close()
         ManagLibRaman.ScatterGraph2.Plots(0).ClearData()
 
         j = 0
-        For m = 0 To UBound(rows) - 1
+        For m = 0 To UBound(rows)
             Dim row As String
             row = rows(m)
             row = Replace(row, vbLf, "")
@@ -717,6 +722,9 @@ LoopSpecD2:
         rs1.Close()
         rs1.ActiveConnection = Nothing
         MyConnection.Close()
+        Finally
+            If MyConnection.State <> ObjectStateEnum.adStateClosed Then MyConnection.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -736,6 +744,7 @@ LoopSpecD2:
         MyConnection = New ADODB.Connection
         MyConnection.ConnectionString = ManagLibRaman.cn.ConnectionString
         MyConnection.Open()
+        Try
         MyInsDBSComm = New ADODB.Command
         MyInsDBSComm.ActiveConnection = MyConnection
 
@@ -767,12 +776,12 @@ LoopSpecD2:
         intHandle = New StreamReader(FileFullPath)
         imported = intHandle.ReadToEnd()
         Dim rows() As String
-        rows = imported.Split(CType(rowSeparator, Char))
+        rows = imported.Split(CType(rowSeparator, Char), CChar(vbLf))
         intHandle.Close()
         ManagLibRaman.ScatterGraph1.Plots(0).ClearData()
 
         j = 0
-        For m = 0 To UBound(rows) - 1
+        For m = 0 To UBound(rows)
             Dim row As String
             row = rows(m)
             row = Replace(row, vbLf, "")
@@ -917,7 +926,7 @@ LoopSpecD2:
         'Compile seqarch database:
         Dim n As Integer
         Dim AU(), AUprev() As Double, WaveNumber() As Double, ng As Integer, ImportState As Integer
-        Dim Position As Integer, MaxY As Integer, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
+        Dim Position As Integer, MaxY As Double, Max1 As Double, Max2 As Double, MaxX1 As Double, MaxX2 As Double
         Dim MaxIndex1 As Integer, MaxIndex2 As Integer
         Dim MaxIndexCh As Integer, in2 As Integer
         ng = 0
@@ -997,6 +1006,9 @@ LoopSelectedDataSearchRaman:
         rs1.Close()
         rs1.ActiveConnection = Nothing
         MyConnection.Close()
+        Finally
+            If MyConnection.State <> ObjectStateEnum.adStateClosed Then MyConnection.Close()
+        End Try
 
     End Sub
 
