@@ -168,6 +168,68 @@ Public Class LibraryTests
                End Sub)
     End Sub
 
+    ''' <summary>J30: a PL spectrum file with LF line breaks only is imported whole.</summary>
+    <Fact>
+    Public Sub ManagerImportsAPLSpectrumWithLFLineBreaks()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = Ui.NewFolder()
+                   Try
+                       UseNewLibrary(dir)
+                       Dim pl = WriteSpectrum(dir, "rubypl.txt", "Ruby", 450, 850, 1, 694, 1000)
+                       File.WriteAllText(pl, File.ReadAllText(pl).Replace(vbCrLf, vbLf))
+                       Dim id = ImportRaman(WriteSpectrum(dir, "ruby.txt", "Ruby", 200, 1200, 2, 417, 1000), pl)
+                       Assert.Equal(401, CInt(Column("SELECT COUNT(*) AS n FROM RamanDataBS WHERE SpectrumID=" & id, "n")))
+                       Assert.Equal(1000, CInt(Column("SELECT * FROM RamanSpectras WHERE id=" & id, "IntegrationTime")))
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J30: a PL spectrum whose values all stay below 0.5 is imported and its search points scaled to 1.</summary>
+    <Fact>
+    Public Sub ManagerImportsAPLSpectrumOfSmallValues()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = Ui.NewFolder()
+                   Try
+                       UseNewLibrary(dir)
+                       Dim sb As New Text.StringBuilder("# QuavaLia Spectrum File" & vbCrLf & "# Material=Glass" & vbCrLf)
+                       For x = 450 To 850
+                           sb.Append(x & "," & (0.1 + 0.3 * Math.Exp(-((x - 600) / 20) ^ 2)).ToString("0.####", Globalization.CultureInfo.InvariantCulture) & vbCrLf)
+                       Next
+                       Dim pl = Path.Combine(dir, "glasspl.txt")
+                       File.WriteAllText(pl, sb.ToString())
+                       Dim id = ImportRaman(WriteSpectrum(dir, "glass.txt", "Glass", 200, 1200, 2, 417, 1000), pl)
+                       Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchDataBS WHERE SpectrumID=" & id, "n")) > 300)
+                       Assert.Equal(1.0, CDbl(Column("SELECT MAX(AU) AS m FROM RamanSearchDataBS WHERE SpectrumID=" & id, "m")), 2)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>J30: deleting an entry's Raman spectrum keeps the entry's unsaved edits savable.</summary>
+    <Fact>
+    Public Sub DeletingASpectrumKeepsUnsavedEdits()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = Ui.NewFolder()
+                   Try
+                       UseNewLibrary(dir)
+                       Dim id = ImportRaman(WriteSpectrum(dir, "ruby.txt", "Ruby", 200, 1200, 2, 417, 1000))
+                       Dim manager = Ui.OpenForm(Of ManagLibRaman)()
+                       manager.TextBoxRamNotes.Text = "Heated"
+                       manager.Button5.PerformClick()
+                       Assert.Equal(0, CInt(Column("SELECT COUNT(*) AS n FROM RamanData WHERE SpectrumID=" & id, "n")))
+                       Assert.True(manager.ButtonSave.Enabled)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
     ' ---- J25 -----------------------------------------------------------------------------------------------------
 
     ''' <summary>
