@@ -181,12 +181,12 @@ Partial Public Class Scan
 
         Next
         DIFSOFTEMP2.Close()
-        ' The tool runs on its own thread while this thread only waits BackgroundCorrectionDelay.
-        ' If tempB.txt is not there by then, nothing is plotted and plot 5 keeps its previous
+        ' The tool runs on its own thread, and this thread waits for it to finish.
+        ' If tempB.txt is not there then, nothing is plotted and plot 5 keeps its previous
         ' curve.
         Dim DIFTHREADER As New Thread(AddressOf GETDIF)
         DIFTHREADER.Start()
-        Thread.Sleep(BackgroundCorrectionDelay)
+        DIFTHREADER.Join()
         If File.Exists(App_Path() + "\Tools\tempB.txt") Then
             ScatterGraph1.Plots(5).ClearData()
             Dim filelines As String() = File.ReadAllLines(App_Path() + "\Tools\tempB.txt")
@@ -261,7 +261,7 @@ Partial Public Class Scan
         DIFSOFTEMP2.Close()
         Dim DIFTHREADER2 As New Thread(AddressOf GETDIF2)
         DIFTHREADER2.Start()
-        Thread.Sleep(BackgroundCorrectionDelay)
+        DIFTHREADER2.Join()
         If File.Exists(App_Path() + "\Tools\tempB.txt") Then
             ScatterGraph1.Plots(5).ClearData()
             Dim filelines As String() = File.ReadAllLines(App_Path() + "\Tools\tempB.txt")
@@ -323,7 +323,7 @@ Partial Public Class Scan
         DIFSOFTEMP4.Close()
         Dim DIFTHREADER4 As New Thread(AddressOf GETDIF4)
         DIFTHREADER4.Start()
-        Thread.Sleep(BackgroundCorrectionDelay)
+        DIFTHREADER4.Join()
         If File.Exists(App_Path() + "\Tools\tempB.txt") Then
             ScatterGraph1.Plots(5).ClearData()
             Dim filelines As String() = File.ReadAllLines(App_Path() + "\Tools\tempB.txt")
