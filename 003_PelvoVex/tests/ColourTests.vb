@@ -70,6 +70,23 @@ Public Class ColourTests
                End Sub)
     End Sub
 
+    ''' <summary>The transmittance button turns an absorbance of 1 into 10 % and an absorbance of 0 into 100 %.</summary>
+    <Fact>
+    Public Sub TransmittanceOfZeroAbsorbanceIsAHundredPercent()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim oldType = Module1.CurrentSpectrumType
+                   Try
+                       ShowSpectrum(main, 3, 400, 800, 2, Function(x) If(Math.Abs(x - 550) <= 20, 1.0, 0.0))
+                       main.ToolStripButton10_Click_1(main, EventArgs.Empty)
+                       Assert.Equal(10.0, PlotValueAt(main, 550), 6)
+                       Assert.Equal(100.0, PlotValueAt(main, 750), 6)
+                   Finally
+                       Module1.CurrentSpectrumType = oldType
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>
     ''' J57: a new master set is made and saved in DiaColorMasterSets/DiaColorMasterSet; two stones of the master set
     ''' the library ships (E to K) get their spectra imported from the graph, and DiaColor grades the spectrum in the
