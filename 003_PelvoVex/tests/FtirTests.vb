@@ -73,6 +73,22 @@ Public Class FtirTests
                End Sub)
     End Sub
 
+    ''' <summary>J6: back in Raman mode the Acquire menu no longer offers the FTIR background and sample scans.</summary>
+    <Fact>
+    Public Sub RamanModeHidesTheFtirScanItems()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   EnterFtirMode(main)
+                   Try
+                       Assert.True(main.FTIRScanSampleToolStripMenuItem.Available)
+                   Finally
+                       LeaveFtirMode(main)
+                   End Try
+                   Assert.False(main.FTIRScanBackgroundToolStripMenuItem.Available)
+                   Assert.False(main.FTIRScanSampleToolStripMenuItem.Available)
+               End Sub)
+    End Sub
+
     ''' <summary>J5: FTIRApp's Connect runs the FTIR connection, which stops at the licence check without a key.</summary>
     <Fact>
     Public Sub ConnectStopsAtTheFtirKeyCheck()
