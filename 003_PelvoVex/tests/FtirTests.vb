@@ -280,6 +280,15 @@ Public Class FtirTests
                        Dim notice = Ui.OpenForm(Of NotDiamond)()
                        Assert.NotNull(notice)
                        notice.Close()
+
+                       ' Two-phonon bands whose absorbance at 2490 cm-1 stays below that at 2300 cm-1.
+                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 2500, 80, 0.2) +
+                                                        Band(x, 3200, 300, 0.05) + Band(x, 1282, 40, 1.0))
+                       main.Button6.PerformClick()
+                       Assert.Null(Ui.OpenForm(Of DiaN)())
+                       notice = Ui.OpenForm(Of NotDiamond)()
+                       Assert.NotNull(notice)
+                       notice.Close()
                    End Sub)
     End Sub
 

@@ -245,6 +245,17 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
+    ''' <summary>J52: Remove peak with the cursor on the last point keeps the whole spectrum.</summary>
+    <Fact>
+    Public Sub RemovePeakAtTheLastPoint()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   Module1.LatestCursorPosX = 1796
+                   scan.RemovePeakToolStripMenuItem.PerformClick()
+                   Assert.Equal(400, Xs(scan).Length)
+               End Sub)
+    End Sub
+
     ''' <summary>J53: first derivative and noise of the spectrum go to plot 5.</summary>
     <Fact>
     Public Sub DerivativeAndNoise()
