@@ -279,7 +279,7 @@ Public Class Dark
                 ' The first kept spectrum seeds AveragedDark, and later passes merge into it.
                 If (DarkScanCounter = 1) Then
                     AveragedDark(i) = a(i)
-                Else : AveragedDark(i) = (AveragedDark(i) * DarkScanCounter + a(i)) / (DarkScanCounter + 1)
+                Else : AveragedDark(i) = (AveragedDark(i) * (DarkScanCounter - 1) + a(i)) / DarkScanCounter
                 End If
 
                 ' Raman mode appends points one by one, keeping only shifts between MinShift and
@@ -349,7 +349,7 @@ Public Class Dark
 
                 If (DarkScanCounter = 1) Then
                     AveragedDark(i) = a(i)
-                Else : AveragedDark(i) = (AveragedDark(i) * DarkScanCounter + a(i)) / (DarkScanCounter + 1)
+                Else : AveragedDark(i) = (AveragedDark(i) * (DarkScanCounter - 1) + a(i)) / DarkScanCounter
                 End If
 
                 If SoftwareMode = "Ram" Then 'Modification to improve drawing time
