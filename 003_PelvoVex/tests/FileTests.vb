@@ -73,6 +73,21 @@ Public Class FileTests
                End Sub)
     End Sub
 
+    ' J37: a spectrum file with line-feed endings opens with all its points.
+    <Fact>
+    Public Sub OpenReadsAFileWithLineFeedEndings()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim dir = Ui.NewFolder()
+                   Dim file = MagiFile(dir, "lf.txt")
+                   IO.File.WriteAllText(file, IO.File.ReadAllText(file).Replace(vbCrLf, vbLf))
+                   Ui.Messages.Clear()
+                   main.OpenFile(dir, "lf.txt")
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal(Points().Select(Function(p) CDbl(p.X)), PlotX(main, 0))
+               End Sub)
+    End Sub
+
     ' J37: a CSV file of a gated format opens only when its switch is on.
     <Fact>
     Public Sub GatedCsvOpensOnlyWhenAllowed()
