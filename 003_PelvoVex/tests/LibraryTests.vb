@@ -300,6 +300,30 @@ Public Class LibraryTests
                End Sub)
     End Sub
 
+    ''' <summary>J26: the PL search on a weak sample, whose highest value is below 0.5 (as absorbance data are), ranks the match first too.</summary>
+    <Fact>
+    Public Sub PLSearchOfAWeakSampleRanksTheMatchFirst()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       Dim calcite = IdOf("Calcite")
+                       Dim file = WriteSpectrum(dir, "weak.txt", "Unknown", 440, 860, 0.5, 700, 850, 620, 280)
+                       IO.File.WriteAllText(file, String.Join(vbCrLf, IO.File.ReadAllLines(file).Select(Function(l) If(l.StartsWith("#"), l,
+                           l.Split(","c)(0) & "," & (Val(l.Split(","c)(1)) / 2000).ToString(Globalization.CultureInfo.InvariantCulture)))) & vbCrLf)
+                       main.OpenFile(dir, "weak.txt")
+                       Dim tip As New Closer(Of TipPL)
+                       main.SearchAgainstBroadScanLibraryToolStripMenuItem.PerformClick()
+                       Ui.Wait(500)
+                       tip.Stop()
+                       Assert.Equal(calcite, CInt(CType(main.DataGridView2.Rows(0).DataBoundItem, DataRowView)("id")))
+                       Assert.True(CDbl(Column("SELECT * FROM RamanSpectras WHERE id=" & calcite, "M%BS")) > 80)
+                   Finally
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
     ' ---- J27 -----------------------------------------------------------------------------------------------------
 
     ''' <summary>
