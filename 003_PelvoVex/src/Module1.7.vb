@@ -129,9 +129,9 @@ Partial Module Module1
             ' A missing image or an empty name makes FromFile throw, and that leaves the form with
             ' no image.
             Try
-                Scan.BackgroundImage = Image.FromFile(App_Path() + "/tools/img/" + ThemeIni.GetString("Theme", "MainBkgImg", ""))
+                ReplaceScanBackgroundImage(Image.FromFile(App_Path() + "/tools/img/" + ThemeIni.GetString("Theme", "MainBkgImg", "")))
             Catch ex As Exception
-                Scan.BackgroundImage = Nothing
+                ReplaceScanBackgroundImage(Nothing)
             End Try
 
 
