@@ -201,6 +201,17 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
+    ''' <summary>J52: Find peaks adds one mark per line and none for the end of the search.</summary>
+    <Fact>
+    Public Sub FindPeaksMarksNothingButTheLines()
+        Ui.Run(Sub()
+                   Dim scan = OpenSpectrum()
+                   scan.FindPeaksToolStripMenuItem.PerformClick()
+                   Dim marks = scan.ScatterGraph1.Annotations.Cast(Of NationalInstruments.UI.XYPointAnnotation)().Count(Function(a) CStr(a.Tag) = "PeakFind0")
+                   Assert.Equal(2, marks)
+               End Sub)
+    End Sub
+
     ''' <summary>J52 rule: peaks in Raman shift are refused for a spectrum in nanometres.</summary>
     <Fact>
     Public Sub FindPeaksRefusesANanometreSpectrum()

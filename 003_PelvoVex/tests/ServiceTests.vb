@@ -162,6 +162,36 @@ Public Class ServiceTests
                End Sub)
     End Sub
 
+    ''' <summary>J8: an empty fingerprint zone box is refused with a message, the zone kept and the dialog left open.</summary>
+    <Fact>
+    Public Sub PreferencesRefuseAnEmptyFingerprintZone()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Connected(main, Sub()
+                                       Dim spectrometerIni = Path.Combine(App_Path(), "Tools", ConnectedSpectrometer & ".ini")
+                                       Dim kept As Byte() = If(File.Exists(spectrometerIni), File.ReadAllBytes(spectrometerIni), Nothing)
+                                       Dim keptMain = File.ReadAllBytes(Ini("QuavaLia.ini"))
+                                       Dim OldMin = DefaultFingerprintZoneMin
+                                       Try
+                                           main.OptionsToolStripMenuItem.PerformClick()
+                                           Dim f = Ui.OpenForm(Of Options)()
+                                           Assert.NotNull(f)
+                                           f.TextBox2.Text = ""
+                                           Ui.Messages.Clear()
+                                           f.Button1.PerformClick()
+                                           Assert.Contains("Please enter whole numbers for the fingerprint zone.", Ui.Messages)
+                                           Assert.Equal(OldMin, DefaultFingerprintZoneMin)
+                                           Assert.NotNull(Ui.OpenForm(Of Options)())
+                                       Finally
+                                           Ui.OpenForm(Of Options)()?.Close()
+                                           If kept Is Nothing Then File.Delete(spectrometerIni) Else File.WriteAllBytes(spectrometerIni, kept)
+                                           File.WriteAllBytes(Ini("QuavaLia.ini"), keptMain)
+                                           DefaultFingerprintZoneMin = OldMin
+                                       End Try
+                                   End Sub)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub FtirPreferencesSaveWritesTheFtirSettings()
         Ui.Run(Sub()
