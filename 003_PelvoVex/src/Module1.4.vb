@@ -27,7 +27,7 @@ Partial Module Module1
         MaxY = 0
 
         YData = Scan.ScatterGraph1.Plots(PrimarySpectrum).GetYData 'maxy bestimmen
-        For Counter = 0 To UBound(YData) - 1
+        For Counter = 0 To UBound(YData)
             ' MaxY starts at 0, so CurrentSpectrumMax is never negative. An all-negative spectrum
             ' reports 0, which switches off reference scaling.
             If YData(Counter) > MaxY Then
