@@ -270,6 +270,18 @@ Public Class FtirTests
                    End Sub)
     End Sub
 
+    ''' <summary>J58: Admin › Diamond FTIR Analysis on the same diamond tells its identity and type.</summary>
+    <Fact>
+    Public Sub DiamondFtirAnalysisTellsTheIdentity()
+        OnTheBench(Sub(main)
+                       ScanAbsorbance(main, Function(x) 0.1 + Band(x, 2000, 120, 1.2) + Band(x, 2160, 80, 1.0) + Band(x, 2490, 60, 0.4) +
+                                                        Band(x, 3204, 100, 0.3) + Band(x, 1282, 40, 0.5))
+                       main.DiamondFTIRAnalysisToolStripMenuItem.PerformClick()
+                       Ui.Wait(300)
+                       Assert.Contains("Identity: Diamond" & vbCrLf & "Type I - low-moderate nitrogen", Ui.Messages)
+                   End Sub)
+    End Sub
+
     ''' <summary>J58: an absorbance without the diamond's intrinsic bands opens the NotDiamond notice.</summary>
     <Fact>
     Public Sub NonDiamondIsTold()
