@@ -458,6 +458,33 @@ Public Class LibraryTests
                End Sub)
     End Sub
 
+    ''' <summary>J31: "Compile selected F" also reads a file that ends in a blank line.</summary>
+    <Fact>
+    Public Sub CompileReadsAFileEndingInABlankLine()
+        Ui.Run(Sub()
+                   Dim main = Ui.StartProgram()
+                   Dim picture As String = Nothing
+                   Try
+                       Dim dir = OpenReferenceLibrary()
+                       Dim quartz = IdOf("Quartz")
+                       File.AppendAllText(WriteSpectrum(dir, "quartz.txt", "Quartz", 200, 1200, 4, 464, 1000), vbCrLf)
+                       Directory.CreateDirectory("C:/QuavaLiaSpectrumFiles/532/images/")
+                       picture = "C:/QuavaLiaSpectrumFiles/532/images/532FP" & quartz & ".png"
+                       main.TabControl1.SelectTab(main.TabPage2)
+                       main.DataGridView1.CurrentCell = main.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = quartz).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                       main.AddNewToolStripMenuItem.PerformClick()
+                       Dim admin = Ui.OpenForm(Of SpectrumAdmin)()
+                       admin.TextBox1.Text = dir
+                       admin.Button7.PerformClick()
+                       Assert.True(CInt(Column("SELECT COUNT(*) AS n FROM RamanSearchData WHERE SpectrumID=" & quartz, "n")) > 900)
+                       admin.Close()
+                   Finally
+                       If picture IsNot Nothing Then IO.File.Delete(picture)
+                       UseShippedLibrary()
+                   End Try
+               End Sub)
+    End Sub
+
     ' ---- J32 -----------------------------------------------------------------------------------------------------
 
     ''' <summary>
