@@ -100,10 +100,9 @@ Public Class SpectrumAdmin
                 Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
                 ImportFilePath = myADORecordset2.Fields("Spectra2File").Value
                 Dim data As String = reader.ReadToEnd()
-                ' The text is split on CR only. The LF left over from CRLF endings is stripped per
-                ' line below. A file with LF-only endings yields a single piece, which the loop
-                ' below never reads.
-                Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13)})
+                ' The text is split on CR and on LF, so a CRLF ending leaves an empty piece,
+                ' which is not a data line.
+                Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13), Microsoft.VisualBasic.ChrW(10)})
 
                 reader.Close()
                 With Scan.ScatterGraph1
@@ -112,10 +111,8 @@ Public Class SpectrumAdmin
                     j = 0
                     Dim strLine As String
 
-                    ' Stops before the last piece, which is the text after the final CR. With a
-                    ' file ending in CRLF that piece holds only the trailing LF. A last line
-                    ' without a line ending is not read.
-                    For lngLine = 0 To UBound(lines) - 1
+                    ' Runs to the last piece, so a last line without a line ending is read too.
+                    For lngLine = 0 To UBound(lines)
                         strLine = lines(lngLine) ' One line at a time from Lines
                         strLine = Replace(strLine, Microsoft.VisualBasic.ChrW(10), "")
                         strLine = Replace(strLine, vbCrLf, "")
@@ -497,7 +494,7 @@ Public Class SpectrumAdmin
                 Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
                 ImportFilePath = rs.Fields("Spectra1File").Value
                 Dim data As String = reader.ReadToEnd()
-                Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13)})
+                Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13), Microsoft.VisualBasic.ChrW(10)})
                 reader.Close()
 
                 With Scan.ScatterGraph1
@@ -506,7 +503,7 @@ Public Class SpectrumAdmin
                     j = 0
                     Dim strLine As String
 
-                    For lngLine = 0 To UBound(lines) - 1
+                    For lngLine = 0 To UBound(lines)
                         strLine = lines(lngLine) ' One line at a time from Lines
                         strLine = Replace(strLine, Microsoft.VisualBasic.ChrW(10), "")
                         strLine = Replace(strLine, vbCrLf, "")
@@ -842,7 +839,7 @@ Public Class SpectrumAdmin
             Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
             ImportFilePath = rs.Fields("Spectra2File").Value
             Dim data As String = reader.ReadToEnd()
-            Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13)})
+            Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13), Microsoft.VisualBasic.ChrW(10)})
 
             reader.Close()
 
@@ -852,7 +849,7 @@ Public Class SpectrumAdmin
                 j = 0
                 Dim strLine As String
 
-                For lngLine = 0 To UBound(lines) - 1
+                For lngLine = 0 To UBound(lines)
                     strLine = lines(lngLine) ' One line at a time from Lines
                     strLine = Replace(strLine, Microsoft.VisualBasic.ChrW(10), "")
                     strLine = Replace(strLine, vbCrLf, "")
@@ -1191,7 +1188,7 @@ Public Class SpectrumAdmin
             Dim reader As System.IO.StreamReader = New System.IO.StreamReader(loadFileName)
             ImportFilePath = rs5.Fields("Spectra1File").Value
             Dim data As String = reader.ReadToEnd()
-            Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13)})
+            Dim lines() As String = data.Split(New Char() {Microsoft.VisualBasic.ChrW(13), Microsoft.VisualBasic.ChrW(10)})
             reader.Close()
 
             With Scan.ScatterGraph1
@@ -1204,7 +1201,7 @@ Public Class SpectrumAdmin
                 ' The maximum counts every piece of the file, but the bar only advances on data
                 ' lines, so it stops short of the end.
                 Me.ProgressBar1.Maximum = UBound(lines) + 1
-                For lngLine = 0 To UBound(lines) - 1
+                For lngLine = 0 To UBound(lines)
                     strLine = lines(lngLine) ' One line at a time from Lines
                     strLine = Replace(strLine, Microsoft.VisualBasic.ChrW(10), "")
                     strLine = Replace(strLine, vbCrLf, "")
