@@ -355,7 +355,8 @@ Public Class FTIRScan
                     FinalProgress = 100
                 End If
                 Tank1.Value = FinalProgress
-                ' The tank does not always repaint the last value, so it is set once more
+                ' The tank does not always repaint the last value, so another value is written
+                ' before it is set once more
                 Tank1.Value = FinalProgress - 1
                 Tank1.Value = FinalProgress
                 ' 1. Update the moving tanks to display the current progress

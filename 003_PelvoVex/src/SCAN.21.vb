@@ -150,7 +150,7 @@ Partial Public Class Scan
         'Graphing&Scaling&Colours
         YData = ScatterGraph1.Plots(5).GetYData()
 
-        ' Pads YData with zeros up to index 10000.
+        ' Pads a shorter YData with zeros up to index 10000.
         If UBound(YData) < 10000 Then ReDim Preserve YData(10000)
 
         Call ClearPeakFindsOfPlot(PlotNumber)

@@ -109,8 +109,7 @@ Partial Public Class Scan
                 m_Type = "none"
             End Try
 
-            ' Every early exit must restore the cursor and clear RefreshNMAxisLocked, which were
-            ' set at the top of the method.
+            ' The Finally at the end restores the cursor and clears RefreshNMAxisLocked on every exit.
             If m_Type = "none" Then
             ScatterGraph1.EndUpdate()
             Cursor = Cursors.Default
@@ -608,7 +607,6 @@ Partial Public Class Scan
 
         Dim NM As New SPAM.NETNumericalMethods
 
-        ' Needs at least one data point. With none, WvData is still Nothing at this point.
         xmin = WvData(NM.findSmallestElement(WvData))
         xmax = WvData(NM.findLargestElement(WvData))
 

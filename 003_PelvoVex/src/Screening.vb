@@ -59,7 +59,7 @@ Public Class Screening
     ''' <summary>
     ''' Drives the acquisition loop. The first completion only reads the wavelengths, opens the
     ''' shutter and restarts the worker; later completions plot the spectrum and restart it. The
-    ''' loop stops only on the cancel value 999999 or when the form is hidden.
+    ''' loop stops on the cancel value 999999, on a failed read or when the form is hidden.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Dim Sig1, Sig2 As Double

@@ -23,8 +23,8 @@ Public Class Thermo
                 CheckBox1.Checked = False
             End If
             ' The stored setpoint is assigned after the range is set for the model, clamped to
-            ' it since NumericUpDown rejects values outside Minimum/Maximum. It is not sent,
-            ' e.g. 0 becomes -10 for a QE65000.
+            ' it since NumericUpDown rejects values outside Minimum/Maximum, e.g. 0 becomes -10
+            ' for a QE65000. It is not sent.
             If (ConnectedSpectrometerModel = "QE-PRO") Then
                 NumericUpDownTemp.Minimum = -20.0
                 NumericUpDownTemp.Maximum = +25.0
