@@ -72,7 +72,7 @@ Partial Public Class Scan
         Dim fileText As String = fs.ReadToEnd()
         ' Line endings are normalised to LF and a final LF is ensured, so the empty piece after
         ' it is the only one the loops below skip.
-        arrByLines = (fileText.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ChrW(10)) & vbLf).Split(ChrW(10))
+        arrByLines = (fileText.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ControlChars.Lf) & vbLf).Split(ControlChars.Lf)
         fs.Close()
 
         CurrentSpectrumLaserWavelength = 0

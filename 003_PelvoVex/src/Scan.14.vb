@@ -180,7 +180,7 @@ Partial Public Class Scan
             rs.ActiveConnection = Nothing
             conn.Close()
             Catch
-                If conn.State <> CInt(ADODB.ObjectStateEnum.adStateClosed) Then conn.Close()
+                If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
                 ReferenceListsLocked = False
                 If Searching.IsHandleCreated Then Searching.Close()
                 Me.Cursor = Cursors.Default
