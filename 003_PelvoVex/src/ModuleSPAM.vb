@@ -1000,9 +1000,6 @@ Module ModuleSPAM
         For i = 0 To UBound(xData)
 
             If CurrentSpectrumType = enumSpectrum.Absorbance Then 'Natural Log (-Log(Y))
-                ' A zero reading is replaced by 1 in the source array before conversion, so it
-                ' becomes 10^1 = 10.
-                If xData(i) = 0 Then xData(i) = 1
                 ' For spectrum type 3 each y value becomes 10^(2 - y). For example, y = 0.3 gives
                 ' 10^1.7 ≈ 50.1, and y = 2 gives 1.
                 spectrumData(i) = 10 ^ (2 - xData(i))
