@@ -236,7 +236,7 @@ Partial Public Class Scan
         Dim XDatatemp
         Dim YData2temp
 
-        Dim peakXpos As Double
+        Dim peakHeight As Double
 
         Dim ResEnhX As Double
 
@@ -274,16 +274,16 @@ Partial Public Class Scan
         YDatatemp = ScatterGraph1.Plots(5).GetYData
         XDatatemp = ScatterGraph1.Plots(5).GetXData
 
-        ' peakXpos holds the largest value. If no value is above 0, the divisor is 0.
-        peakXpos = 0
+        ' peakHeight holds the largest value. If no value is above 0, the divisor is 0.
+        peakHeight = 0
         For i As Integer = 0 To UBound(YDatatemp)
-            If YDatatemp(i) > peakXpos Then
-                peakXpos = YDatatemp(i)
+            If YDatatemp(i) > peakHeight Then
+                peakHeight = YDatatemp(i)
             End If
         Next
 
 
-        ResEnhX = CurrentSpectrumMax / peakXpos
+        ResEnhX = CurrentSpectrumMax / peakHeight
 
         ScatterGraph1.Plots(5).ClearData()
         For i As Integer = 0 To UBound(YDatatemp)

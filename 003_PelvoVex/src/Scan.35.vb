@@ -22,7 +22,7 @@ Partial Public Class Scan
         Dim i As Integer
         Dim yy As Integer
         Dim ExclusionFieldPeakFind As Double
-        Dim SearchID As Double
+        Dim yMax As Double
         Dim SearchAlgorithm532ADV1 As Double
         Dim SearchAlgorithm532ADV2 As Double
         Dim RecordSetSQL As ADODB.Recordset
@@ -81,15 +81,15 @@ Partial Public Class Scan
         xHeadingArray = ScatterGraph1.Plots.Item(0).GetXData()
 
         ' - get the max
-        SearchID = 0
+        yMax = 0
         For u = 0 To UBound(yDataPLSearchWavenumberAxis)
-            If yDataPLSearchWavenumberAxis(u) > SearchID Then
-                SearchID = yDataPLSearchWavenumberAxis(u)
+            If yDataPLSearchWavenumberAxis(u) > yMax Then
+                yMax = yDataPLSearchWavenumberAxis(u)
             End If
         Next
 
         For u = 0 To UBound(yDataPLSearchWavenumberAxis)
-            yDataPLSearchWavenumberAxis(u) = yDataPLSearchWavenumberAxis(u) / SearchID
+            yDataPLSearchWavenumberAxis(u) = yDataPLSearchWavenumberAxis(u) / yMax
         Next
 
         ' The first target is the first whole wavenumber above the first sample. The last is the
