@@ -222,9 +222,7 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
-    ''' Throws when either path is missing. The files are read as text and re-encoded as ASCII
-    ''' before hashing, so every non-ASCII character becomes '?' and is not compared as its raw
-    ''' bytes.
+    ''' Throws when either path is missing. The files' raw bytes are hashed and compared.
     ''' </summary>
     Public Function CompareFiles(ByVal FileFullPath1 As String, ByVal FileFullPath2 As String) As Boolean
         If Not System.IO.File.Exists(FileFullPath1) Then
@@ -241,7 +239,6 @@ Partial Module Module1
         Dim bytevalue2() As Byte
         Dim FS As System.IO.FileStream
         Dim MD5 As New System.Security.Cryptography.MD5CryptoServiceProvider()
-        Dim ASCIIenc As New System.Text.ASCIIEncoding()
 
         Try
             ' Open the file and return a Stream for the file
@@ -250,8 +247,8 @@ Partial Module Module1
             ' Read the content of the file
             Dim SR As New System.IO.StreamReader(FS)
 
-            ' Get the Encoded Byte array of the text of each file
-            bytevalue1 = ASCIIenc.GetBytes(SR.ReadToEnd())
+            ' Get the bytes of each file
+            bytevalue1 = New System.IO.BinaryReader(FS).ReadBytes(CInt(FS.Length))
 
             ' Compute the hash for each file of the given byte array
             hashvalue1 = BitConverter.ToString(MD5.ComputeHash(bytevalue1))
@@ -266,8 +263,8 @@ Partial Module Module1
             ' Read the content of the file
             SR = New System.IO.StreamReader(FS)
 
-            ' Get the Encoded Byte array of the text of each file
-            bytevalue2 = ASCIIenc.GetBytes(SR.ReadToEnd())
+            ' Get the bytes of each file
+            bytevalue2 = New System.IO.BinaryReader(FS).ReadBytes(CInt(FS.Length))
 
             ' Compute the hash for each file of the given byte array
             hashvalue2 = BitConverter.ToString(MD5.ComputeHash(bytevalue2))
