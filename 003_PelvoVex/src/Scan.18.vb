@@ -182,7 +182,7 @@ Partial Public Class Scan
         Next
         DIFSOFTEMP2.Close()
         ' The tool runs on its own thread, and this thread waits for it to finish.
-        ' If tempB.txt is not there then, nothing is plotted and plot 5 keeps its previous
+        ' If tempB.txt is missing, nothing is plotted and plot 5 keeps its previous
         ' curve.
         Dim DIFTHREADER As New Thread(AddressOf GETDIF)
         DIFTHREADER.Start()
