@@ -11,7 +11,8 @@ Public Class DBID
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Fill replaces the table's rows instead of appending to them.
         My.Forms.Scan.List2TableAdapter.ClearBeforeFill = True
-        ' CInt throws on empty or non-numeric text, so the filter and reload never run.
+        ' Empty or non-numeric text leaves the dialog open and the filter as it was.
+        If Not IsNumeric(TextBox1.Text) Then Exit Sub
         Module1.DBIDNumber = CInt(TextBox1.Text)
         My.Forms.Scan.List2BindingSource.Filter = "DBID=" & CStr(Module1.DBIDNumber)
         My.Forms.Scan.List2TableAdapter.Fill(My.Forms.Scan.QuavaLiaDataSet2.List2)

@@ -546,6 +546,11 @@ Public Class LibraryTests
                        main.ChangeDBIDToolStripMenuItem.PerformClick()
                        Dim form = Ui.OpenForm(Of PelvoVex.DBID)()
                        Assert.Equal(CStr(saved), form.TextBox1.Text)
+                       ' Text that is no number leaves the dialog open and the number as it was.
+                       form.TextBox1.Text = "x"
+                       form.Button1.PerformClick()
+                       Assert.True(form.Visible)
+                       Assert.Equal(saved, DBIDNumber)
                        form.TextBox1.Text = "2"
                        form.Button1.PerformClick()
                        Assert.Equal(2, DBIDNumber)
