@@ -264,8 +264,8 @@ Public Class Full
                 Me.b(i) = pixels(i)
                 ' A count of 1, or photobleaching mode, restarts the average from this spectrum,
                 ' so in photobleaching mode each frame is shown on its own. Later spectra are
-                ' folded in as (old average × FullScanCounter + new) / (FullScanCounter + 1). With
-                ' counter 2, average 100 and new 130, that gives (200 + 130) / 3 = 110.
+                ' folded in as (old average × (FullScanCounter - 1) + new) / FullScanCounter. With
+                ' counter 2, average 100 and new 130, that gives (100 + 130) / 2 = 115.
                 If Me.FullScanCounter = 1 Or PhotoBleachingMode = True Then
                     Me.AveragedFull(i) = Me.b(i)
                     ' SummedFull keeps a running total of counts minus column 3 of
@@ -274,7 +274,7 @@ Public Class Full
                     Me.SummedFull(i) = (Me.b(i) - CurrentSpectrum(i, 3))
                 Else
                     'A weighted Average for every subsequent spectrum
-                    Me.AveragedFull(i) = ((Me.AveragedFull(i) * Me.FullScanCounter) + Me.b(i)) / (Me.FullScanCounter + 1)
+                    Me.AveragedFull(i) = ((Me.AveragedFull(i) * (Me.FullScanCounter - 1)) + Me.b(i)) / Me.FullScanCounter
                     Me.SummedFull(i) = Me.SummedFull(i) + (Me.b(i) - CurrentSpectrum(i, 3))
                 End If
 
@@ -460,7 +460,7 @@ Public Class Full
                     Me.SummedFull(i) = Me.b(i) - CurrentSpectrum(i, 3)
                 Else
                     'A weighted Average for every subsequent spectrum
-                    Me.AveragedFull(i) = ((Me.AveragedFull(i) * Me.FullScanCounter) + Me.b(i)) / (Me.FullScanCounter + 1)
+                    Me.AveragedFull(i) = ((Me.AveragedFull(i) * (Me.FullScanCounter - 1)) + Me.b(i)) / Me.FullScanCounter
                     Me.SummedFull(i) = Me.SummedFull(i) + (Me.b(i) - CurrentSpectrum(i, 3))
                 End If
 

@@ -120,6 +120,37 @@ Public Class AcquisitionTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The spectrum a full scan keeps is the plain mean of the spectra it takes: here the light doubles and halves
+    ''' from one read to the next, so every spectrum differs from the one before it.
+    ''' </summary>
+    <Fact>
+    Public Sub FullScanAveragesTheSpectraItTakes()
+        Ui.Run(Sub()
+                   Dim main = Connected()
+                   Dim once = Environment.GetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE")
+                   Dim twice = Path.Combine(Path.GetTempPath(), "acq-raman-2.txt")
+                   File.WriteAllLines(twice, File.ReadAllLines(once).Select(Function(l) l.Split(vbTab)(0) & vbTab & (2 * Val(l.Split(vbTab)(1))).ToString(Globalization.CultureInfo.InvariantCulture)))
+                   Try
+                       main.DarkSpectrumToolStripMenuItem.PerformClick()
+                       WaitClosed(Of Dark)(20)
+                       main.FullScanToolStripMenuItem.PerformClick()
+                       Dim full = Ui.OpenForm(Of Full)()
+                       Dim taken As New List(Of Double())
+                       AddHandler full.BackgroundWorker1.DoWork, Sub() Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", If(Environment.GetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE") = once, twice, once))
+                       AddHandler full.BackgroundWorker1.RunWorkerCompleted, Sub() taken.Add(full.pixels)
+                       WaitClosed(Of Full)(20)
+                       Dim last3 = taken.Skip(taken.Count - 3).ToList()
+                       Assert.NotEqual(last3(0)(500), last3(1)(500))
+                       For i = FirstPixelOfTheSpectrometer To LastPixelOfTheSpectrometer
+                           Assert.Equal((last3(0)(i) + last3(1)(i) + last3(2)(i)) / 3, full.AveragedFull(i), 6)
+                       Next
+                   Finally
+                       Environment.SetEnvironmentVariable("PELVOVEX_SPECTRUM_FILE", once)
+                   End Try
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ScanOnceTakesOneDarkCorrectedSpectrum()
         Ui.Run(Sub()
