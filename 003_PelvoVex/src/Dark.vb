@@ -98,7 +98,7 @@ Public Class Dark
     'This Sub works on cuatro conditions, for the first time the measuremnt is initiated,
     'for the second time while the counter is minor than the max measurements amount,
     'the third condiction when the measurements reaches the last measurement/sample
-    'and the forth when the measuremtn was cancelled
+    'and the forth when the measuremtn was cancelled or a read failed
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         'Checks if the measurement requested is the first
         If (DarkScanCounter = 0) Then
@@ -107,11 +107,11 @@ Public Class Dark
             ' sets the axes and starts the next acquisition.
             DarkFirst()
             '---------------------------------------------FIRST------------------------------------------------
-        ElseIf (DarkScanCounter = 999999) Then
+        ElseIf (DarkScanCounter = 999999) Or e.Error IsNot Nothing Then
             'In case uses cancels the measuring all the proceses are stopped returning to the original software mode.
             AutoScanIsInitiated = False
             ' This branch must not read e.Result, because reading it after a cancelled run throws
-            ' InvalidOperationException.
+            ' InvalidOperationException, and after a failed read rethrows the read's error.
             DarkAndFullIsInitiated = False
             TimerLocked = False
             Me.Close()

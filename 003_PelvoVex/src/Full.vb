@@ -1013,10 +1013,11 @@ Public Class Full
         If Me.FullScanCounter = 0 Then
             FullFirst()
         Else
-            ' 999999 is the cancel marker set in DoWork. This test runs before the MeasCount test,
-            ' so a MeasCount of 999999 would be taken as a cancel. This branch must not read
-            ' e.Result, because that property throws when e.Cancel was set.
-            If Me.FullScanCounter = 999999 Then
+            ' 999999 is the cancel marker set in DoWork, and a failed read ends the run the same way.
+            ' This test runs before the MeasCount test, so a MeasCount of 999999 would be taken as a
+            ' cancel. This branch must not read e.Result, because that property throws when e.Cancel
+            ' was set or the read failed.
+            If Me.FullScanCounter = 999999 Or e.Error IsNot Nothing Then
                 AutoScanIsInitiated = False
                 DarkAndFullIsInitiated = False
                 TimerLocked = False
