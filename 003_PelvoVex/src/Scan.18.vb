@@ -397,13 +397,14 @@ Partial Public Class Scan
         If BIGN = N Then
             AA = YG
 
-            BB = XG
+            BB = New Double(BIGN) {}
 
         Else
             CPV = (YG(NP) + YG(N)) / 2
-            ' Indices 1..N take the measured values and N+1..BIGN are padded with CPV. BB is the
-            ' imaginary part and starts at zero.
-            For NP = 1 To BIGN
+            ' Indices 0..N take the measured values and N+1..BIGN are padded with CPV. BB is the
+            ' imaginary part and starts at zero. FFT works on 1..BIGN, so index 0 keeps its
+            ' measured value, as it does when BIGN = N.
+            For NP = 0 To BIGN
                 If NP <= N Then
                     AA(NP) = YG(NP)
                     BB(NP) = 0
