@@ -204,8 +204,8 @@ Partial Public Class Scan
                 End If
             End If
 
-            If TabControl1.SelectedTab.Tag = "Library1" Then LabelFTIRRes.Text = RS.Fields("Res2").Value 'only acquisitions have resolution, references do not
-            If TabControl1.SelectedTab.Tag = "Library2" Then LabelFTIRRes.Text = RS.Fields("Res").Value 'only acquisitions have resolution, references do not
+            If TabControl1.SelectedTab.Tag = "Library1" Then LabelFTIRRes.Text = If(IsDBNull(RS.Fields("Res2").Value), "", RS.Fields("Res2").Value) 'only acquisitions have resolution, references do not
+            If TabControl1.SelectedTab.Tag = "Library2" Then LabelFTIRRes.Text = If(IsDBNull(RS.Fields("Res").Value), "", RS.Fields("Res").Value) 'only acquisitions have resolution, references do not
 
             If IsDBNull(RS.Fields("WeightCt").Value) = False Then
                 Label62.Text = RS.Fields("WeightCt").Value
