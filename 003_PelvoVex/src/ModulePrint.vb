@@ -255,13 +255,14 @@ Module ModulePrint
             Doc.Add(info2table)
 
         Catch eDocumentException As iTextSharp.text.DocumentException
-
+            MsgBox("Error creating the report - " & eDocumentException.Message)
         Catch ioException As System.IO.IOException
-
+            MsgBox("Error creating the report - " & ioException.Message)
         Catch ex As System.Exception
+            MsgBox("Error creating the report - " & ex.Message)
         Finally
             ' Closing in Finally writes out the PDF and releases the file, even when building the
-            ' tables threw an exception.
+            ' tables threw an exception, which is then shown to the user.
             Doc.Close()
         End Try
         CopyImage.ChangeImageBack()
