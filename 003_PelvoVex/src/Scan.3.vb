@@ -12,7 +12,7 @@ Partial Public Class Scan
 
     '-------------------------------------------------------------------------------
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        ' Loads the chosen comma-separated spectrum into plot 0, then reloads both reference lists
+        ' Loads the chosen comma- or tab-separated spectrum into plot 0, then reloads both reference lists
         ' and enables the FTIR tools.
         Dim aryData()
         Dim lines() As String
@@ -79,11 +79,11 @@ Partial Public Class Scan
             ' sized from linecounter.
             If IsNumeric(Trim(Microsoft.VisualBasic.Left(line, 1))) Then
 
-                aryData = Split(line, ",")
+                aryData = Split(Replace(line, vbTab, ","), ",")
                 sngDataX(counter2) = Val(Trim(aryData(0)))
-                ' Every line that starts with a digit must hold at least two comma-separated
-                ' fields. Val yields 0 for text it cannot read rather than failing.
-                sngDataY(counter2) = Val(Trim(aryData(1)))
+                ' Fields are split on commas or tabs. A line with one field gets Y 0, as Val
+                ' yields 0 for text it cannot read rather than failing.
+                If UBound(aryData) >= 1 Then sngDataY(counter2) = Val(Trim(aryData(1)))
                 counter2 += 1
 
             Else
