@@ -332,7 +332,6 @@ Partial Public Class Scan
                 StandardSample = StandardIntensity(jjj) * y
 
                 SampleYValues(i) = (SampleYValues(i) - StandardSample)
-                SampleYValues(i) = y
                 jjj = jjj + 1
             End If
         Next

@@ -392,4 +392,25 @@ Public Class ProcessingTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' J65: FTIR › Water takes the water standard off the sample between 4900 and 5800 cm-1, scaled by the ratio of
+    ''' the standard's second difference to the sample's (the two standard files are written here, one value a line).
+    ''' </summary>
+    <Fact>
+    Public Sub WaterTakesTheStandardOff()
+        Dim tools = Path.Combine(Module1.App_Path(), "Tools")
+        Ui.Run(Sub()
+                   Try
+                       File.WriteAllLines(Path.Combine(tools, "W4900_4b_2nd.txt"), Enumerable.Repeat("2", 226))
+                       File.WriteAllLines(Path.Combine(tools, "W4900_4_B.txt"), Enumerable.Repeat("3", 226))
+                       Dim scan = OpenSpectrum(f:=Function(x) 1000 + 0.001 * (x - 5000) ^ 2, x0:=4800, n:=276)
+                       scan.WaterToolStripMenuItem.PerformClick()
+                       Assert.Equal(1000 - 3 * 2 / YAt(scan, 5000, 5), YAt(scan, 5000), 6)
+                   Finally
+                       File.Delete(Path.Combine(tools, "W4900_4b_2nd.txt"))
+                       File.Delete(Path.Combine(tools, "W4900_4_B.txt"))
+                   End Try
+               End Sub)
+    End Sub
+
 End Class
