@@ -390,14 +390,13 @@ Partial Public Class Scan
         Dim BIGN As Integer = 2 ^ PP
 
         Dim AA() As Double
-        ' ReDim takes an upper bound, so AA and BB hold BIGN+1 elements (0..BIGN).
+        ' ReDim takes an upper bound, so AA and BB hold BIGN+1 elements (0..BIGN), all zero. BB,
+        ' the imaginary part, stays zero when BIGN = N.
         ReDim AA(BIGN)
         Dim BB() As Double
         ReDim BB(BIGN)
         If BIGN = N Then
             AA = YG
-
-            BB = New Double(BIGN) {}
 
         Else
             CPV = (YG(NP) + YG(N)) / 2

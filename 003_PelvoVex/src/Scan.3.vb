@@ -12,8 +12,8 @@ Partial Public Class Scan
 
     '-------------------------------------------------------------------------------
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        ' Loads the chosen comma- or tab-separated spectrum into plot 0, then reloads both reference lists
-        ' and enables the FTIR tools.
+        ' Loads the chosen comma- or tab-separated spectrum into plot 0, then reloads both reference
+        ' lists and enables the FTIR tools.
         Dim aryData()
         Dim lines() As String
         Dim linecounter As Integer
